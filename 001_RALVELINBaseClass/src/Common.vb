@@ -8,15 +8,34 @@ Public Class Common
         VAM = 5
         ConstBNF = 21
         ConstRDC = 22
+        Debit = 1
+        Credit = 2
+        Code = 2
+        FlexibleItem = 3
+        FlexibleItemInv = 4
+        FlexibleItemHour = 5
+        Debt = 5
+        Personalitem = 21
+        Allowance = 21
+        PersonalItemInv = 22
+        Deduction = 22
+        Number = 23
     End Enum
 
     Enum StatusPEOType
         [_PeopleCurrent] = 1
         [_Prescription] = 2
+        HokmPErsonnel = 2
+        Issue = 2
+    End Enum
+    Enum StatusType
+        Peoples = 2
     End Enum
     Enum DomTypeFields
         [Prescription] = 1
         [Salary] = 2
+        DomainItem = 1
+        Code = 2
     End Enum
 
     Enum DomBaseInfo
@@ -40,6 +59,7 @@ Public Class Common
         [ConstantHokm] = 42
         [ConstantBenefit] = 43
         [ConstantReduce] = 44
+        UnivStudy = 14
     End Enum
     Enum FieldType
 
@@ -49,6 +69,18 @@ Public Class Common
         [_Description] = 9
         [_Logical] = 12
         [_Domains] = 13
+        Price = 6
+        Survey_NU = 6
+        [String] = 7
+        Survey_staTic = 7
+        DateTime = 8
+        min = 9
+        User_Defined = 9
+        CheckBox = 12
+        ComboBox = 13
+        List = 13
+        FieldDomain = 13
+        Lookups = 13
 
     End Enum
 
@@ -56,17 +88,28 @@ Public Class Common
         [ComputeMonthly] = 23
         [ComputeBackPay] = 24
         [ComputePayOut] = 25
+        TYPE_SALARY_COMPUTE_OUTOFPAYOUT = 23
+        TYPE_SALARY_COMPUTE_workpayout = 25
     End Enum
 
     Enum TypeMode
         [Add] = 0
         [Edit] = 1
+        Insert = 0
+        AddMode = 0
+        cAdd = 0
+        Add_New = 0
+        Update = 1
+        EditMode = 1
     End Enum
 
     Enum TypeStatus
         [interim] = 26
         [Definitive] = 27
         [Deleted] = 28
+    End Enum
+    Enum TypeSalary
+        SalarySubmitted = 27
     End Enum
 
     Public Shared Function NVL(ByVal Variable As Object, ByVal Value As Object) As Object

@@ -69,9 +69,9 @@ Module MdlsBackUP
         Else
             BackFileName = Back_UP_Dir
         End If
-        BackFileName = BackFileName & "EHS_Maly_" & Dore_DbName & "(" & Replace(MeDate, "/", "_") & "_" & Now.Hour & "-" & Now.Minute & ")"
+        BackFileName = BackFileName & Dore_DbName & "(" & Replace(MeDate, "/", "_") & "_" & Now.Hour & "-" & Now.Minute & ")"
         Mdl_Wait(MdiMainForm, "در حال پشتيبانگيري خودكار...")
-        MDL_Back_Data("EHS_Maly_" & Dore_DbName, BackFileName, False)
+        MDL_Back_Data(Dore_DbName, BackFileName, False)
         Mdl_Wait_Remove(MdiMainForm)
         Mdl_Mouse_Pointer(0)
 
@@ -100,7 +100,7 @@ label0:
             If is_Encrypt Then zip.Encryption = EncryptionAlgorithm.WinZipAes256
             zip.Password = cPass
             Dim e As ZipEntry() = New ZipEntry(0) {}
-            e = zip.Entries
+            e = System.Linq.Enumerable.ToArray(zip.Entries)
             Back_File = e(0).FileName
             cPatch = My.Computer.FileSystem.SpecialDirectories.Temp
             e(0).Extract(cPatch, ExtractExistingFileAction.OverwriteSilently)

@@ -62,8 +62,10 @@ Module MdlsDataBank
 
     Public Function Mdl_DB_SMA(MeForm As Form, ByRef DGW As DataGridView, SqlStr_SMA As String _
                                     , Optional cBed As Integer = -1, Optional cBes As Integer = -1) As Boolean
-
-
+        Dim dt As New DataTable
+        If Not Mdl_DB_Open_Data(MeForm, dt, SqlStr_SMA) Then Return False
+        DGW.DataSource = dt
+        Return True
     End Function
 
 End Module

@@ -174,13 +174,13 @@ Module MdlsGraphic
                     Select Case Noe_Top
                         Case 0
                             AddHandler MeForm.Paint, AddressOf zMind_Paint
-                            xMind.set_CmdEabled(Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.UnVisible, Zmind.CmdStyle.UnVisible, True)
+                            xMind.CmdEabled(Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.UnVisible, Zmind.CmdStyle.UnVisible) = True
                         Case 1
-                            xMind.set_CmdEabled(Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled,
-                                                               Zmind.CmdStyle.Enabled, True)
+                            xMind.CmdEabled(Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled,
+                                                               Zmind.CmdStyle.Enabled) = True
                         Case 2
-                            xMind.set_CmdEabled(Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Disabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled,
-                                                            Zmind.CmdStyle.UnVisible, True)
+                            xMind.CmdEabled(Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Disabled, Zmind.CmdStyle.Enabled, Zmind.CmdStyle.Enabled,
+                                                            Zmind.CmdStyle.UnVisible) = True
                     End Select
                     xMind.Z_Caption = MeForm.Text
                     Call zMind_Paint(MeForm, Nothing)

@@ -41,11 +41,40 @@ Module MdlsShorcut
         Mind = Nothing
 
     End Sub
+    ''' <summary>
+    ''' Writes the user's rows again, one per button on Meform: its Name, operation (Tag), caption,
+    ''' colour (Win32), place, size and picture.
+    ''' </summary>
     Public Function MDL_Short_Save_Data(ByVal Meform As System.Windows.Forms.Form, ByVal cUser As Int64) As Boolean
-        Dim Str_Sql As String = Nothing
+        On Error GoTo L0
         If MDL_DB_Sql_Command(Meform, "delete from User_ShortCut Where Code_User = '" & cUser & "'", True, "") Then
         End If
-        If MDL_DB_Sql_Command(Meform, Str_Sql, True, "") Then Return True
-
+        Dim Cmd As New SqlCommand("Insert Into User_ShortCut (Code_User,Name,zName,Caption,cColor,cTop,cLeft,cWidth,cHeight,Pic) " &
+                                  "Values (@Code_User,@Name,@zName,@Caption,@cColor,@cTop,@cLeft,@cWidth,@cHeight,@Pic)", E_Data.Con)
+        For Each Mind As Control In Meform.Controls
+            If TypeOf Mind Is Button Then
+                Dim Pic As Object = DBNull.Value
+                If Mind.BackgroundImage IsNot Nothing Then
+                    Dim Ms As New System.IO.MemoryStream
+                    Mind.BackgroundImage.Save(Ms, System.Drawing.Imaging.ImageFormat.Png)
+                    Pic = Ms.ToArray
+                End If
+                Cmd.Parameters.Clear()
+                Cmd.Parameters.AddWithValue("@Code_User", cUser)
+                Cmd.Parameters.AddWithValue("@Name", Mind.Name)
+                Cmd.Parameters.AddWithValue("@zName", CStr(Mind.Tag))
+                Cmd.Parameters.AddWithValue("@Caption", Mind.Text)
+                Cmd.Parameters.AddWithValue("@cColor", System.Drawing.ColorTranslator.ToWin32(Mind.BackColor))
+                Cmd.Parameters.AddWithValue("@cTop", Mind.Top)
+                Cmd.Parameters.AddWithValue("@cLeft", Mind.Left)
+                Cmd.Parameters.AddWithValue("@cWidth", Mind.Width)
+                Cmd.Parameters.AddWithValue("@cHeight", Mind.Height)
+                Cmd.Parameters.Add("@Pic", System.Data.SqlDbType.Image).Value = Pic
+                Cmd.ExecuteNonQuery()
+            End If
+        Next
+        Return True
+L0:
+        E_Error.Error_Box(Err, Meform, "MDL_Short_Save_Data", True, "")
     End Function
 End Module

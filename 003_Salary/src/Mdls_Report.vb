@@ -17,7 +17,7 @@ Module Mdls_Report
         FRM_Report.Rpt_Dataset = Rpt_Dataset
         FRM_Report.Rpt_Name = Rpt_Name
         FRM_Report.Text = Report_Caption
-        MDL_User_Log(ZS_User_Log.User_Report, , Meform.Text)
+        MDL_User_Log(ZS_User_Log.User_Report, Nothing, Meform.Text)
         FRM_Report.ShowDialog()
         Mdl_Wait_Remove(Meform)
         Return True

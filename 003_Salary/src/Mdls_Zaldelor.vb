@@ -3,6 +3,7 @@ Option Explicit On
 Imports System.Windows.Forms
 Imports System.Data.SqlClient
 Imports System.Data
+Imports Ze_Noe_Main = Salary.Z_SH.Ze_Noe_Main
 
 Module Mdls_Zaldelor
     Public Const MeCaption = "نرم افزار جامع حقوق و دستمزد سررسيد"
@@ -70,8 +71,55 @@ Module Mdls_Zaldelor
                 MDL_Form_Load(My.Forms.MdiMainForm, frm_ST_G_User)
             Case "frm_SMS_Internet"
                 MDL_Form_Load(My.Forms.MdiMainForm, frm_SMS_Internet)
+            Case "frm_SMS_Setting"
+                MDL_Form_Load(My.Forms.MdiMainForm, frm_SMS_Setting)
+            Case "zn_SMS_Panel"
+                MDL_Form_SMA(My.Forms.MdiMainForm, Ze_Noe_Main.zn_SMS_Panel, False, True)
+            Case "S_Workshop"
+                MDL_Form_SMA(My.Forms.MdiMainForm, Ze_Noe_Main.S_Workshop, False, True)
+            Case "frm_ST_Groh"
+                ' The tree form shows itself from its constructor.
+                If Mdl_User_FormS(NameForm, True) Then
+                    Dim Code_Groh As Long
+                    Dim F As New frm_ST_Groh("S_Groh", Code_Groh, "Code_S_GH", "حوزه محل خدمت")
+                End If
+            Case "S_Setting", "S_Base", "S_ItemP", "S_Zaraeb", "S_Perssnel", "H_Hokm", "H_Report", "H_Export", "H_Report_Hokm",
+                 "H_Report_People", "H_Report_Padash", "H_Mamoriat", "H_Report_Mamoriat", "H_Vorod", "H_Report_Vorod",
+                 "H_Time", "H_Mazaya", "H_Fish", "H_Reward", "Definitive", "BijackPrint", "S_Maliat", "MD_Restore_Data"
+                ' These forms are named apart from their shortcut names, so the check is made on the
+                ' shortcut name, before the form is built.
+                If Mdl_User_FormS(NameForm, True) Then MDL_Form_Load(My.Forms.MdiMainForm, MDL_Short_Form(NameForm), , , False)
         End Select
     End Sub
+
+    Function MDL_Short_Form(ByVal NameForm As String) As Form
+        Select Case NameForm
+            Case "S_Setting" : Return New frmConfig
+            Case "S_Base" : Return New frmBaseInfo
+            Case "S_ItemP" : Return New frmListFields
+            Case "S_Zaraeb" : Return New frmConstantHokm
+            Case "S_Perssnel" : Return New frmlstPersonely(False)
+            Case "H_Hokm" : Return New frmIssueHokm
+            Case "H_Report" : Return New frmReports
+            Case "H_Export" : Return New frmListCreateOutFile
+            Case "H_Report_Hokm" : Return New frmReports_Hokm
+            Case "H_Report_People" : Return New frmReports_People
+            Case "H_Report_Padash" : Return New frmReport_Padash
+            Case "H_Mamoriat" : Return New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Mamoriat)
+            Case "H_Report_Mamoriat" : Return New frmReport_Mission
+            Case "H_Vorod" : Return New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Vorod)
+            Case "H_Report_Vorod" : Return New frmReport_Vorod
+            Case "H_Time" : Return New frm_H_Time
+            Case "H_Mazaya" : Return New frm_H_Mazaya
+            Case "H_Fish" : Return New frm_H_Fish
+            Case "H_Reward" : Return New frm_H_Reward
+            Case "Definitive" : Return New frm_Definitive
+            Case "BijackPrint" : Return New frm_BijackPrint
+            Case "S_Maliat" : Return New frm_S_Maliat
+            Case "MD_Restore_Data" : Return New frm_MD_Restore_Data
+        End Select
+        Return Nothing
+    End Function
 
     ''' <summary>
     ''' Each entry's zID_Sc equals its index in Short_z_Obj. Indexes left out of this list (such as

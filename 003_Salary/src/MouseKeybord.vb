@@ -37,9 +37,9 @@ Module MouseKeybord
         End If
     End Sub
     ''' <summary>
-    ''' Sender is late-bound, so buttons and their cmdX_Click handlers are found by name at run
-    ''' time; a form without one of these names raises an error that is suppressed here rather than
-    ''' passed to the caller.
+    ''' Sender is late-bound, so the buttons are found by name at run time and clicked; a form
+    ''' without one of these names raises an error that is suppressed here rather than passed to
+    ''' the caller.
     ''' </summary>
     Public Sub MDL_Hot_key(ByVal sender As Object, ByVal KeyCode As System.Windows.Forms.KeyEventArgs)
         On Error Resume Next
@@ -52,54 +52,54 @@ Module MouseKeybord
                 Case Windows.Forms.Keys.S
                     ' Save and send are checked separately, so a form where both are focusable
                     ' runs both handlers.
-                    If sender.Controls("cmdSave").CanFocus = True Then sender.Controls("cmdSave").Focus() : sender.cmdSave_Click(sender, Nothing)
-                    If sender.Controls("cmdSend").CanFocus = True Then sender.Controls("cmdSend").Focus() : sender.cmdSend_Click(sender, Nothing)
+                    If sender.Controls("cmdSave").CanFocus = True Then sender.Controls("cmdSave").Focus() : sender.Controls("cmdSave").PerformClick()
+                    If sender.Controls("cmdSend").CanFocus = True Then sender.Controls("cmdSend").Focus() : sender.Controls("cmdSend").PerformClick()
                 Case Windows.Forms.Keys.A
-                    If sender.Controls("CmdDeffult").CanFocus Then sender.Controls("CmdDeffult").Focus() : sender.CmdDeffult_Click(sender, Nothing)
+                    If sender.Controls("CmdDeffult").CanFocus Then sender.Controls("CmdDeffult").Focus() : sender.Controls("CmdDeffult").PerformClick()
                 Case Windows.Forms.Keys.M
-                    If sender.Controls("CmdMore").CanFocus Then sender.Controls("CmdMore").Focus() : sender.CmdMore_Click(sender, Nothing)
+                    If sender.Controls("CmdMore").CanFocus Then sender.Controls("CmdMore").Focus() : sender.Controls("CmdMore").PerformClick()
                 Case Windows.Forms.Keys.N
                     If sender.Controls("cmdNew").CanFocus Then
-                        sender.Controls("cmdNew").Focus() : sender.cmdnew_Click(sender, Nothing)
+                        sender.Controls("cmdNew").Focus() : sender.Controls("cmdNew").PerformClick()
                     Else
-                        If sender.Controls("cmdSNew").CanFocus Then sender.Controls("cmdSNew").Focus() : sender.CmdSNew_Click(sender, Nothing)
-                        If sender.Controls("cmdNO").CanFocus Then sender.Controls("cmdNO").Focus() : sender.cmdNo_Click(sender, Nothing)
+                        If sender.Controls("cmdSNew").CanFocus Then sender.Controls("cmdSNew").Focus() : sender.Controls("cmdSNew").PerformClick()
+                        If sender.Controls("cmdNO").CanFocus Then sender.Controls("cmdNO").Focus() : sender.Controls("cmdNO").PerformClick()
                     End If
                 Case Windows.Forms.Keys.E
                     If sender.Controls("cmdEdit").CanFocus Then
-                        sender.Controls("cmdEdit").Focus() : sender.cmdEdit_Click(sender, Nothing)
+                        sender.Controls("cmdEdit").Focus() : sender.Controls("cmdEdit").PerformClick()
                     Else
-                        If sender.Controls("cmdSEdit").CanFocus Then sender.Controls("cmdSEdit").Focus() : sender.cmdSedit_Click(sender, Nothing)
+                        If sender.Controls("cmdSEdit").CanFocus Then sender.Controls("cmdSEdit").Focus() : sender.Controls("cmdSEdit").PerformClick()
                     End If
                 Case Windows.Forms.Keys.D
                     If sender.Controls("cmdDelete").CanFocus Then
-                        sender.Controls("cmdDelete").Focus() : sender.cmddelete_Click(sender, Nothing)
+                        sender.Controls("cmdDelete").Focus() : sender.Controls("cmdDelete").PerformClick()
                     Else
-                        If sender.Controls("cmdSDelete").CanFocus Then sender.Controls("cmdSDelete").Focus() : sender.cmdSdelete_Click(sender, Nothing)
+                        If sender.Controls("cmdSDelete").CanFocus Then sender.Controls("cmdSDelete").Focus() : sender.Controls("cmdSDelete").PerformClick()
                     End If
                 Case Windows.Forms.Keys.Enter
-                    If sender.Controls("cmdSelect").CanFocus Then sender.Controls("cmdSelect").Focus() : sender.cmdSelect_Click(sender, Nothing)
+                    If sender.Controls("cmdSelect").CanFocus Then sender.Controls("cmdSelect").Focus() : sender.Controls("cmdSelect").PerformClick()
                     ' IndexOfKey is checked first, so a form with no cmdOK skips it without an
                     ' error.
                     If sender.Controls.IndexOfKey("cmdOK") > -1 Then
-                        If sender.Controls("cmdOK").CanFocus Then sender.Controls("cmdOK").Focus() : sender.cmdOK_Click(sender, Nothing)
+                        If sender.Controls("cmdOK").CanFocus Then sender.Controls("cmdOK").Focus() : sender.Controls("cmdOK").PerformClick()
                     End If
-                    If sender.Controls("CmdReport").CanFocus Then sender.Controls("CmdReport").Focus() : sender.CmdReport_Click(sender, Nothing)
+                    If sender.Controls("CmdReport").CanFocus Then sender.Controls("CmdReport").Focus() : sender.Controls("CmdReport").PerformClick()
                 Case Windows.Forms.Keys.P
-                    If sender.Controls("cmdPrint").CanFocus Then sender.Controls("cmdPrint").Focus() : sender.cmdPrint_Click(sender, Nothing)
+                    If sender.Controls("cmdPrint").CanFocus Then sender.Controls("cmdPrint").Focus() : sender.Controls("cmdPrint").PerformClick()
                     'Search
                 Case Windows.Forms.Keys.F
-                    If sender.Controls("cmdFind").CanFocus Then sender.Controls("cmdFind").Focus() : sender.cmdFind_Click(sender, Nothing)
+                    If sender.Controls("cmdFind").CanFocus Then sender.Controls("cmdFind").Focus() : sender.Controls("cmdFind").PerformClick()
                     'kardex
                 Case Windows.Forms.Keys.K
-                    If sender.Controls("cmdKardex").CanFocus Then sender.Controls("cmdKardex").Focus() : sender.cmdKardex_Click(sender, Nothing)
+                    If sender.Controls("cmdKardex").CanFocus Then sender.Controls("cmdKardex").Focus() : sender.Controls("cmdKardex").PerformClick()
                 Case Windows.Forms.Keys.Back
-                    If sender.Controls("cmdPer").CanFocus Then sender.Controls("cmdPer").Focus() : sender.cmdPer_Click(sender, Nothing)
+                    If sender.Controls("cmdPer").CanFocus Then sender.Controls("cmdPer").Focus() : sender.Controls("cmdPer").PerformClick()
                     'Exit
                 Case Windows.Forms.Keys.F12
-                    If sender.Controls("cmdExit").CanFocus Then sender.Controls("cmdExit").Focus() : sender.cmdExit_Click(sender, Nothing)
+                    If sender.Controls("cmdExit").CanFocus Then sender.Controls("cmdExit").Focus() : sender.Controls("cmdExit").PerformClick()
                 Case Windows.Forms.Keys.T
-                    If sender.Controls("cmdTatbigh").CanFocus Then sender.Controls("cmdTatbigh").Focus() : sender.cmdTatbigh_Click(sender, Nothing)
+                    If sender.Controls("cmdTatbigh").CanFocus Then sender.Controls("cmdTatbigh").Focus() : sender.Controls("cmdTatbigh").PerformClick()
             End Select
         End If
     End Sub
@@ -142,7 +142,7 @@ exit_:
         End Select
     End Function
     Public Sub Mdl_Mouse_Pointer(ByVal Noe_Pointer As Integer)
-
+        Cursor.Current = If(Noe_Pointer = 0, Cursors.Default, Cursors.WaitCursor)
     End Sub
     Public Sub Mdl_Chang_Lang(ByVal z_Lang As Zen_Noe_Lang)
         Dim i_Language As System.Windows.Forms.InputLanguage = System.Windows.Forms.InputLanguage.DefaultInputLanguage

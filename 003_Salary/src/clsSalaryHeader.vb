@@ -123,7 +123,7 @@ Public Class clsSalaryHeader
         Dim dt As New DataTable
 
         dt = New clsSalaryHeader.clsRow().Select("  Compute_Type=" & 23 _
-                                                 & " AND STATUS=" & 26, " YearMonth ", "")
+                                                 & " AND STATUS=" & 26, " YearMonth ", " YearMonth ")
         If dt.Rows.Count > 0 Then Return dt.Rows(0).Item("YearMonth")
 
         dt = New clsSalaryHeader.clsRow().Select(" STATUS=" & 27 _
@@ -149,7 +149,7 @@ Public Class clsSalaryHeader
     Public Function SalaryMonthLastDefinite() As String
         Dim dt As New DataTable
         dt = New clsSalaryHeader.clsRow().Select("  Compute_Type=" & 23 _
-                                               & " AND STATUS=" & 27, " YearMonth ", "")
+                                               & " AND STATUS=" & 27, " YearMonth ", " YearMonth DESC ")
         If dt.Rows.Count > 0 Then Return dt.Rows(0).Item("YearMonth")
         Return ""
     End Function

@@ -42,7 +42,7 @@ Partial Class frmAddSalFields
         Me.Label1 = New System.Windows.Forms.Label()
         Me.pnlPeople = New System.Windows.Forms.Panel()
         Me.chBConstantPrice = New System.Windows.Forms.CheckBox()
-        Me.grdPeoples = New RALVELIN.RALVELINDataGridView()
+        Me.grdPeoples = New RALVELINDataGridView()
         Me.pnlLoan = New System.Windows.Forms.Panel()
         Me.txtRemainder = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -160,7 +160,7 @@ Partial Class frmAddSalFields
         Me.Z_SH1.z_ID = "0"
         Me.Z_SH1.z_ID_Name = "EMP"
         Me.Z_SH1.z_Name_Name = "Name + ' ' + Family"
-        Me.Z_SH1.z_Noe = RALVELIN.Z_SH.Ze_Noe_Main.S_Perssnel
+        Me.Z_SH1.z_Noe = Z_SH.Ze_Noe_Main.S_Perssnel
         Me.Z_SH1.z_NoeCode = 0
         Me.Z_SH1.z_SQL = Nothing
         Me.Z_SH1.z_Text = ""
@@ -458,13 +458,13 @@ Partial Class frmAddSalFields
     Friend WithEvents txtPaymentTotal As System.Windows.Forms.TextBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents chBConstantPrice As System.Windows.Forms.CheckBox
-    Friend WithEvents grdPeoples As RALVELIN.RALVELINDataGridView
+    Friend WithEvents grdPeoples As RALVELINDataGridView
     Friend WithEvents txtPaymentNumber As System.Windows.Forms.TextBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents datTodate As System.Windows.Forms.MaskedTextBox
     Friend WithEvents datStartDate As System.Windows.Forms.MaskedTextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtDescInBijack As System.Windows.Forms.TextBox
-    Friend WithEvents Z_SH1 As RALVELIN.Z_SH
-    Friend WithEvents Z_Price1 As RALVELIN.Z_Price
+    Friend WithEvents Z_SH1 As Z_SH
+    Friend WithEvents Z_Price1 As Z_Price
 End Class

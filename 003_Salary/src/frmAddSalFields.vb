@@ -182,7 +182,11 @@ Public Class frmAddSalFields
     End Sub
 
     Private Sub EditAll(ByVal DR As DataRow)
-
+        ' The row's item is shown with every employee's stored value for it in the people grid.
+        setData(DR)
+        dtPeople = _clsSalaryConstant.SelListConstant(vSalary_Type, vSH_ID, DR("AI_ID"), "", "-1", Nothing)
+        grdPeoples.DataSource = dtPeople
+        pnlPeople.Visible = True
     End Sub
 
     Private Function Save_Benifit() As Boolean

@@ -23,13 +23,13 @@ Partial Class frmBaseInfo
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
-        Me.grdDomains = New RALVELIN.RALVELINDataGridView()
+        Me.grdDomains = New RALVELINDataGridView()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.cmdDelete = New System.Windows.Forms.Button()
         Me.CmdNew = New System.Windows.Forms.Button()
         Me.CmdEdit = New System.Windows.Forms.Button()
-        Me.grdDomItems = New RALVELIN.RALVELINDataGridView()
+        Me.grdDomItems = New RALVELINDataGridView()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lblDomName = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -319,6 +319,6 @@ Partial Class frmBaseInfo
     Friend WithEvents btnDelItems As System.Windows.Forms.Button
     Friend WithEvents btnNewItems As System.Windows.Forms.Button
     Friend WithEvents btnEditItems As System.Windows.Forms.Button
-    Friend WithEvents grdDomains As RALVELIN.RALVELINDataGridView
-    Friend WithEvents grdDomItems As RALVELIN.RALVELINDataGridView
+    Friend WithEvents grdDomains As RALVELINDataGridView
+    Friend WithEvents grdDomItems As RALVELINDataGridView
 End Class

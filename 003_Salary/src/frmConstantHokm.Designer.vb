@@ -25,11 +25,11 @@ Partial Class frmConstantHokm
     Private Sub InitializeComponent()
         Me.Tab = New System.Windows.Forms.TabControl()
         Me.TabPConstantHokm = New System.Windows.Forms.TabPage()
-        Me.grdConstantHokm = New RALVELIN.RALVELINDataGridView()
+        Me.grdConstantHokm = New RALVELINDataGridView()
         Me.TabPBenefit = New System.Windows.Forms.TabPage()
-        Me.grdBenefits = New RALVELIN.RALVELINDataGridView()
+        Me.grdBenefits = New RALVELINDataGridView()
         Me.TabPReduce = New System.Windows.Forms.TabPage()
-        Me.grdReduces = New RALVELIN.RALVELINDataGridView()
+        Me.grdReduces = New RALVELINDataGridView()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.btnSave = New System.Windows.Forms.Button()
         Me.CmdExit = New System.Windows.Forms.Button()
@@ -427,9 +427,9 @@ Partial Class frmConstantHokm
     Friend WithEvents TabPConstantHokm As System.Windows.Forms.TabPage
     Friend WithEvents TabPBenefit As System.Windows.Forms.TabPage
     Friend WithEvents TabPReduce As System.Windows.Forms.TabPage
-    Friend WithEvents grdReduces As RALVELIN.RALVELINDataGridView
-    Friend WithEvents grdConstantHokm As RALVELIN.RALVELINDataGridView
-    Friend WithEvents grdBenefits As RALVELIN.RALVELINDataGridView
+    Friend WithEvents grdReduces As RALVELINDataGridView
+    Friend WithEvents grdConstantHokm As RALVELINDataGridView
+    Friend WithEvents grdBenefits As RALVELINDataGridView
     Friend WithEvents Label30 As System.Windows.Forms.Label
     Friend WithEvents cboNezamType As ComboBox
     Friend WithEvents chBoxTax As System.Windows.Forms.CheckBox

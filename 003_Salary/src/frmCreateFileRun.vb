@@ -22,12 +22,12 @@ Public Class frmCreateFileRun
         CMB_BoxHasInsurance.SelectedIndex = 0
         Dim vString As String = _clsSalaryHeader.SalaryCurrentMonth
 
-        cboFinanceYear.Initialize(_clsBaseInfo.GetDomBaseInfo(45, " ID, TITLE "), "ID", "TITLE")
+        cboFinanceYear.Initialize(_clsBaseInfo.GetDomBaseInfo(45, " ID, TITLE "), "ID", "TITLE", False)
         ' The current month string is read as four year characters, a separator, then two month
         ' digits. If no year row matches, indexing the empty Select result throws.
         cboFinanceYear.SelectedValue = CType(cboFinanceYear.DataSource, DataTable).Select("TITLE=" & vString.Substring(0, 4))(0).Item("ID")
 
-        cboPayMonth.Initialize(_clsBaseInfo.GetDomBaseInfo(46, " CODE, TITLE "), "CODE", "TITLE")
+        cboPayMonth.Initialize(_clsBaseInfo.GetDomBaseInfo(46, " CODE, TITLE "), "CODE", "TITLE", False)
         cboPayMonth.SelectedValue = Val(vString.Substring(5, 2))
         ' Tag carries the period passed to the output methods. It is set last so it holds the
         ' stored month even if the selections above raised the handler.

@@ -50,7 +50,7 @@ Partial Class frmListCreateOutFile
         Me.Label1 = New System.Windows.Forms.Label()
         Me.cboOutFile = New ComboBox()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.grdlistFields = New RALVELIN_DataGridView.RALVELINDataGridView()
+        Me.grdlistFields = New RALVELINDataGridView()
         Me.GroupBox1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
@@ -352,7 +352,7 @@ Partial Class frmListCreateOutFile
 
     End Sub
 
-    Friend WithEvents grdlistFields As RALVELIN_DataGridView.RALVELINDataGridView
+    Friend WithEvents grdlistFields As RALVELINDataGridView
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents cmdDelete As System.Windows.Forms.Button
     Friend WithEvents CmdExit As System.Windows.Forms.Button

@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 Imports Stimulsoft.Report
 Imports System.Data
 Public Class frm_MSH
-    Public Main_Noe As Boolean
+    Public Main_Noe As Z_SH.Ze_Noe_Main
     Public MainIsSelect As Boolean
     Private MainName As String
     Private MainTableName As String
@@ -55,7 +55,7 @@ Public Class frm_MSH
             Width = 550
         End If
     End Sub
-    Private Sub MSH_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub MSH_DoubleClick(sender As Object, e As EventArgs) Handles MSH.DoubleClick
         If cmdSelect.Visible = True Then
             cmdSelect_Click(cmdSelect, Nothing)
         Else
@@ -66,7 +66,7 @@ Public Class frm_MSH
     ''' Ctrl+Enter always goes to select, which checks its own visibility. Plain Enter selects in
     ''' select mode and edits otherwise.
     ''' </summary>
-    Private Sub DGW_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DGW_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MSH.KeyDown
         If e.KeyCode = Keys.Enter Then
             If e.Control Then
                 cmdSelect_Click(cmdSelect, Nothing)

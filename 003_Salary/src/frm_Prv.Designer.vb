@@ -27,7 +27,7 @@ Partial Class frm_Prv
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.lbl_Error = New System.Windows.Forms.Label
         Me.cmd_Detail = New System.Windows.Forms.Button
-        Me.MSH = New RALVELIN.RALVELINDataGridView
+        Me.MSH = New RALVELINDataGridView
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -159,6 +159,6 @@ Partial Class frm_Prv
     Friend WithEvents cmdPrint As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents lbl_Error As System.Windows.Forms.Label
-    Friend WithEvents MSH As RALVELIN.RALVELINDataGridView
+    Friend WithEvents MSH As RALVELINDataGridView
     Friend WithEvents cmd_Detail As System.Windows.Forms.Button
 End Class

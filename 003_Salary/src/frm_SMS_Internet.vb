@@ -8,7 +8,7 @@ Public Class frm_SMS_Internet
     End Sub
 
     Private Sub frmClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If Mdl_FrmClosing(Me, Nothing) = True Then Exit Sub
+        Mdl_FrmClosing(Me, Nothing)
     End Sub
 
     Public Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click

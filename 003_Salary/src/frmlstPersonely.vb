@@ -60,8 +60,8 @@ Public Class frmlstPersonely
         setData()
     End Sub
 
-    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
+        Me.Close()
     End Sub
 
     Private Sub Cmd_Select_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Select.Click

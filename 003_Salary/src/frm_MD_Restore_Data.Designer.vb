@@ -1,0 +1,134 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frm_MD_Restore_Data
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.CmdExit = New System.Windows.Forms.Button
+        Me.CmdSave = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtDir = New System.Windows.Forms.TextBox
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.CmdSelect = New System.Windows.Forms.Button
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'CmdExit
+        '
+        Me.CmdExit.BackColor = Global.Salary.My.MySettings.Default.cmd_BackColor
+        Me.CmdExit.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.CmdExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdExit.Location = New System.Drawing.Point(6, 24)
+        Me.CmdExit.Name = "CmdExit"
+        Me.CmdExit.Size = New System.Drawing.Size(100, 35)
+        Me.CmdExit.TabIndex = 1
+        Me.CmdExit.Text = "خروج"
+        Me.CmdExit.UseVisualStyleBackColor = False
+        '
+        'CmdSave
+        '
+        Me.CmdSave.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.CmdSave.BackColor = Global.Salary.My.MySettings.Default.cmd_BackColor
+        Me.CmdSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdSave.Location = New System.Drawing.Point(498, 25)
+        Me.CmdSave.Name = "CmdSave"
+        Me.CmdSave.Size = New System.Drawing.Size(124, 35)
+        Me.CmdSave.TabIndex = 0
+        Me.CmdSave.Text = "بازیابی اطلاعات"
+        Me.CmdSave.UseVisualStyleBackColor = False
+        '
+        'Label2
+        '
+        Me.Label2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Location = New System.Drawing.Point(595, 32)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(51, 29)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "فایل:"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtDir
+        '
+        Me.txtDir.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDir.Location = New System.Drawing.Point(50, 35)
+        Me.txtDir.MaxLength = 1000
+        Me.txtDir.Name = "txtDir"
+        Me.txtDir.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtDir.Size = New System.Drawing.Size(539, 22)
+        Me.txtDir.TabIndex = 3
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.GroupBox1.Controls.Add(Me.CmdExit)
+        Me.GroupBox1.Controls.Add(Me.CmdSave)
+        Me.GroupBox1.Location = New System.Drawing.Point(12, 85)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(631, 68)
+        Me.GroupBox1.TabIndex = 5
+        Me.GroupBox1.TabStop = False
+        '
+        'CmdSelect
+        '
+        Me.CmdSelect.BackColor = Global.Salary.My.MySettings.Default.cmd_BackColor
+        Me.CmdSelect.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdSelect.Location = New System.Drawing.Point(10, 31)
+        Me.CmdSelect.Name = "CmdSelect"
+        Me.CmdSelect.Size = New System.Drawing.Size(34, 30)
+        Me.CmdSelect.TabIndex = 4
+        Me.CmdSelect.Text = "..."
+        Me.CmdSelect.UseVisualStyleBackColor = False
+        '
+        'frm_MD_Restore_Data
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.BackColor = Global.Salary.My.MySettings.Default.Form_BackColor
+        Me.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", Global.Salary.My.MySettings.Default, "Form_BackColor", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.CancelButton = Me.CmdExit
+        Me.ClientSize = New System.Drawing.Size(655, 161)
+        Me.Controls.Add(Me.CmdSelect)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.txtDir)
+        Me.Controls.Add(Me.Label2)
+        Me.Font = New System.Drawing.Font("B Traffic", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frm_MD_Restore_Data"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "بازیابی اطلاعات"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents CmdExit As System.Windows.Forms.Button
+    Friend WithEvents CmdSave As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtDir As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents CmdSelect As System.Windows.Forms.Button
+End Class

@@ -6,7 +6,7 @@ dotnet build Salary.sln -nologo -v q
 runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=$(mktemp)
 status=0
-MONO_IOMAP=all xvfb-run -a mono "$runner" tests/Salary.Tests/bin/Debug/Salary.Tests.dll -parallel none | tee "$out" || status=$?
+MONO_IOMAP=all timeout 1800 xvfb-run -a mono "$runner" tests/Salary.Tests/bin/Debug/Salary.Tests.dll -parallel none | tee "$out" || status=$?
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$out" |
   { read -r t e f s && echo "$((t - e - f - s)) passed, $((e + f)) failed, $s skipped"; }
 rm -f "$out"

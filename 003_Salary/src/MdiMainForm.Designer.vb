@@ -77,6 +77,7 @@ Partial Class MdiMainForm
         Me.mnufrm_SMS_Setting = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDesk = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuShort_New = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuGraphic = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblUser = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblDore = New System.Windows.Forms.ToolStripStatusLabel()
@@ -405,7 +406,7 @@ Partial Class MdiMainForm
         '
         'mnuDesk
         '
-        Me.mnuDesk.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShort_New})
+        Me.mnuDesk.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShort_New, Me.mnuGraphic})
         Me.mnuDesk.Name = "mnuDesk"
         Me.mnuDesk.Text = "میز کار"
         '
@@ -413,6 +414,11 @@ Partial Class MdiMainForm
         '
         Me.mnuShort_New.Name = "mnuShort_New"
         Me.mnuShort_New.Text = "میانبر جدید"
+        '
+        'mnuGraphic
+        '
+        Me.mnuGraphic.Name = "mnuGraphic"
+        Me.mnuGraphic.Text = "تنظيمات گرافيكي"
         '
         'StatusStrip1
         '
@@ -518,6 +524,7 @@ Partial Class MdiMainForm
     Friend WithEvents mnufrm_SMS_Setting As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDesk As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuShort_New As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGraphic As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblUser As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblDore As System.Windows.Forms.ToolStripStatusLabel

@@ -162,6 +162,10 @@ L0:
         F.Dispose()
     End Sub
 
+    Private Sub mnuGraphic_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuGraphic.Click
+        MDL_Zmind_ClickS(Me, Zmind.Key.Cmd_Setting, Me.Name)
+    End Sub
+
     Private Sub mnuPass_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPass.Click
         MDL_Form_Load(Me, New frm_ST_Pass(z_User.Code_User), , , False)
     End Sub

@@ -39,7 +39,6 @@ Module Mdls_SalaryForm
     ''' as proposed until it is left.
     ''' </summary>
     Public Function Mdl_Grid_Table(ByVal Grd As RALVELINDataGridView) As DataTable
-        Grd.FindForm.Validate()
         Dim Dt As DataTable = Grd.DataSource
         If Dt Is Nothing Then Return Nothing
         For Each Dr As DataRow In Dt.Rows

@@ -294,7 +294,7 @@ Public Class clsPeople
         grd.Grid.CardViewGridlines = Janus.Windows.GridEX.CardViewGridlines.FieldsOnly
         grd.Grid.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.MoveToNextCell
         grd.ReadOnlyAll = False
-
+        Return True
     End Function
 
     Public Function SavePeople_Prop(ByVal aPEO_ID As Int64, ByVal vdr As DataRow, ByVal aStatus_TYPE As RALVELIN.BaseClass.Common.StatusPEOType, ByVal aNaturalFields As RALVELIN.BaseClass.Common.NatureFields, ByRef vMSGError As String) As Boolean

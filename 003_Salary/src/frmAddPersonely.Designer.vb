@@ -59,14 +59,14 @@ Partial Class frmAddPersonely
         '
         Me.lblEMP.AutoSize = True
         Me.lblEMP.BackColor = System.Drawing.Color.Transparent
-        Me.lblEMP.Location = New System.Drawing.Point(650, 18)
+        Me.lblEMP.Location = New System.Drawing.Point(606, 18)
         Me.lblEMP.Text = "شناسایی:"
         Me.lblEMP.Name = "lblEMP"
         '
         'txtEMP
         '
-        Me.txtEMP.Location = New System.Drawing.Point(400, 15)
-        Me.txtEMP.Size = New System.Drawing.Size(240, 30)
+        Me.txtEMP.Location = New System.Drawing.Point(390, 15)
+        Me.txtEMP.Size = New System.Drawing.Size(210, 30)
         Me.txtEMP.TabIndex = 0
         Me.txtEMP.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.txtEMP.Name = "txtEMP"
@@ -75,14 +75,14 @@ Partial Class frmAddPersonely
         '
         Me.lblName.AutoSize = True
         Me.lblName.BackColor = System.Drawing.Color.Transparent
-        Me.lblName.Location = New System.Drawing.Point(270, 18)
+        Me.lblName.Location = New System.Drawing.Point(231, 18)
         Me.lblName.Text = "نام:"
         Me.lblName.Name = "lblName"
         '
         'txtName
         '
-        Me.txtName.Location = New System.Drawing.Point(20, 15)
-        Me.txtName.Size = New System.Drawing.Size(240, 30)
+        Me.txtName.Location = New System.Drawing.Point(15, 15)
+        Me.txtName.Size = New System.Drawing.Size(210, 30)
         Me.txtName.TabIndex = 1
         Me.txtName.Name = "txtName"
         '
@@ -90,14 +90,14 @@ Partial Class frmAddPersonely
         '
         Me.lblFamily.AutoSize = True
         Me.lblFamily.BackColor = System.Drawing.Color.Transparent
-        Me.lblFamily.Location = New System.Drawing.Point(650, 58)
+        Me.lblFamily.Location = New System.Drawing.Point(606, 58)
         Me.lblFamily.Text = "نام خانوادگی:"
         Me.lblFamily.Name = "lblFamily"
         '
         'txtFamily
         '
-        Me.txtFamily.Location = New System.Drawing.Point(400, 55)
-        Me.txtFamily.Size = New System.Drawing.Size(240, 30)
+        Me.txtFamily.Location = New System.Drawing.Point(390, 55)
+        Me.txtFamily.Size = New System.Drawing.Size(210, 30)
         Me.txtFamily.TabIndex = 2
         Me.txtFamily.Name = "txtFamily"
         '
@@ -105,14 +105,14 @@ Partial Class frmAddPersonely
         '
         Me.lblFather.AutoSize = True
         Me.lblFather.BackColor = System.Drawing.Color.Transparent
-        Me.lblFather.Location = New System.Drawing.Point(270, 58)
+        Me.lblFather.Location = New System.Drawing.Point(231, 58)
         Me.lblFather.Text = "نام پدر:"
         Me.lblFather.Name = "lblFather"
         '
         'txtFather
         '
-        Me.txtFather.Location = New System.Drawing.Point(20, 55)
-        Me.txtFather.Size = New System.Drawing.Size(240, 30)
+        Me.txtFather.Location = New System.Drawing.Point(15, 55)
+        Me.txtFather.Size = New System.Drawing.Size(210, 30)
         Me.txtFather.TabIndex = 3
         Me.txtFather.Name = "txtFather"
         '
@@ -120,14 +120,14 @@ Partial Class frmAddPersonely
         '
         Me.lblMeli.AutoSize = True
         Me.lblMeli.BackColor = System.Drawing.Color.Transparent
-        Me.lblMeli.Location = New System.Drawing.Point(650, 98)
+        Me.lblMeli.Location = New System.Drawing.Point(606, 98)
         Me.lblMeli.Text = "کد ملی:"
         Me.lblMeli.Name = "lblMeli"
         '
         'txtMeli
         '
-        Me.txtMeli.Location = New System.Drawing.Point(400, 95)
-        Me.txtMeli.Size = New System.Drawing.Size(240, 30)
+        Me.txtMeli.Location = New System.Drawing.Point(390, 95)
+        Me.txtMeli.Size = New System.Drawing.Size(210, 30)
         Me.txtMeli.TabIndex = 4
         Me.txtMeli.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.txtMeli.Name = "txtMeli"
@@ -136,14 +136,14 @@ Partial Class frmAddPersonely
         '
         Me.lblMobile.AutoSize = True
         Me.lblMobile.BackColor = System.Drawing.Color.Transparent
-        Me.lblMobile.Location = New System.Drawing.Point(270, 98)
+        Me.lblMobile.Location = New System.Drawing.Point(231, 98)
         Me.lblMobile.Text = "تلفن همراه:"
         Me.lblMobile.Name = "lblMobile"
         '
         'txtMobile
         '
-        Me.txtMobile.Location = New System.Drawing.Point(20, 95)
-        Me.txtMobile.Size = New System.Drawing.Size(240, 30)
+        Me.txtMobile.Location = New System.Drawing.Point(15, 95)
+        Me.txtMobile.Size = New System.Drawing.Size(210, 30)
         Me.txtMobile.TabIndex = 5
         Me.txtMobile.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.txtMobile.Name = "txtMobile"
@@ -152,7 +152,7 @@ Partial Class frmAddPersonely
         '
         Me.lblBirth.AutoSize = True
         Me.lblBirth.BackColor = System.Drawing.Color.Transparent
-        Me.lblBirth.Location = New System.Drawing.Point(650, 138)
+        Me.lblBirth.Location = New System.Drawing.Point(606, 138)
         Me.lblBirth.Text = "تاریخ تولد:"
         Me.lblBirth.Name = "lblBirth"
         '
@@ -161,7 +161,7 @@ Partial Class frmAddPersonely
         Me.zBirth.BackColor = System.Drawing.SystemColors.Window
         Me.zBirth.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.zBirth.Font = New System.Drawing.Font("B Traffic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
-        Me.zBirth.Location = New System.Drawing.Point(400, 135)
+        Me.zBirth.Location = New System.Drawing.Point(390, 135)
         Me.zBirth.Size = New System.Drawing.Size(179, 35)
         Me.zBirth.TabIndex = 6
         Me.zBirth.z_IS_No_Sale = True
@@ -171,7 +171,7 @@ Partial Class frmAddPersonely
         '
         Me.lblGender.AutoSize = True
         Me.lblGender.BackColor = System.Drawing.Color.Transparent
-        Me.lblGender.Location = New System.Drawing.Point(270, 138)
+        Me.lblGender.Location = New System.Drawing.Point(231, 138)
         Me.lblGender.Text = "جنسیت:"
         Me.lblGender.Name = "lblGender"
         '
@@ -179,8 +179,8 @@ Partial Class frmAddPersonely
         '
         Me.cboGender.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboGender.Items.AddRange(New Object() {"مرد", "زن"})
-        Me.cboGender.Location = New System.Drawing.Point(20, 135)
-        Me.cboGender.Size = New System.Drawing.Size(240, 30)
+        Me.cboGender.Location = New System.Drawing.Point(15, 135)
+        Me.cboGender.Size = New System.Drawing.Size(210, 30)
         Me.cboGender.TabIndex = 7
         Me.cboGender.Name = "cboGender"
         '
@@ -188,14 +188,14 @@ Partial Class frmAddPersonely
         '
         Me.lblNezam.AutoSize = True
         Me.lblNezam.BackColor = System.Drawing.Color.Transparent
-        Me.lblNezam.Location = New System.Drawing.Point(650, 178)
+        Me.lblNezam.Location = New System.Drawing.Point(606, 178)
         Me.lblNezam.Text = "نوع استخدام:"
         Me.lblNezam.Name = "lblNezam"
         '
         'cboNezam
         '
-        Me.cboNezam.Location = New System.Drawing.Point(400, 175)
-        Me.cboNezam.Size = New System.Drawing.Size(240, 36)
+        Me.cboNezam.Location = New System.Drawing.Point(390, 175)
+        Me.cboNezam.Size = New System.Drawing.Size(210, 36)
         Me.cboNezam.TabIndex = 8
         Me.cboNezam.Name = "cboNezam"
         '
@@ -203,14 +203,14 @@ Partial Class frmAddPersonely
         '
         Me.lblPost.AutoSize = True
         Me.lblPost.BackColor = System.Drawing.Color.Transparent
-        Me.lblPost.Location = New System.Drawing.Point(270, 178)
+        Me.lblPost.Location = New System.Drawing.Point(231, 178)
         Me.lblPost.Text = "پست سازمانی:"
         Me.lblPost.Name = "lblPost"
         '
         'cboPost
         '
-        Me.cboPost.Location = New System.Drawing.Point(20, 175)
-        Me.cboPost.Size = New System.Drawing.Size(240, 36)
+        Me.cboPost.Location = New System.Drawing.Point(15, 175)
+        Me.cboPost.Size = New System.Drawing.Size(210, 36)
         Me.cboPost.TabIndex = 9
         Me.cboPost.Name = "cboPost"
         '
@@ -218,14 +218,14 @@ Partial Class frmAddPersonely
         '
         Me.lblStatus.AutoSize = True
         Me.lblStatus.BackColor = System.Drawing.Color.Transparent
-        Me.lblStatus.Location = New System.Drawing.Point(650, 218)
+        Me.lblStatus.Location = New System.Drawing.Point(606, 218)
         Me.lblStatus.Text = "وضعیت پرسنل:"
         Me.lblStatus.Name = "lblStatus"
         '
         'cboStatus
         '
-        Me.cboStatus.Location = New System.Drawing.Point(400, 215)
-        Me.cboStatus.Size = New System.Drawing.Size(240, 36)
+        Me.cboStatus.Location = New System.Drawing.Point(390, 215)
+        Me.cboStatus.Size = New System.Drawing.Size(210, 36)
         Me.cboStatus.TabIndex = 10
         Me.cboStatus.Name = "cboStatus"
         '
@@ -233,7 +233,7 @@ Partial Class frmAddPersonely
         '
         Me.lblStart.AutoSize = True
         Me.lblStart.BackColor = System.Drawing.Color.Transparent
-        Me.lblStart.Location = New System.Drawing.Point(270, 218)
+        Me.lblStart.Location = New System.Drawing.Point(231, 218)
         Me.lblStart.Text = "تاریخ شروع به کار:"
         Me.lblStart.Name = "lblStart"
         '
@@ -242,7 +242,7 @@ Partial Class frmAddPersonely
         Me.zStart.BackColor = System.Drawing.SystemColors.Window
         Me.zStart.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.zStart.Font = New System.Drawing.Font("B Traffic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
-        Me.zStart.Location = New System.Drawing.Point(20, 215)
+        Me.zStart.Location = New System.Drawing.Point(15, 215)
         Me.zStart.Size = New System.Drawing.Size(179, 35)
         Me.zStart.TabIndex = 11
         Me.zStart.z_IS_No_Sale = True

@@ -7,7 +7,7 @@ Public Class frmAddPersonely
     Private _clsPost As New clsPost
     Private vMode As TypeMode
     Private PEO_ID As Int64
-    Private dtProp As DataTable
+    Private dtProp As DataTable, HasFields As Boolean
 
     ''' <summary>
     ''' In Edit mode vID is the PEOPLE.ID; frm_Prv passes 0 there and the row's ID as the third
@@ -34,7 +34,8 @@ Public Class frmAddPersonely
         End If
         dtProp = _clsPeople.SelPEO_PROP("PEO_ID=" & PEO_ID, "*")
         If dtProp.Rows.Count = 0 Then dtProp.Rows.Add(dtProp.NewRow)
-        If Not _clsPeople.InitCradgrdRALVELIN(dtProp, RALVELIN.BaseClass.Common.NatureFields.PER, grdProp) Then grdProp.Visible = False
+        HasFields = _clsPeople.InitCradgrdRALVELIN(dtProp, RALVELIN.BaseClass.Common.NatureFields.PER, grdProp)
+        grdProp.Visible = HasFields
     End Sub
 
     Private Sub frmClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -125,7 +126,8 @@ L0:
                     End If
                 End With
                 Dim vError As String = ""
-                If Not _clsPeople.SavePeople_Prop(PEO_ID, dtProp.Rows(0), RALVELIN.BaseClass.Common.StatusPEOType._PeopleCurrent, RALVELIN.BaseClass.Common.NatureFields.PER, vError) Then Throw New Exception(vError)
+                ' With no personnel fields an existing PEOPLE_PROP row has nothing to update.
+                If (HasFields OrElse dtProp.Rows(0).RowState = DataRowState.Added) AndAlso Not _clsPeople.SavePeople_Prop(PEO_ID, dtProp.Rows(0), RALVELIN.BaseClass.Common.StatusPEOType._PeopleCurrent, RALVELIN.BaseClass.Common.NatureFields.PER, vError) Then Throw New Exception(vError)
                 E_Data.Commit_Transaction("BT")
             Catch ex As Exception
                 E_Data.RollBack_Transaction()

@@ -25,12 +25,14 @@ Public Class frmDetailHokm
                 IsDraft = (Val(.Item("Status_H").ToString) = 1)
             End With
         End If
-        CmdSave.Visible = vIsEdit And IsDraft
         CmdDefinite.Visible = vIsDefinite And IsDraft
         dtProp = _clsPeople.SelPEO_PROP("PEO_ID=" & vID, "*")
         If dtProp.Rows.Count = 0 Then dtProp.Rows.Add(dtProp.NewRow)
-        _clsPeople.InitCradgrdRALVELIN(dtProp, RALVELIN.BaseClass.Common.NatureFields.MAZ, grdProp)
-        grdProp.ReadOnlyAll = Not CmdSave.Visible
+        Dim HasFields As Boolean = _clsPeople.InitCradgrdRALVELIN(dtProp, RALVELIN.BaseClass.Common.NatureFields.MAZ, grdProp)
+        grdProp.Visible = HasFields
+        Dim CanSave As Boolean = vIsEdit And IsDraft And HasFields
+        CmdSave.Visible = CanSave
+        grdProp.ReadOnlyAll = Not CanSave
     End Sub
 
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

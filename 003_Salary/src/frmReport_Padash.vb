@@ -67,8 +67,8 @@ Public Class frmReport_Padash
             Dim PRO_WHERE = ""
 
             ' People data is narrowed only when a positive area ID is chosen.
-            If Z_Groh1.ID > 0 Then PEO_WHERE = " WHERE HozeKhedmat = " & CLng(Val(Z_Groh1.ID))
-            If Z_Groh1.ID > 0 Then PRO_WHERE = String.Format("  WHERE PEO_ID IN(SELECT ID FROM vwPEO_PSTHokm WHERE HozeKhedmat = {0} )", CLng(Val(Z_Groh1.ID)))
+            If Val(Z_Groh1.ID) > 0 Then PEO_WHERE = " WHERE HozeKhedmat = " & CLng(Val(Z_Groh1.ID))
+            If Val(Z_Groh1.ID) > 0 Then PRO_WHERE = String.Format("  WHERE PEO_ID IN(SELECT ID FROM vwPEO_PSTHokm WHERE HozeKhedmat = {0} )", CLng(Val(Z_Groh1.ID)))
             ' If any fill fails, the method returns without opening the report.
             If Not E_Data.Fill_Adapter(Me, d, DS, "Select * From vwPEO_PST_Last" & PEO_WHERE, "PEOPLE") Then Exit Sub
             If Not E_Data.Fill_Adapter(Me, d, DS, "Select * From PEOPLE_PROP" & PRO_WHERE, "PEOPLE_PROP") Then Exit Sub

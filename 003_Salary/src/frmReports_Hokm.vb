@@ -75,7 +75,7 @@ Public Class frmReports_Hokm
 
             If chBoxEnd.Checked = True Then Strquery &= " AND PEOPLE.ID in(Select ID From vwPEO_PST_Last)"
 
-            Dim View_Name As String = Mdls_Zaldelor.Get_TMP_Name("HR_")
+            Dim View_Name As String = Mdls_Zaldelor.Get_TMP_Name("HR_", False)
             ' The preview reads from this view by name, so the view must exist before frm_Prv
             ' opens. If creation fails, no preview is shown.
             If Not Mdl_DB_Sql_Command(Me, "Create View " & View_Name & " AS " & Strquery, True) Then Exit Sub

@@ -92,7 +92,7 @@ Public Class frmReports_People
             If Me.cboPost.SelectedValue > -1 Then CMD_Add &= " AND PEO.PST_TITLE =" & Me.cboPost.SelectedValue
             If Me.cboNezamType.SelectedValue > -1 Then CMD_Add &= " AND PEO.EMPLOYEE_NEZAM =" & Me.cboNezamType.SelectedValue
             If Me.cboJobGroup.SelectedValue > -1 Then CMD_Add &= " AND PEO.JobGroup =" & Me.cboJobGroup.SelectedValue
-            If Me.cboTavalod.SelectedValue <> "" Then CMD_Add &= " AND PEO.BIRTH_LOCATION ='" & Replace(CStr(Me.cboTavalod.SelectedValue), "'", "''") & "'"
+            If MDL_Null_Load(Me.cboTavalod.SelectedValue) <> "" Then CMD_Add &= " AND PEO.BIRTH_LOCATION ='" & Replace(CStr(Me.cboTavalod.SelectedValue), "'", "''") & "'"
             If Me.cboMarried.SelectedValue > -1 Then CMD_Add &= " AND PEO.MARITAL_STATUS =" & Me.cboMarried.SelectedValue
             If Me.cbmJens.SelectedValue > -1 Then CMD_Add &= " AND PEO.GENDER =" & Me.cbmJens.SelectedValue
             If Me.cboMadrakTahsili.SelectedValue > -1 Then CMD_Add &= " AND PEO.MadrakTahsili =" & Me.cboMadrakTahsili.SelectedValue

@@ -5,7 +5,7 @@ Public Class frm_BijackPrint
     Private Sub Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Mdl_GraphicLoad(Me, Me.Name, 0)
         Mdl_Month_Load(cboFinanceYear, cboPayMonth)
-        grdBijack.xCon = E_Data.Con
+        grdBijack.Initialize2("کد:Code:60;شرح:Field_Frs_Name:250;مبلغ:Price:150:Num", False)
         isLoad = True
     End Sub
 
@@ -21,7 +21,7 @@ Public Class frm_BijackPrint
             E_Error.EmptyError(Z_SH1, "پرسنل", "")
             Exit Sub
         End If
-        grdBijack.Initialize(_clsSalaryHeader.SelBijackSalary(Z_SH1.z_ID, cboPayMonth.Tag), False)
+        grdBijack.DataSource = E_Data.ExecuteDataTable(_clsSalaryHeader.SelBijackSalary(Z_SH1.z_ID, cboPayMonth.Tag))
     End Sub
 
     ''' <summary>

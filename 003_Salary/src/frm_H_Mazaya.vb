@@ -82,16 +82,22 @@ Public Class frm_H_Mazaya
     End Sub
 
     ''' <summary>
-    ''' Copies the chosen item of every employee of this month to the next month.
+    ''' Copies the chosen item of every employee of this month to the next month, once that month is
+    ''' open (making this month definitive opens it and carries the items that go on).
     ''' </summary>
     Public Sub cmdNextMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNextMonth.Click
         Dim Dr As DataRow = grdMazaya.CurrentDataRow
         If Dr Is Nothing Then Exit Sub
         If Not Mdl_User_New() Then Exit Sub
         Dim Next_Month As String = New RALVELIN.BaseClass.Common().AddNMonth(cboPayMonth.Tag & "/01", 1).Substring(0, 7)
+        Dim Next_ID As Long = SH_ID(Next_Month)
+        If Next_ID = 0 Then
+            E_Error.MDL_MsgBox("ماه " & Next_Month & " هنوز باز نشده است", 0, "", 0)
+            Exit Sub
+        End If
         If E_Error.MDL_MsgBox("آیتم «" & Dr("Field_Frs_Name") & "» همه پرسنل به ماه " & Next_Month & " منتقل شود؟", Noe_Msgbox.Msg_Yes_No) <> MsgBoxResult.Yes Then Exit Sub
         Try
-            _clsSalaryConstant.Send_Next_Month(Dr("SH_ID"), SH_ID(Next_Month, True), Dr("AI_ID"))
+            _clsSalaryConstant.Send_Next_Month(Dr("SH_ID"), Next_ID, Dr("AI_ID"))
             E_Error.MDL_MsgBox("انتقال با موفقیت انجام شد", 0, "", 0)
         Catch ex As Exception
             E_Error.Error_Box(ex, Me, True, "", Nothing)

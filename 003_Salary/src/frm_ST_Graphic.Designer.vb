@@ -120,6 +120,7 @@ Partial Class frm_ST_Graphic
         'nudOpacity
         '
         Me.nudOpacity.Location = New System.Drawing.Point(180, 143)
+        Me.nudOpacity.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.nudOpacity.Maximum = New Decimal(New Integer() {100, 0, 0, 0})
         Me.nudOpacity.Minimum = New Decimal(New Integer() {10, 0, 0, 0})
         Me.nudOpacity.Size = New System.Drawing.Size(100, 30)

@@ -24,7 +24,7 @@ Public Class frm_ST_Graphic
         Call Mdl_Graphic_Default(ObjSt)
         Call Mdl_XML_Read(Gr_Name, "Graphic_" & z_User.Code_User & ".EGF", "Graphic_Setting", ObjSt)
         For Each Cmd As Button In {cmdColor0, cmdColor1, cmdColor2, cmdColor3, cmdColor4, cmdColor5}
-            Cmd.BackColor = System.Drawing.ColorTranslator.FromWin32(Val(ObjSt(Cmd.Tag).Value))
+            Set_Color(Cmd, System.Drawing.ColorTranslator.FromWin32(Val(ObjSt(Cmd.Tag).Value)))
         Next
         nudOpacity.Value = Math.Max(10, Math.Min(100, Val(ObjSt(6).Value)))
         txtPicDir.Text = ObjSt(7).Value
@@ -61,7 +61,15 @@ L0:
 
     Private Sub cmdColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdColor0.Click, cmdColor1.Click, cmdColor2.Click, cmdColor3.Click, cmdColor4.Click, cmdColor5.Click
         ColorDialog1.Color = sender.BackColor
-        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then sender.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then Set_Color(sender, ColorDialog1.Color)
+    End Sub
+
+    ''' <summary>
+    ''' The button shows the colour; its caption is kept readable on it.
+    ''' </summary>
+    Private Sub Set_Color(ByVal Cmd As Button, ByVal xColor As Color)
+        Cmd.BackColor = xColor
+        Cmd.ForeColor = IIf(xColor.GetBrightness < 0.5, Color.White, Color.Black)
     End Sub
 
     Private Sub CmdSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSelect.Click

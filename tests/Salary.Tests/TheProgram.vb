@@ -1,0 +1,84 @@
+Imports System.Configuration
+Imports System.Data.SqlClient
+Imports System.Diagnostics
+Imports System.IO
+
+''' <summary>
+''' The program on the test server: Salary.exe started as a user starts it, and the program opened in this
+''' process with the steps of subMain.Main, up to the sign-in of the seeded administrator (100 / 1).
+''' </summary>
+Public Module TheProgram
+    Public ReadOnly Connection As String = "Data Source=" & ConfigurationManager.AppSettings("SqlServer") & ";Initial Catalog=EHS_SALARY;User ID=SA;Password=x;Pooling=false"
+    Public ObjectsAfterFirstStart As String
+    Private _started, _open As Boolean
+
+    Public Function Scalar(sql As String) As Object
+        Using c As New SqlConnection(Connection), cmd As New SqlCommand(sql, c)
+            c.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Public Function ObjectNames() As String
+        Dim names As New List(Of String)
+        Using c As New SqlConnection(Connection), cmd As New SqlCommand("SELECT name FROM sysobjects ORDER BY name", c)
+            c.Open()
+            Using r = cmd.ExecuteReader()
+                Do While r.Read()
+                    names.Add(r.GetString(0))
+                Loop
+            End Using
+        End Using
+        Return String.Join(",", names)
+    End Function
+
+    Public Function SignIns() As Integer
+        Try
+            Return CInt(Scalar("SELECT COUNT(*) FROM User_Opr WHERE Code_User = 100 AND Noe_SU = 0"))
+        Catch ex As SqlException
+            Return -1
+        End Try
+    End Function
+
+    ''' <summary>Runs Salary.exe with the command-line sign-in "&amp;U,company,period,user,password" and ends it once the sign-in is logged.</summary>
+    Public Sub StartAndSignIn()
+        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Salary.exe")
+        Dim config = ConfigurationManager.OpenExeConfiguration(exe)
+        config.AppSettings.Settings("SqlServer").Value = ConfigurationManager.AppSettings("SqlServer")
+        config.Save()
+        Dim before = Math.Max(SignIns(), 0)
+        Dim info As New ProcessStartInfo("mono", """" & exe & """ ""x&U,0,0,100,1""") With {.UseShellExecute = False}
+        info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using p = Process.Start(info)
+            Dim until = Now.AddMinutes(3)
+            Do While SignIns() <= before AndAlso Not p.HasExited AndAlso Now < until
+                Threading.Thread.Sleep(500)
+            Loop
+            If Not p.HasExited Then p.Kill()
+        End Using
+    End Sub
+
+    ''' <summary>The first start of the program, on a new database.</summary>
+    Public Sub EnsureStarted()
+        If _started Then Return
+        _started = True
+        StartAndSignIn()
+        ObjectsAfterFirstStart = ObjectNames()
+    End Sub
+
+    ''' <summary>subMain.Main's steps in this process on the started database, then the administrator's sign-in.</summary>
+    Public Sub Open()
+        EnsureStarted()
+        If Not _open Then
+            _open = True
+            Mdl_Dir_LoadDir()
+            Assert.True(E_Data.Dir_Server(-1))
+            MeDate = Mdl_Date_Load(Now)
+            Assert.True(E_Data.Database_Open(E_Data.db_Name, E_Data.db_Name, "\", True, Nothing))
+            E_Back = New RALVELIN.Data.BackUP(E_Data.Con, E_Data.IS_Server)
+            MDL_Short_Load()
+            Assert.True(Mdl_UserCheck(New frm_ST_Load, 0, 0, 100, "1", True))
+        End If
+        Dim base = New RALVELIN.BaseClass.Public_New(E_Data)
+    End Sub
+End Module

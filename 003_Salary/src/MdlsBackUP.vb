@@ -95,8 +95,9 @@ Module MdlsBackUP
         On Error GoTo L1
 
         Dim Back_File As String = ""
+        Dim Zip_File As String = cPatch & "\" & cName
 label0:
-        Using zip As ZipFile = ZipFile.Read(cPatch & "\" & cName)
+        Using zip As ZipFile = ZipFile.Read(Zip_File)
             If is_Encrypt Then zip.Encryption = EncryptionAlgorithm.WinZipAes256
             zip.Password = cPass
             Dim e As ZipEntry() = New ZipEntry(0) {}
@@ -114,7 +115,7 @@ L1:
             Dim New_Pass = InputBox("لطفا رمز پشتيبان را وارد نماييد", "بازيابي اطلاعات")
             If New_Pass <> "" Then
                 cPass = New_Pass
-                GoTo label0
+                Resume label0
             End If
         Else
             E_Error.MDL_MsgBox(Err.Description)

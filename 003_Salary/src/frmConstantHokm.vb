@@ -274,6 +274,8 @@ Public Class frmConstantHokm
 
             End If
             E_Data.Commit_Transaction("BT")
+            ' Reloaded so that the rows just added carry their IDs and a second save edits them.
+            setData()
             MessageBox.Show(" ثبت با موفقیت انجام شد ")
             Return True
         Catch ex As Exception

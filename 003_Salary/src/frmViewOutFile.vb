@@ -22,8 +22,6 @@ Public Class frmViewOutFile
            "        Exec(@SQL) " & vbCrLf & _
            "   END "
 
-        Mdl_DB_Open_Data(Me, MyDataSet, M_SQL, Nothing, "DS_Out")
-
         Dim MyAdp As New SqlClient.SqlDataAdapter
         If Not E_Data.Fill_Adapter(Me, MyAdp, MyDataSet, M_SQL, "DS_Out") Then Exit Sub
 

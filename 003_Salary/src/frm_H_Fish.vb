@@ -61,8 +61,12 @@ Public Class frm_H_Fish
             E_Error.EmptyError(grdPeople, "پرسنل", "")
             Exit Sub
         End If
-        Dim Hokm_EMP As String = _clsPeople.ControlHokmInComputeSalary(EMP)
-        If Hokm_EMP <> "" AndAlso E_Error.MDL_MsgBox("آخرین حکم پرسنل زیر در حقوق قطعی شده قبلی محاسبه شده است:" & vbCrLf & Hokm_EMP & vbCrLf & "محاسبه ادامه یابد؟", Noe_Msgbox.Msg_Yes_No) <> MsgBoxResult.Yes Then Exit Sub
+        ' Employees whose last decree is not yet in a definitive salary are named in the result.
+        Dim Old_Hokm As String = "," & Replace(_clsPeople.ControlHokmInComputeSalary(EMP), " ", "") & ","
+        Dim New_Hokm As String = ""
+        For Each Code As String In EMP.Split(",")
+            If Not Old_Hokm.Contains("," & Code & ",") Then New_Hokm &= " " & Code
+        Next
         Mdl_Wait(Me, "در حال محاسبه حقوق...")
         Try
             _clsSalaryHeader.SalaryCompute(z_User.Code_User, YearMonth, EMP)
@@ -73,6 +77,7 @@ Public Class frm_H_Fish
         End Try
         Mdl_Wait_Remove(Me)
         Dim Msg As String = "محاسبه حقوق ماه " & YearMonth & " انجام شد"
+        If New_Hokm <> "" Then Msg &= vbCrLf & "پرسنل با حکم جدید:" & New_Hokm
         Try
             For Each Dr As DataRow In _clsSalaryHeader.BedehiManfi(YearMonth).Rows
                 Msg &= vbCrLf & Dr("EMP") & " " & Dr("Name") & " " & Dr("Family") & " : مانده منفی " & Dr("MandeManfi")

@@ -24,7 +24,8 @@ Public Class frmlstPersonely
         ' the confirmation prompt.
         Dim dt As DataTable = _clsRowPeople.Select(" Status_Type=" & StatusType.Peoples & " AND EMP=" & grdLstPeople.CurrentDataRow("EMP"), " * ", "")
         If dt.Rows.Count > 0 Then
-            If E_Error.MDL_MsgBox(" پرسنل مورد نظر دارای حکم می باشد، این پرسنل را نمی توانید حذف نمایید. ", Noe_Msgbox.Msg_Warning, "", Noe_Button.None) = MsgBoxResult.Yes Then Exit Sub
+            E_Error.MDL_MsgBox(" پرسنل مورد نظر دارای حکم می باشد، این پرسنل را نمی توانید حذف نمایید. ", Noe_Msgbox.Msg_Warning, "", Noe_Button.None)
+            Exit Sub
         End If
 
         If E_Error.MDL_MsgBox(" آیا مطمئن به حذف پرسنل  <<" & grdLstPeople.CurrentDataRow("EMP") & ">>" & " هستید؟  ", Noe_Msgbox.Msg_YesNO, "", Noe_Button.None) = MsgBoxResult.Yes Then

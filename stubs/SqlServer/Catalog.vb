@@ -163,7 +163,7 @@ Public Class Catalog
         "CREATE TEMP VIEW sysusers AS SELECT 1 AS uid, 'dbo' AS name UNION ALL SELECT 0, 'public';" &
         "CREATE TEMP VIEW ""sys.schemas"" AS SELECT 1 AS schema_id, 'dbo' AS name;" &
         "CREATE TEMP VIEW ""sys.indexes"" AS SELECT _s('objid', tbl_name) AS object_id, substr(name, length(tbl_name) + 2) AS name FROM sqlite_master WHERE type = 'index' AND name LIKE tbl_name || '.%';" &
-        "CREATE TEMP VIEW sysprocesses AS SELECT _s('spid') AS spid, _s('db_id') AS dbid, 'sa' AS loginame, 'runnable' AS status;" &
+        "CREATE TEMP VIEW sysprocesses AS SELECT json_extract(value, '$[0]') AS spid, json_extract(value, '$[1]') AS dbid, 'sa' AS loginame, 'runnable' AS status FROM json_each(_s('procs'));" &
         "CREATE TEMP VIEW sysdatabases AS SELECT value AS name, _s('db_id', value) AS dbid FROM json_each(_s('dbnames'));" &
         "CREATE TEMP VIEW ""sys.databases"" AS SELECT name, dbid AS database_id FROM sysdatabases;" &
         "CREATE TEMP VIEW tempdb_sysobjects AS SELECT _s('objid', name) AS id, name, 'U' AS xtype, 'U' AS type FROM sqlite_temp_master WHERE type = 'table' UNION ALL SELECT id, name, xtype, type FROM sysobjects WHERE name LIKE '##%';" &

@@ -52,6 +52,7 @@ End Class
 
 Partial Public Class Session
     <ThreadStatic> Public Shared Current As Session
+    Public Shared ReadOnly Live As New Dictionary(Of Integer, Session)
     Public Conn As SqliteConnection, D As Db, DbGen As Integer
     Public Cat As New Catalog
     Public Temps As New Dictionary(Of String, TableDef)(StringComparer.OrdinalIgnoreCase)
@@ -212,6 +213,10 @@ Partial Public Class Session
             Case "db_name" : Return D.Name
             Case "dbnames" : Return "[" & String.Join(",", {"master", "tempdb"}.Concat(IO.Directory.GetFiles(Db.Folder, "*.db").Select(Function(f) IO.Path.GetFileNameWithoutExtension(f))).Select(Function(x) """" & x & """")) & "]"
             Case "spid" : Return CLng(Spid)
+            Case "procs"
+                SyncLock Live
+                    Return "[" & String.Join(",", Live.Values.Where(Function(x) x.D IsNot Nothing).Select(Function(x) "[" & x.Spid & "," & ToText(Db.Id(x.D.Name)) & "]")) & "]"
+                End SyncLock
             Case "col_length"
                 Dim t = FindTable(ToText(a0)), c = t?.Col(ToText(a(1)))
                 Return If(c Is Nothing, DBNull.Value, CObj(TypeLen(c.Type)))
@@ -489,7 +494,13 @@ Partial Public Class Session
                 Dim s = CType(st, SetIdentityInsertStatement), n = Gen.TableName(s.Table)
                 If s.IsOn Then IdentityInsert.Add(n) Else IdentityInsert.Remove(n)
             Case TypeOf st Is SetTransactionIsolationLevelStatement, TypeOf st Is SetOnOffStatement, TypeOf st Is SetRowCountStatement,
-                 TypeOf st Is KillStatement, TypeOf st Is SetCommandStatement
+                 TypeOf st Is SetCommandStatement
+            Case TypeOf st Is KillStatement
+                Dim k = CLng(ToNum(Eval(CType(st, KillStatement).Parameter, f))), o As Session = Nothing
+                If k = Spid Then Throw New SqlErr(6104, "Cannot use KILL to kill your own process.")
+                SyncLock Live : Live.TryGetValue(CInt(k), o) : End SyncLock
+                If o Is Nothing Then Throw New SqlErr(6106, "Process ID " & k & " is not an active process ID.")
+                o.Client.Kill()
             Case TypeOf st Is BeginTransactionStatement : BeginTran()
             Case TypeOf st Is CommitTransactionStatement : CommitTran()
             Case TypeOf st Is RollbackTransactionStatement : RollbackTran(CType(st, RollbackTransactionStatement).Name?.Value)
@@ -757,7 +768,7 @@ Partial Public Class Session
         End If
         Dim pr = CType(ent, ExecutableProcedureReference)
         Dim name = If(pr.ProcedureReference.ProcedureVariable IsNot Nothing, ToText(Eval(pr.ProcedureReference.ProcedureVariable, f)),
-                      pr.ProcedureReference.ProcedureReference.Name.BaseIdentifier.Value)
+                      String.Join(".", pr.ProcedureReference.ProcedureReference.Name.Identifiers.Select(Function(x) x.Value)))
         Dim args As New List(Of Arg)
         For Each p In pr.Parameters
             Dim v As Object
@@ -825,7 +836,9 @@ Partial Public Class Session
     End Function
 
     Public Function CallProc(name As String, args As List(Of Arg), sink As Sink) As Integer
-        Dim n = name.Split("."c).Last.Trim("["c, "]"c)
+        Dim parts = name.Split("."c).Select(Function(x) x.Trim("["c, "]"c)).ToArray, n = parts.Last
+        Dim dbn = If(parts.Length >= 3, parts(parts.Length - 3), "")
+        If dbn <> "" AndAlso Not String.Equals(dbn, D.Name, StringComparison.OrdinalIgnoreCase) Then Return InDb(dbn, Function(o) o.CallProc(n, args, sink))
         Select Case n.ToLower
             Case "sp_executesql" : Return ExecSql(args, sink)
             Case "sp_addextendedproperty", "sp_updateextendedproperty", "sp_dropextendedproperty" : ExtProp(n.ToLower, args) : Return 0
@@ -848,6 +861,19 @@ Partial Public Class Session
             If p IsNot Nothing AndAlso f.Vars.TryGetValue(p.VariableName.Value, v) Then a.Value = v.Value
         Next
         Return If(IsNull(f.Ret), 0, CInt(ToNum(f.Ret)))
+    End Function
+
+    ''' <summary>EXEC db.dbo.proc: runs in that database on a second session of the same spid.</summary>
+    Private Function InDb(dbn As String, work As Func(Of Session, Integer)) As Integer
+        If Not Db.Exists(dbn) Then Throw New SqlErr(911, "Database '" & dbn & "' does not exist. Make sure that the name is entered correctly.")
+        Dim o As New Session With {.Spid = Spid}
+        Try
+            o.OpenDb(dbn)
+            Current = o
+            Return work(o)
+        Finally
+            Current = Me : o.Close()
+        End Try
     End Function
 
     Private Sub DropTemps(f As Frame)

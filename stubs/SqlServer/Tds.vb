@@ -15,6 +15,12 @@ Public Class TdsConn
     Public Sub New(c As TcpClient)
         Tcp = c : Ns = c.GetStream : W = New IO.BinaryWriter(Ms)
         S = New Session With {.Client = Me, .Spid = Threading.Interlocked.Increment(SpidSeq)}
+        SyncLock Session.Live : Session.Live(S.Spid) = S : End SyncLock
+    End Sub
+
+    ''' <summary>KILL from another session: the connection is dropped, its thread closes the session.</summary>
+    Public Sub Kill()
+        Tcp.Client.Shutdown(SocketShutdown.Both)
     End Sub
 
     Public Sub Run()
@@ -42,6 +48,7 @@ Public Class TdsConn
         Catch ex As Exception
             If Not (TypeOf ex Is IO.IOException OrElse TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is SocketException) Then Console.Error.WriteLine(ex.ToString)
         Finally
+            SyncLock Session.Live : Session.Live.Remove(S.Spid) : End SyncLock
             Try
                 S.Close()
             Catch

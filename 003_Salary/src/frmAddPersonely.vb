@@ -112,6 +112,7 @@ L0:
                     Else
                         .StatusType = RALVELIN.BaseClass.Common.StatusPEOType._PeopleCurrent
                         .Code_User = z_User.Code_User
+                        .Childnum = 0
                         PEO_ID = .Insert()
                     End If
                 End With

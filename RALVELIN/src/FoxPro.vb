@@ -132,7 +132,7 @@ Namespace Data
                         For J As Integer = 0 To F.Length - 1 : Chars(J) = ChrW(Record(F.Offset + J)) : Next
                         Dim S As String = New String(Chars).TrimEnd(" "c, ChrW(0))
                         Select Case F.Type
-                            Case "N"c, "F"c : If S.Trim <> "" AndAlso Not S.Contains("*") Then Row(F.Name) = Decimal.Parse(S, NumberStyles.Float, CultureInfo.InvariantCulture)
+                            Case "N"c, "F"c : If Not S.Contains("*") Then Row(F.Name) = If(S.Trim = "", 0D, Decimal.Parse(S, NumberStyles.Float, CultureInfo.InvariantCulture))
                             Case "D"c : If S.Trim <> "" Then Row(F.Name) = Date.ParseExact(S, "yyyyMMdd", CultureInfo.InvariantCulture)
                             Case "L"c : If "TtYyFfNn".Contains(S.Trim) AndAlso S.Trim <> "" Then Row(F.Name) = "TtYy".Contains(S.Trim)
                             Case Else : Row(F.Name) = S

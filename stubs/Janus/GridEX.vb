@@ -55,7 +55,8 @@ Namespace Janus.Windows.GridEX
             RootTable = New GridEXTable
         End Sub
 
-        ' A DataTable is shown through a view of its own, which the filter row filters.
+        ' A DataTable is shown through its default view, which the filter row filters; the grid and the
+        ' program share its current row.
         Public Property DataSource As Object
             Get
                 Return _src
@@ -63,10 +64,10 @@ Namespace Janus.Windows.GridEX
             Set(value As Object)
                 Save()
                 _src = value
-                _dv = If(TypeOf value Is DataTable, New DataView(CType(value, DataTable)), TryCast(value, DataView))
+                _dv = If(TypeOf value Is DataTable, CType(value, DataTable).DefaultView, TryCast(value, DataView))
                 If _dv IsNot Nothing AndAlso (_root Is Nothing OrElse _root.Columns.Count = 0) Then RetrieveStructure()
                 _busy = True
-                Dgv.DataSource = If(_dv, value)
+                Dgv.DataSource = value
                 _busy = False
                 ApplyFilter()
                 Changed()
@@ -181,7 +182,7 @@ Namespace Janus.Windows.GridEX
         End Function
 
         Private Function Manager() As CurrencyManager
-            Return If(_dv Is Nothing, Nothing, CType(BindingContext(_dv), CurrencyManager))
+            Return If(_dv Is Nothing, Nothing, CType(BindingContext(_src), CurrencyManager))
         End Function
 
         ' Moves the current row to the given position.
@@ -274,7 +275,7 @@ Namespace Janus.Windows.GridEX
             End If
             Dgv.AutoSizeColumnsMode = If(_fit, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             Dgv.RowHeadersDefaultCellStyle.Font = RowHeaderFormatStyle.Font(Font)
-            Dgv.DataSource = If(_dv, _src)
+            Dgv.DataSource = _src
             FilterBar.Visible = _filterMode = FilterMode.Automatic
             Footer.Visible = sums AndAlso (_totalRow = InheritableBoolean.True OrElse _root.TotalRow = InheritableBoolean.True)
             Footer.Font = TotalRowFormatStyle.Font(Font)

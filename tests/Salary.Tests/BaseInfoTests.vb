@@ -1,0 +1,55 @@
+Imports System.Windows.Forms
+
+''' <summary>J6: base information (frmBaseInfo with its dialog frmDefineDomains).</summary>
+<Collection("Database")>
+Public Class BaseInfoTests
+    Public Sub New(server As SqlServerFixture)
+        Open()
+    End Sub
+
+    <Fact>
+    Public Sub DomainAndItemWithValue_AreAddedAndListed()
+        Using f As New frmBaseInfo
+            f.Show()
+            Assert.Single(Click(f.CmdNew, Answer(Of frmDefineDomains)(
+                Sub(d)
+                    d.txtCode.Text = "7601" : d.txtTitle.Text = "دامنه آزمون هفت"
+                    d.CmdSave.PerformClick()
+                End Sub)))
+            Assert.True(Pick(f.grdDomains, "TITLE", "دامنه آزمون هفت") >= 0)
+            Assert.Single(Click(f.btnNewItems, Answer(Of frmDefineDomains)(
+                Sub(d)
+                    d.txtCodeItem.Text = "1" : d.txtTitleItems.Text = "قلم آزمون هفت"
+                    d.txtValue.Text = "2500" : d.txtFromDate.Text = "1403/01/01"
+                    d.CmdSave.PerformClick()
+                End Sub)))
+            ' The form keeps the chosen domain across the save, so its items, with the new one, stay listed.
+            Assert.Equal("دامنه آزمون هفت", f.lblDomName.Text)
+            Assert.True(Pick(f.grdDomItems, "TITLE", "قلم آزمون هفت") >= 0)
+            Assert.Equal("2500", f.grdDomItems.CurrentDataRow("VALUE"))
+            Assert.Equal("1403/01/01", f.grdDomItems.CurrentDataRow("From_Date"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteItem_RefusedWhileDecreeConstantsUseIt_OtherwiseDoneOnYes()
+        Dim used = NewItem(14, 512, "نظام آزمون هفت الف"), unused = NewItem(14, 1024, "نظام آزمون هفت ب")
+        Call New clsBaseinfo.clsRow().Insert(5, 42, used, 7602, "ثابت آزمون هفت")
+        Using f As New frmBaseInfo
+            f.Show()
+            Pick(f.grdDomains, "ID", 14)
+            Pick(f.grdDomItems, "ID", used)
+            Assert.Contains("استفاده شده", Click(f.btnDelItems, Reply(DialogResult.OK)).Single())
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BaseInfo WHERE ID = " & used)))
+            Pick(f.grdDomItems, "ID", unused)
+            Assert.Contains("حذف", Click(f.btnDelItems, Reply(DialogResult.Yes)).Single())
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BaseInfo WHERE ID = " & unused)))
+        End Using
+    End Sub
+
+    Private Shared Function NewItem(domain As Integer, code As Integer, title As String) As Long
+        Dim id As Long = New clsBaseinfo.clsRow().Insert(5, domain, 0, code, title)
+        Call New clsBasevalue.clsRow().Insert(id, code, "", "")
+        Return id
+    End Function
+End Class

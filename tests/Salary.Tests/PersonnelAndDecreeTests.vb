@@ -1,0 +1,114 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' J14, J15, J17: an employee defined in frmlstPersonely (frmAddPersonely), his personnel number changed
+''' (frmEdit_EMP), and his decrees issued (frmIssueHokm_DTL), finalised and un-finalised in frmIssueHokm.
+''' </summary>
+<Collection("Database")>
+Public Class PersonnelAndDecreeTests
+    Public Sub New(server As SqlServerFixture)
+        Open()
+    End Sub
+
+    <Fact>
+    Public Sub Employee_IsDefinedAndListed_ThenHisNumberChanged()
+        Using f As New frmlstPersonely(False)
+            f.Show()
+            Assert.Single(Click(f.CmdNew, Answer(Of frmAddPersonely)(Sub(d) Define(d, 7701, "کارمند هفت یک"))))
+            Assert.True(Pick(f.grdLstPeople, "EMP", 7701) >= 0)
+            Assert.Single(Click(f.cmdEdit_EMP, Answer(Of frmEdit_EMP)(
+                Sub(d)
+                    d.txtEMP_NEW.Text = "7702"
+                    d.CmdSave.PerformClick()
+                End Sub)))
+            Assert.Equal(-1, Pick(f.grdLstPeople, "EMP", 7701))
+            Assert.True(Pick(f.grdLstPeople, "EMP", 7702) >= 0)
+            Assert.Equal("کارمند هفت یک", f.grdLstPeople.CurrentDataRow("FAMILY"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Decree_IsIssuedListedAndFinalised()
+        NewEmployee(7711, "کارمند هفت حکم")
+        Using f As New frmIssueHokm
+            f.Show()
+            Assert.True(Pick(f.grdPerson, "EMP", 7711) >= 0)
+            Dim seen = Click(f.CmdIssueHokm, Answer(Of frmIssueHokm_DTL)(
+                Sub(d)
+                    d.cboTypeHokm.SelectedIndex = 0
+                    d.CmdSave.PerformClick()
+                End Sub), Reply(DialogResult.OK), Reply(DialogResult.Cancel))
+            Assert.Equal(3, seen.Count)
+            Assert.Contains("با موفقیت صادر شد", seen(1))
+            Assert.Equal(1, Status(f))
+            Assert.Empty(Click(f.CmdDefinite))
+            Assert.Equal(2, Status(f))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteEmployee_RefusedWhileHeHasDecrees_OtherwiseDoneOnYes()
+        Issue(NewEmployee(7721, "کارمند هفت دارای حکم"), 7721)
+        NewEmployee(7722, "کارمند هفت بی حکم")
+        Using f As New frmlstPersonely(False)
+            f.Show()
+            Pick(f.grdLstPeople, "EMP", 7721)
+            Assert.Contains("دارای حکم", Click(f.cmdDelete, Reply(DialogResult.OK)).Single())
+            Assert.True(Pick(f.grdLstPeople, "EMP", 7721) >= 0)
+            Pick(f.grdLstPeople, "EMP", 7722)
+            Dim seen = Click(f.cmdDelete, Reply(DialogResult.Yes), Reply(DialogResult.OK))
+            Assert.Equal(2, seen.Count)
+            Assert.Contains("با موفقیت", seen(1))
+            Assert.Equal(-1, Pick(f.grdLstPeople, "EMP", 7722))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Unfinalise_UndoesTheFinalDecree_UnlessAComputedSalaryUsedIt()
+        Issue(NewEmployee(7731, "کارمند هفت حقوق"), 7731)
+        Call New clsPeople().HokmDefinite("7731", True)
+        Using f As New frmIssueHokm
+            f.Show()
+            Pick(f.grdPerson, "EMP", 7731)
+            ' Un-finalising is offered by the decree list's context menu.
+            Assert.Empty(Run(AddressOf f.TM_cmdNotDefinite.PerformClick))
+            Assert.Equal(1, Status(f))
+            Assert.Empty(Click(f.CmdDefinite))
+            ' A submitted salary computed from that decree.
+            Scalar("INSERT INTO Salary_Header (ID, YearMonth, Compute_Type, Voucher_NO, Status) VALUES (7731, '1390/01', 23, 0, 27) " &
+                   "INSERT INTO Salary_Details (SH_ID, EMP, PEO_ID) SELECT 7731, EMP, MAX(ID) FROM PEOPLE WHERE EMP = 7731 AND Status_H = 2 GROUP BY EMP")
+            Assert.Contains("غیرقطعی", Run(AddressOf f.TM_cmdNotDefinite.PerformClick, Reply(DialogResult.OK)).Single())
+            Assert.Equal(2, Status(f))
+        End Using
+        Scalar("DELETE FROM Salary_Details WHERE SH_ID = 7731 DELETE FROM Salary_Header WHERE ID = 7731")
+    End Sub
+
+    ''' <summary>What a user fills in frmAddPersonely for a new employee of employment type 1, and Save.</summary>
+    Private Shared Sub Define(d As frmAddPersonely, emp As Long, family As String)
+        d.txtEMP.Text = emp : d.txtName.Text = "آزمون" : d.txtFamily.Text = family
+        d.cboNezam.SelectedIndex = 0
+        d.zWorkshop.z_ID = Scalar("SELECT MIN(Code_Workshop) FROM S_Workshop").ToString()
+        d.CmdSave.PerformClick()
+    End Sub
+
+    ''' <summary>A new employee saved in frmAddPersonely; returns his PEOPLE.ID.</summary>
+    Private Shared Function NewEmployee(emp As Long, family As String) As Long
+        Using d As New frmAddPersonely(RALVELIN.BaseClass.Common.TypeMode.Add_New, 0, -1)
+            d.Show()
+            Assert.Empty(Run(Sub() Define(d, emp, family)))
+            Assert.Equal(DialogResult.OK, d.DialogResult)
+        End Using
+        Return CLng(Scalar("SELECT ID FROM PEOPLE WHERE EMP = " & emp))
+    End Function
+
+    ''' <summary>A draft decree issued as frmIssueHokm_DTL issues it.</summary>
+    Private Shared Sub Issue(peopleId As Long, emp As Long)
+        Dim type = Scalar("SELECT MIN(ID) FROM BaseInfo WHERE DOMI_ID = 20")
+        Assert.Equal("", New clsPeople().ComputeHokm(peopleId, emp, MeDate, MeDate, type))
+    End Sub
+
+    ''' <summary>Status_H of the one decree listed for the chosen person: 1 draft, 2 final.</summary>
+    Private Shared Function Status(f As frmIssueHokm) As Integer
+        Return CInt(CType(f.grdHokms.Rows.Single().DataRow, DataRowView)("Status_H"))
+    End Function
+End Class

@@ -14,7 +14,7 @@ Public Class PersonnelAndDecreeTests
     Public Sub Employee_IsDefinedAndListed_ThenHisNumberChanged()
         Using f As New frmlstPersonely(False)
             f.Show()
-            Assert.Single(Click(f.CmdNew, Answer(Of frmAddPersonely)(Sub(d) Define(d, 7701, "کارمند هفت یک"))))
+            Assert.Single(Click(f.CmdNew, Answer(Of frmAddPersonely)(Sub(d) DefineEmployee(d, 7701, "کارمند هفت یک"))))
             Assert.True(Pick(f.grdLstPeople, "EMP", 7701) >= 0)
             Assert.Single(Click(f.cmdEdit_EMP, Answer(Of frmEdit_EMP)(
                 Sub(d)
@@ -48,7 +48,7 @@ Public Class PersonnelAndDecreeTests
 
     <Fact>
     Public Sub DeleteEmployee_RefusedWhileHeHasDecrees_OtherwiseDoneOnYes()
-        Issue(NewEmployee(7721, "کارمند هفت دارای حکم"), 7721)
+        IssueDecree(NewEmployee(7721, "کارمند هفت دارای حکم"), 7721, MeDate)
         NewEmployee(7722, "کارمند هفت بی حکم")
         Using f As New frmlstPersonely(False)
             f.Show()
@@ -65,7 +65,7 @@ Public Class PersonnelAndDecreeTests
 
     <Fact>
     Public Sub Unfinalise_UndoesTheFinalDecree_UnlessAComputedSalaryUsedIt()
-        Issue(NewEmployee(7731, "کارمند هفت حقوق"), 7731)
+        IssueDecree(NewEmployee(7731, "کارمند هفت حقوق"), 7731, MeDate)
         Call New clsPeople().HokmDefinite("7731", True)
         Using f As New frmIssueHokm
             f.Show()
@@ -81,30 +81,6 @@ Public Class PersonnelAndDecreeTests
             Assert.Equal(2, Status(f))
         End Using
         Scalar("DELETE FROM Salary_Details WHERE SH_ID = 7731 DELETE FROM Salary_Header WHERE ID = 7731")
-    End Sub
-
-    ''' <summary>What a user fills in frmAddPersonely for a new employee of employment type 1, and Save.</summary>
-    Private Shared Sub Define(d As frmAddPersonely, emp As Long, family As String)
-        d.txtEMP.Text = emp : d.txtName.Text = "آزمون" : d.txtFamily.Text = family
-        d.cboNezam.SelectedIndex = 0
-        d.zWorkshop.z_ID = Scalar("SELECT MIN(Code_Workshop) FROM S_Workshop").ToString()
-        d.CmdSave.PerformClick()
-    End Sub
-
-    ''' <summary>A new employee saved in frmAddPersonely; returns his PEOPLE.ID.</summary>
-    Private Shared Function NewEmployee(emp As Long, family As String) As Long
-        Using d As New frmAddPersonely(RALVELIN.BaseClass.Common.TypeMode.Add_New, 0, -1)
-            d.Show()
-            Assert.Empty(Run(Sub() Define(d, emp, family)))
-            Assert.Equal(DialogResult.OK, d.DialogResult)
-        End Using
-        Return CLng(Scalar("SELECT ID FROM PEOPLE WHERE EMP = " & emp))
-    End Function
-
-    ''' <summary>A draft decree issued as frmIssueHokm_DTL issues it.</summary>
-    Private Shared Sub Issue(peopleId As Long, emp As Long)
-        Dim type = Scalar("SELECT MIN(ID) FROM BaseInfo WHERE DOMI_ID = 20")
-        Assert.Equal("", New clsPeople().ComputeHokm(peopleId, emp, MeDate, MeDate, type))
     End Sub
 
     ''' <summary>Status_H of the one decree listed for the chosen person: 1 draft, 2 final.</summary>

@@ -131,20 +131,8 @@ Friend Module ComputedMonth
         If _done Then Return
         _done = True
         YearMonth = Left(MeDate, 7)
-        Using d As New frmAddPersonely(RALVELIN.BaseClass.Common.TypeMode.Add_New, 0, -1)
-            d.Show()
-            Assert.Empty(Run(
-                Sub()
-                    d.txtEMP.Text = "9001" : d.txtName.Text = "آزمون" : d.txtFamily.Text = Family
-                    d.cboNezam.SelectedIndex = 0
-                    d.zStart.z_Text = YearMonth & "/01" : d.zBirth.z_Text = "1370/05/05"
-                    d.zWorkshop.z_ID = Scalar("SELECT MIN(Code_Workshop) FROM S_Workshop").ToString()
-                    d.CmdSave.PerformClick()
-                End Sub))
-        End Using
-        Dim people As New clsPeople
-        Assert.Equal("", people.ComputeHokm(Scalar("SELECT ID FROM PEOPLE WHERE EMP = 9001"), "9001", YearMonth & "/01", YearMonth & "/01", Scalar("SELECT MIN(ID) FROM BaseInfo WHERE DOMI_ID = 20")))
-        people.HokmDefinite("9001", True)
+        IssueDecree(NewEmployee(9001, Family, YearMonth & "/01"), 9001, YearMonth & "/01")
+        Call New clsPeople().HokmDefinite("9001", True)
         Assert.True(New clsSalaryHeader().SalaryCompute(100, YearMonth, "9001"))
     End Sub
 End Module

@@ -176,16 +176,8 @@ Public Class SalaryJobsTests
 
     ''' <summary>An employee of type 1 saved in frmAddPersonely, with a decree executed on the date and finalised, as frmIssueHokm does it.</summary>
     Private Shared Sub Employee(emp As Long, family As String, executed As String)
-        Using d As New frmAddPersonely(Common.TypeMode.Add_New, 0, -1)
-            d.Show()
-            d.txtEMP.Text = emp : d.txtName.Text = "آزمون" : d.txtFamily.Text = family : d.cboNezam.SelectedIndex = 0
-            d.zWorkshop.z_ID = Scalar("SELECT MIN(Code_Workshop) FROM S_Workshop").ToString()
-            Assert.Empty(Click(d.CmdSave))
-        End Using
-        Dim people As New clsPeople
-        Dim type = Scalar("SELECT MIN(ID) FROM BaseInfo WHERE DOMI_ID = 20")
-        Assert.Equal("", people.ComputeHokm(Scalar("SELECT ID FROM PEOPLE WHERE EMP = " & emp).ToString(), emp, executed, executed, type))
-        Assert.Equal("", people.HokmDefinite(emp, True))
+        IssueDecree(NewEmployee(emp, family), emp, executed)
+        Assert.Equal("", New clsPeople().HokmDefinite(emp, True))
     End Sub
 
     Private Shared Function MonthAfter(month As String, n As Integer) As String

@@ -81,4 +81,28 @@ Public Module TheProgram
         End If
         Dim base = New RALVELIN.BaseClass.Public_New(E_Data)
     End Sub
+
+    ''' <summary>What a user fills in frmAddPersonely for a new employee of employment type 1, and Save.</summary>
+    Public Sub DefineEmployee(d As frmAddPersonely, emp As Long, family As String, Optional started As String = "")
+        d.txtEMP.Text = emp : d.txtName.Text = "آزمون" : d.txtFamily.Text = family
+        d.cboNezam.SelectedIndex = 0
+        If started <> "" Then d.zStart.z_Text = started : d.zBirth.z_Text = "1370/05/05"
+        d.zWorkshop.z_ID = Scalar("SELECT MIN(Code_Workshop) FROM S_Workshop").ToString()
+        d.CmdSave.PerformClick()
+    End Sub
+
+    ''' <summary>A new employee saved in frmAddPersonely; returns his PEOPLE.ID.</summary>
+    Public Function NewEmployee(emp As Long, family As String, Optional started As String = "") As Long
+        Using d As New frmAddPersonely(RALVELIN.BaseClass.Common.TypeMode.Add_New, 0, -1)
+            d.Show()
+            Assert.Empty(Run(Sub() DefineEmployee(d, emp, family, started)))
+        End Using
+        Return CLng(Scalar("SELECT ID FROM PEOPLE WHERE EMP = " & emp))
+    End Function
+
+    ''' <summary>A draft decree executed on the date, issued as frmIssueHokm_DTL issues it.</summary>
+    Public Sub IssueDecree(peopleId As Long, emp As Long, executed As String)
+        Dim type = Scalar("SELECT MIN(ID) FROM BaseInfo WHERE DOMI_ID = 20")
+        Assert.Equal("", New clsPeople().ComputeHokm(peopleId, emp, executed, executed, type))
+    End Sub
 End Module

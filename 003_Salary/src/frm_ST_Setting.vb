@@ -37,7 +37,7 @@ Public Class frm_ST_Setting
         With Dst_Total.Tables("DB")
             If .Rows.Count = 0 Then Exit Sub
             ' Only the first row is read. An empty table leaves the box unchecked.
-            Che_Graphic.Checked = .Rows(0).Item("Is_Graphic")
+            Che_Graphic.Checked = (MDL_Null_Load(.Rows(0).Item("Is_Graphic")) = True)
         End With
         Exit Sub
 L0:

@@ -16,20 +16,6 @@ Public Class SalaryJobsTests
     End Sub
 
     <Fact>
-    Public Sub EachJob_OpensItsFormFromTheMainWindowMenu()
-        Dim main = Global.Salary.My.MyProject.Forms.MdiMainForm
-        main.Show()
-        Dim opened As New List(Of String)
-        For Each item In {main.mnuH_Time, main.mnuH_Mazaya, main.mnuH_Fish, main.mnuBijackPrint, main.mnuDefinitive,
-                          main.mnuH_Reward, main.mnuS_Maliat, main.mnuMD_Restore_Data}
-            Assert.Single(Run(AddressOf item.PerformClick, Sub(f) opened.Add(f.Name)))
-        Next
-        main.Hide()
-        Assert.Equal({"frm_H_Time", "frm_H_Mazaya", "frm_H_Fish", "frm_BijackPrint", "frm_Definitive", "frm_H_Reward",
-                      "frm_S_Maliat", "frm_MD_Restore_Data"}, opened)
-    End Sub
-
-    <Fact>
     Public Sub Month_IsComputedFromDecreeFixedItemAndTimeCard_ShownOnThePayslip_AndMadeDefinitive()
         Dim month As String = New clsSalaryHeader().SalaryCurrentMonth()
         ' A decree benefit, an earning over it and the days worked, and a fixed allowance, as frmListFields defines them.

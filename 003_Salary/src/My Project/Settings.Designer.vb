@@ -112,6 +112,42 @@ Namespace My
                 Me("Text_ForeColor") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("ذخیره")> _
+        Public Property cmd_Save_Text() As String
+            Get
+                Return CType(Me("cmd_Save_Text"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("cmd_Save_Text") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public Property cmd_Visual_Style() As Boolean
+            Get
+                Return CType(Me("cmd_Visual_Style"), Boolean)
+            End Get
+            Set(ByVal value As Boolean)
+                Me("cmd_Visual_Style") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("Fixed3D")> _
+        Public Property form_Border_Style() As Global.System.Windows.Forms.FormBorderStyle
+            Get
+                Return CType(Me("form_Border_Style"), Global.System.Windows.Forms.FormBorderStyle)
+            End Get
+            Set(ByVal value As Global.System.Windows.Forms.FormBorderStyle)
+                Me("form_Border_Style") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

@@ -10,6 +10,44 @@ Module Mdls_Update
     ''' </summary>
     Public Update_Enc As String = "YOUR_UPDATE_ENCRYPTION_KEY"
     ''' <summary>
+    ''' The fields a formula can use (clsAllFieldsInfo.SelFields); also run by the 1393/09/24 block.
+    ''' Quotes around the gender labels are doubled twice. Inside this SQL literal they come
+    ''' out as ''مرد'' and ''زن'' in the result column. The second half lists the columns of
+    ''' the four tables that have a non-empty MS_Description, which the extended properties
+    ''' of the 1391/04/08 and later blocks supply.
+    ''' </summary>
+    Public ReadOnly LSQl As String = "Select 'All_Fields_Info' as TableName, Field_Eng_Name , Field_Frs_Name  " & vbCrLf & _
+                "from All_Fields_Info  " & vbCrLf & _
+                "where SystemType in(1,2,3,4,22 ,21,5 ) " & vbCrLf & _
+                " Union Select 'People','Case GENDER when 1 then ''''مرد'''' else ''''زن'''' end ','(زن-مرد) جنسیت'  " & vbCrLf & _
+                " Union Select 'People','dbo.Get_Base_Title(Nationality)','عنوان ملیت' " & vbCrLf & _
+                " Union Select 'People','dbo.Get_Base_Value(WorkShopCODE)','کد کارگاه' " & vbCrLf & _
+                " Union Select 'People','dbo.Get_Base_Title(WorkShopCODE)','نام کارگاه' " & vbCrLf & _
+                " Union Select 'People','dbo.Get_Base_Value(TitleJobInsurance)','کد شغلی' " & vbCrLf & _
+                " Union Select 'People','dbo.Get_Base_Title(TitleJobInsurance)','عنوان شغلی' " & vbCrLf & _
+                " Union Select 'People','dbo.FN_ShamsiDateDiff_Year(StartWork,SH.YearMonth)','سنوات خدمت' " & vbCrLf & _
+                " Union Select 'People','dbo.Get_Base_Value(InsuranceType)','کد نوع بیمه' " & vbCrLf & _
+                " Union Select 'People','dbo.Get_Base_Value(MadrakTahsili)','کد مدرک تحصیلی'  " & vbCrLf & _
+                "union " & vbCrLf & _
+                "SELECT  t.name as TableName,	c.name AS Field_Eng_Name, " & vbCrLf & _
+                "    		cd.value AS Field_Frs_Name " & vbCrLf & _
+                "FROM    	sysobjects t " & vbCrLf & _
+                "INNER JOIN  sysusers u " & vbCrLf & _
+                "    ON		u.uid = t.uid " & vbCrLf & _
+                "LEFT OUTER JOIN sys.extended_properties td " & vbCrLf & _
+                "    ON		td.major_id = t.id " & vbCrLf & _
+                "    AND 	td.minor_id = 0 " & vbCrLf & _
+                "    AND		td.name = 'MS_Description' " & vbCrLf & _
+                "INNER JOIN  syscolumns c " & vbCrLf & _
+                "    ON		c.id = t.id " & vbCrLf & _
+                "LEFT OUTER JOIN sys.extended_properties cd " & vbCrLf & _
+                "    ON		cd.major_id = c.id " & vbCrLf & _
+                "    AND		cd.minor_id = c.colid " & vbCrLf & _
+                "    AND		cd.name = 'MS_Description' " & vbCrLf & _
+                "WHERE t.type = 'u' " & vbCrLf & _
+                " and c. id in( OBJECT_ID('PEOPLE') , OBJECT_ID('Salary_Details'), OBJECT_ID('Salary_Confg')  , OBJECT_ID('Salary_TimeCard'))  " & vbCrLf & _
+                " and isnull(cd.value,'')<>'' " & vbCrLf
+    ''' <summary>
     ''' Brings the schema up to the stored stamp and then records the new stamps. It only ever
     ''' returns True. When the user declines at the version warning, End stops the application
     ''' instead.
@@ -481,41 +519,6 @@ Module Mdls_Update
 
         If UPD11 < "1393/09/24" Then
             MdlsDataBank.Mdl_DB_Sql_Command(frm_ST_Load, "Create View VW_Out_List as Select * From People", True, "")
-            ' Quotes around the gender labels are doubled twice. Inside this SQL literal they come
-            ' out as ''مرد'' and ''زن'' in the result column. The second half lists the columns of
-            ' the four tables that have a non-empty MS_Description, which the extended properties
-            ' added above supply.
-            Dim LSQl As String = "Select 'All_Fields_Info' as TableName, Field_Eng_Name , Field_Frs_Name  " & vbCrLf & _
-                "from All_Fields_Info  " & vbCrLf & _
-                "where SystemType in(1,2,3,4,22 ,21,5 ) " & vbCrLf & _
-                " Union Select 'People','Case GENDER when 1 then ''''مرد'''' else ''''زن'''' end ','(زن-مرد) جنسیت'  " & vbCrLf & _
-                " Union Select 'People','dbo.Get_Base_Title(Nationality)','عنوان ملیت' " & vbCrLf & _
-                " Union Select 'People','dbo.Get_Base_Value(WorkShopCODE)','کد کارگاه' " & vbCrLf & _
-                " Union Select 'People','dbo.Get_Base_Title(WorkShopCODE)','نام کارگاه' " & vbCrLf & _
-                " Union Select 'People','dbo.Get_Base_Value(TitleJobInsurance)','کد شغلی' " & vbCrLf & _
-                " Union Select 'People','dbo.Get_Base_Title(TitleJobInsurance)','عنوان شغلی' " & vbCrLf & _
-                " Union Select 'People','dbo.FN_ShamsiDateDiff_Year(StartWork,SH.YearMonth)','سنوات خدمت' " & vbCrLf & _
-                " Union Select 'People','dbo.Get_Base_Value(InsuranceType)','کد نوع بیمه' " & vbCrLf & _
-                " Union Select 'People','dbo.Get_Base_Value(MadrakTahsili)','کد مدرک تحصیلی'  " & vbCrLf & _
-                "union " & vbCrLf & _
-                "SELECT  t.name as TableName,	c.name AS Field_Eng_Name, " & vbCrLf & _
-                "    		cd.value AS Field_Frs_Name " & vbCrLf & _
-                "FROM    	sysobjects t " & vbCrLf & _
-                "INNER JOIN  sysusers u " & vbCrLf & _
-                "    ON		u.uid = t.uid " & vbCrLf & _
-                "LEFT OUTER JOIN sys.extended_properties td " & vbCrLf & _
-                "    ON		td.major_id = t.id " & vbCrLf & _
-                "    AND 	td.minor_id = 0 " & vbCrLf & _
-                "    AND		td.name = 'MS_Description' " & vbCrLf & _
-                "INNER JOIN  syscolumns c " & vbCrLf & _
-                "    ON		c.id = t.id " & vbCrLf & _
-                "LEFT OUTER JOIN sys.extended_properties cd " & vbCrLf & _
-                "    ON		cd.major_id = c.id " & vbCrLf & _
-                "    AND		cd.minor_id = c.colid " & vbCrLf & _
-                "    AND		cd.name = 'MS_Description' " & vbCrLf & _
-                "WHERE t.type = 'u' " & vbCrLf & _
-                " and c. id in( OBJECT_ID('PEOPLE') , OBJECT_ID('Salary_Details'), OBJECT_ID('Salary_Confg')  , OBJECT_ID('Salary_TimeCard'))  " & vbCrLf & _
-                " and isnull(cd.value,'')<>'' " & vbCrLf
             MdlsDataBank.Mdl_DB_Sql_Command(frm_ST_Load, LSQl, True, "")
 
         End If

@@ -14,12 +14,12 @@ Public Class clsAllFieldsInfo
     End Property
 
     ''' <summary>
-    ''' فیلدهای قابل استفاده در فرمول: اقلام تنظیمات اولیه یا فیلدهای تعریف شده
+    ''' فیلدهای قابل استفاده در فرمول: اقلام تنظیمات اولیه یا فیلدهای تعریف شده و فیلدهای پرسنلی (Mdls_Update.LSQl)
     ''' </summary>
     Public Function SelFields(ByVal IsConfg As Boolean, ByVal IS_Reward As Boolean) As DataTable
 
         If IsConfg Then Return E_Data.ExecuteDataTable("select ItemName Field_Frs_Name, ItemVALUE Field_Eng_Name from Salary_Confg order by CODE ")
-        Return Row.Select("", " ID, Field_Frs_Name, Field_Eng_Name ", " SystemType, Calculate_Sort ")
+        Return E_Data.ExecuteDataTable(LSQl)
 
     End Function
 

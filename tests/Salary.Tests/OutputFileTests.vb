@@ -1,8 +1,8 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J: the insurance personnel file (DSKWOR) of a computed month made by frmCreateFileRun as DBF (from the
-''' template beside the program, through RALVELIN.Data.FoxPro) and as TXT, shown in frmViewOutFile, and the
+''' J: the insurance personnel file (DSKWOR), its fields defined in frmListCreateOutFile, of a computed month
+''' made by frmCreateFileRun as DBF (from the template beside the program, through RALVELIN.Data.FoxPro) and as TXT, shown in frmViewOutFile, and the
 ''' DBF opened again in frmViewOutFile with its Persian text read back.
 ''' </summary>
 <Collection("Database")>
@@ -18,15 +18,16 @@ Public Class OutputFileTests
 
     <Fact>
     Public Sub InsuranceFile_AsDbfAndTxt_ReadsBackItsPersianText()
-        ' Test data: a definition of five of the file's fields (frmListCreateOutFile's rows).
+        ' Test data: a file (frmNewOutFile's row) and its fields, defined in frmListCreateOutFile as a user does.
         Dim cfId = CLng(Scalar("INSERT INTO CreateOutFile (CF_ID, Name, NameOutFile, OutFileType, IS_Total, IS_Reward) VALUES (0, 'فایل بیمه آزمون نه', 'DSKWOR', '.dbf', 0, 0) " &
                                "SELECT MAX(ID) FROM CreateOutFile WHERE CF_ID = 0"))
-        Scalar("INSERT INTO CreateOutFile (CF_ID, Priority, Field_Eng_Name, FieldType, Field_Frs_Name, Formula, IS_Reward) VALUES " &
-               "(" & cfId & ", 1, 'DSW_MM', 6, 'ماه', 'CAST(RIGHT(SH.YearMonth, 2) AS int)', 0), " &
-               "(" & cfId & ", 2, 'DSW_ID1', 7, 'شماره بیمه', 'ISNULL(PEO.Insurance_CODE, '' '')', 0), " &
-               "(" & cfId & ", 3, 'DSW_FNAME', 7, 'نام', 'ISNULL(PEO.NAME, '' '')', 0), " &
-               "(" & cfId & ", 4, 'DSW_LNAME', 7, 'نام خانوادگی', 'ISNULL(PEO.FAMILY, '' '')', 0), " &
-               "(" & cfId & ", 5, 'DSW_MAH', 6, 'دستمزد ماهانه', 'ISNULL(st.SumInsurance, 0)', 0)")
+        Using l As New frmListCreateOutFile()
+            l.Show()
+            l.cboOutFile.SelectedValue = CInt(cfId)
+            AddField(l, "DSW_FNAME", "نام", "نام پرسنل")
+            AddField(l, "DSW_LNAME", "نام خانوادگی", "نام خانوادگی")
+        End Using
+        Assert.Equal("ISNULL(NAME,0)", Scalar("SELECT Formula FROM CreateOutFile WHERE CF_ID = " & cfId & " AND Priority = 1").ToString().ToUpper())
         Dim file = "DSKWOR" & Right(ComputedMonth.YearMonth, 2) & ".dbf"
 
         Dim shown = Transfer(".dbf", cfId)
@@ -45,8 +46,22 @@ Public Class OutputFileTests
             GetType(frmViewOutFile).GetMethod("Show_info", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {_folder, file})
             Dim row = v.grdTempOut.Rows.Select(Function(r) CType(r.DataRow, DataRowView)).Single(Function(r) r("DSW_LNAME").ToString().Trim() = ComputedMonth.Family)
             Assert.Equal("آزمون", row("DSW_FNAME").ToString().Trim())
-            Assert.Equal(CInt(Right(ComputedMonth.YearMonth, 2)), CInt(row("DSW_MM")))
         End Using
+    End Sub
+
+    ''' <summary>frmAddCreateOutFile from frmListCreateOutFile's New: names, text type, the formula by double-clicking a listed field, Save.</summary>
+    Private Sub AddField(l As frmListCreateOutFile, eng As String, frs As String, field As String)
+        Dim picked = -1
+        Dim seen = Click(l.CmdNew, Answer(Of frmAddCreateOutFile)(
+            Sub(a)
+                a.txtEngName.Text = eng : a.txtFrsName.Text = frs : a.cboFieldType.SelectedValue = 7
+                picked = Pick(a.grdlistFields, "Field_Frs_Name", field)
+                GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a.grdlistFields.Grid, {EventArgs.Empty})
+                a.btnSave.PerformClick()
+            End Sub))
+        Assert.True(picked >= 0)
+        Assert.Equal(1, seen.Count)
+        Assert.Equal(7, CInt(Scalar("SELECT FieldType FROM CreateOutFile WHERE Field_Eng_Name = '" & eng & "' AND CF_ID = " & CLng(l.cboNameOutFile.SelectedValue))))
     End Sub
 
     ''' <summary>frmCreateFileRun for the computed month into the test's folder; returns its message and the family names frmViewOutFile lists.</summary>

@@ -25,6 +25,11 @@ CREATE TABLE PEOPLE (ID bigint NOT NULL CONSTRAINT PK_PEOPLE PRIMARY KEY, EMP bi
  CostCenter varchar(50) NULL, BankName int NULL, No_Hesab varchar(50) NULL, InsuranceType int NULL, TitleJobInsurance int NULL,
  SupplementaryInsuranceType int NULL, SupplementaryNoMembership varchar(50) NULL, StartWork varchar(10) NULL, KarkardNumType float NULL)
 GO
+-- Descriptions of the PEOPLE columns the output files list and no upgrade block describes.
+EXEC sys.sp_addextendedproperty @name=N'MS_Description', @value=N'کد ملی' , @level0type=N'SCHEMA',@level0name=N'dbo', @level1type=N'TABLE',@level1name=N'PEOPLE', @level2type=N'COLUMN',@level2name=N'National_CODE'
+EXEC sys.sp_addextendedproperty @name=N'MS_Description', @value=N'شماره بیمه' , @level0type=N'SCHEMA',@level0name=N'dbo', @level1type=N'TABLE',@level1name=N'PEOPLE', @level2type=N'COLUMN',@level2name=N'Insurance_CODE'
+EXEC sys.sp_addextendedproperty @name=N'MS_Description', @value=N'شماره پرسنلی' , @level0type=N'SCHEMA',@level0name=N'dbo', @level1type=N'TABLE',@level1name=N'PEOPLE', @level2type=N'COLUMN',@level2name=N'EMP'
+GO
 CREATE TABLE POST (ID bigint IDENTITY(1,1) NOT NULL CONSTRAINT PK_POST PRIMARY KEY, PEO_ID bigint NULL, PST_TITLE int NULL, HozeKhedmat int NULL,
  VahedKhedmat int NULL, Cost_Center varchar(50) NULL, Location_Index varchar(50) NULL, JobGroup int NULL, JobGrade int NULL,
  CONSTRAINT FK_POST_BaseInfo FOREIGN KEY (HozeKhedmat) REFERENCES BaseInfo (ID))

@@ -46,6 +46,18 @@ Partial Class frmAddPersonely
         Me.cboStatus = New Salary.ComboBox()
         Me.lblStart = New System.Windows.Forms.Label()
         Me.zStart = New Salary.Z_Date()
+        Me.lblBime = New System.Windows.Forms.Label()
+        Me.txtBime = New System.Windows.Forms.TextBox()
+        Me.lblInsuranceType = New System.Windows.Forms.Label()
+        Me.cboInsuranceType = New Salary.ComboBox()
+        Me.lblJobInsurance = New System.Windows.Forms.Label()
+        Me.cboJobInsurance = New Salary.ComboBox()
+        Me.lblChild = New System.Windows.Forms.Label()
+        Me.txtChild = New System.Windows.Forms.TextBox()
+        Me.lblCertificate = New System.Windows.Forms.Label()
+        Me.txtCertificate = New System.Windows.Forms.TextBox()
+        Me.lblBirthLoc = New System.Windows.Forms.Label()
+        Me.txtBirthLoc = New System.Windows.Forms.TextBox()
         Me.zHoze = New Salary.Z_Groh()
         Me.zWorkshop = New Salary.Z_SH()
         Me.grdProp = New Salary.RALVELINDataGridView()
@@ -248,6 +260,99 @@ Partial Class frmAddPersonely
         Me.zStart.z_IS_No_Sale = True
         Me.zStart.Name = "zStart"
         '
+        'lblBime
+        '
+        Me.lblBime.AutoSize = True
+        Me.lblBime.BackColor = System.Drawing.Color.Transparent
+        Me.lblBime.Location = New System.Drawing.Point(606, 258)
+        Me.lblBime.Text = "شماره بیمه:"
+        Me.lblBime.Name = "lblBime"
+        '
+        'txtBime
+        '
+        Me.txtBime.Location = New System.Drawing.Point(390, 255)
+        Me.txtBime.Size = New System.Drawing.Size(210, 30)
+        Me.txtBime.TabIndex = 12
+        Me.txtBime.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtBime.Name = "txtBime"
+        '
+        'lblInsuranceType
+        '
+        Me.lblInsuranceType.AutoSize = True
+        Me.lblInsuranceType.BackColor = System.Drawing.Color.Transparent
+        Me.lblInsuranceType.Location = New System.Drawing.Point(231, 258)
+        Me.lblInsuranceType.Text = "نوع بیمه:"
+        Me.lblInsuranceType.Name = "lblInsuranceType"
+        '
+        'cboInsuranceType
+        '
+        Me.cboInsuranceType.Location = New System.Drawing.Point(15, 255)
+        Me.cboInsuranceType.Size = New System.Drawing.Size(210, 36)
+        Me.cboInsuranceType.TabIndex = 13
+        Me.cboInsuranceType.Name = "cboInsuranceType"
+        '
+        'lblJobInsurance
+        '
+        Me.lblJobInsurance.AutoSize = True
+        Me.lblJobInsurance.BackColor = System.Drawing.Color.Transparent
+        Me.lblJobInsurance.Location = New System.Drawing.Point(606, 298)
+        Me.lblJobInsurance.Text = "عنوان شغل بیمه:"
+        Me.lblJobInsurance.Name = "lblJobInsurance"
+        '
+        'cboJobInsurance
+        '
+        Me.cboJobInsurance.Location = New System.Drawing.Point(390, 295)
+        Me.cboJobInsurance.Size = New System.Drawing.Size(210, 36)
+        Me.cboJobInsurance.TabIndex = 14
+        Me.cboJobInsurance.Name = "cboJobInsurance"
+        '
+        'lblChild
+        '
+        Me.lblChild.AutoSize = True
+        Me.lblChild.BackColor = System.Drawing.Color.Transparent
+        Me.lblChild.Location = New System.Drawing.Point(231, 298)
+        Me.lblChild.Text = "تعداد فرزند:"
+        Me.lblChild.Name = "lblChild"
+        '
+        'txtChild
+        '
+        Me.txtChild.Location = New System.Drawing.Point(15, 295)
+        Me.txtChild.Size = New System.Drawing.Size(210, 30)
+        Me.txtChild.TabIndex = 15
+        Me.txtChild.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtChild.Name = "txtChild"
+        '
+        'lblCertificate
+        '
+        Me.lblCertificate.AutoSize = True
+        Me.lblCertificate.BackColor = System.Drawing.Color.Transparent
+        Me.lblCertificate.Location = New System.Drawing.Point(606, 338)
+        Me.lblCertificate.Text = "شماره شناسنامه:"
+        Me.lblCertificate.Name = "lblCertificate"
+        '
+        'txtCertificate
+        '
+        Me.txtCertificate.Location = New System.Drawing.Point(390, 335)
+        Me.txtCertificate.Size = New System.Drawing.Size(210, 30)
+        Me.txtCertificate.TabIndex = 16
+        Me.txtCertificate.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtCertificate.Name = "txtCertificate"
+        '
+        'lblBirthLoc
+        '
+        Me.lblBirthLoc.AutoSize = True
+        Me.lblBirthLoc.BackColor = System.Drawing.Color.Transparent
+        Me.lblBirthLoc.Location = New System.Drawing.Point(231, 338)
+        Me.lblBirthLoc.Text = "محل تولد:"
+        Me.lblBirthLoc.Name = "lblBirthLoc"
+        '
+        'txtBirthLoc
+        '
+        Me.txtBirthLoc.Location = New System.Drawing.Point(15, 335)
+        Me.txtBirthLoc.Size = New System.Drawing.Size(210, 30)
+        Me.txtBirthLoc.TabIndex = 17
+        Me.txtBirthLoc.Name = "txtBirthLoc"
+        '
         'zHoze
         '
         Me.zHoze.BackColor = System.Drawing.Color.Transparent
@@ -257,9 +362,9 @@ Partial Class frmAddPersonely
         Me.zHoze.Get_Funtcion = Nothing
         Me.zHoze.ID = ""
         Me.zHoze.IS_NextFocus = True
-        Me.zHoze.Location = New System.Drawing.Point(380, 255)
+        Me.zHoze.Location = New System.Drawing.Point(380, 375)
         Me.zHoze.Size = New System.Drawing.Size(372, 39)
-        Me.zHoze.TabIndex = 12
+        Me.zHoze.TabIndex = 18
         Me.zHoze.Name_Code_C_GH = "Code_S_GH"
         Me.zHoze.zName_Table = "S_Groh"
         Me.zHoze.Name = "zHoze"
@@ -268,9 +373,9 @@ Partial Class frmAddPersonely
         '
         Me.zWorkshop.BackColor = System.Drawing.Color.Transparent
         Me.zWorkshop.Font = New System.Drawing.Font("B Traffic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
-        Me.zWorkshop.Location = New System.Drawing.Point(10, 255)
+        Me.zWorkshop.Location = New System.Drawing.Point(10, 375)
         Me.zWorkshop.Size = New System.Drawing.Size(360, 39)
-        Me.zWorkshop.TabIndex = 13
+        Me.zWorkshop.TabIndex = 19
         Me.zWorkshop.z_Caption = "کارگاه:"
         Me.zWorkshop.z_Filde_Name = "S_Workshop"
         Me.zWorkshop.z_ID = "0"
@@ -287,9 +392,9 @@ Partial Class frmAddPersonely
         Me.grdProp.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.grdProp.CurrentRowIndex = -1
         Me.grdProp.Font = New System.Drawing.Font("B Traffic", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
-        Me.grdProp.Location = New System.Drawing.Point(10, 305)
-        Me.grdProp.Size = New System.Drawing.Size(740, 220)
-        Me.grdProp.TabIndex = 14
+        Me.grdProp.Location = New System.Drawing.Point(10, 425)
+        Me.grdProp.Size = New System.Drawing.Size(740, 180)
+        Me.grdProp.TabIndex = 20
         Me.grdProp.Toolbar_Expand = False
         Me.grdProp.xCon = Nothing
         Me.grdProp.Name = "grdProp"
@@ -299,9 +404,9 @@ Partial Class frmAddPersonely
         Me.GroupBox1.BackColor = Global.Salary.My.MySettings.Default.Form_BackColor
         Me.GroupBox1.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", Global.Salary.My.MySettings.Default, "Form_BackColor", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.GroupBox1.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.GroupBox1.Location = New System.Drawing.Point(0, 532)
+        Me.GroupBox1.Location = New System.Drawing.Point(0, 612)
         Me.GroupBox1.Size = New System.Drawing.Size(760, 68)
-        Me.GroupBox1.TabIndex = 15
+        Me.GroupBox1.TabIndex = 21
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Name = "GroupBox1"
         '
@@ -344,11 +449,23 @@ Partial Class frmAddPersonely
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = Global.Salary.My.MySettings.Default.Form_BackColor
-        Me.ClientSize = New System.Drawing.Size(760, 600)
+        Me.ClientSize = New System.Drawing.Size(760, 680)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.grdProp)
         Me.Controls.Add(Me.zWorkshop)
         Me.Controls.Add(Me.zHoze)
+        Me.Controls.Add(Me.txtBirthLoc)
+        Me.Controls.Add(Me.lblBirthLoc)
+        Me.Controls.Add(Me.txtCertificate)
+        Me.Controls.Add(Me.lblCertificate)
+        Me.Controls.Add(Me.txtChild)
+        Me.Controls.Add(Me.lblChild)
+        Me.Controls.Add(Me.cboJobInsurance)
+        Me.Controls.Add(Me.lblJobInsurance)
+        Me.Controls.Add(Me.cboInsuranceType)
+        Me.Controls.Add(Me.lblInsuranceType)
+        Me.Controls.Add(Me.txtBime)
+        Me.Controls.Add(Me.lblBime)
         Me.Controls.Add(Me.zStart)
         Me.Controls.Add(Me.lblStart)
         Me.Controls.Add(Me.cboStatus)
@@ -413,6 +530,18 @@ Partial Class frmAddPersonely
     Friend WithEvents cboStatus As Salary.ComboBox
     Friend WithEvents lblStart As System.Windows.Forms.Label
     Friend WithEvents zStart As Salary.Z_Date
+    Friend WithEvents lblBime As System.Windows.Forms.Label
+    Friend WithEvents txtBime As System.Windows.Forms.TextBox
+    Friend WithEvents lblInsuranceType As System.Windows.Forms.Label
+    Friend WithEvents cboInsuranceType As Salary.ComboBox
+    Friend WithEvents lblJobInsurance As System.Windows.Forms.Label
+    Friend WithEvents cboJobInsurance As Salary.ComboBox
+    Friend WithEvents lblChild As System.Windows.Forms.Label
+    Friend WithEvents txtChild As System.Windows.Forms.TextBox
+    Friend WithEvents lblCertificate As System.Windows.Forms.Label
+    Friend WithEvents txtCertificate As System.Windows.Forms.TextBox
+    Friend WithEvents lblBirthLoc As System.Windows.Forms.Label
+    Friend WithEvents txtBirthLoc As System.Windows.Forms.TextBox
     Friend WithEvents zHoze As Salary.Z_Groh
     Friend WithEvents zWorkshop As Salary.Z_SH
     Friend WithEvents grdProp As Salary.RALVELINDataGridView

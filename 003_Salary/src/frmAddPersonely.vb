@@ -21,6 +21,8 @@ Public Class frmAddPersonely
         cboNezam.Initialize(Objbase.GetDomBaseInfo(14, " Code,TITLE"), "Code", "TITLE", False, "")
         cboPost.Initialize(Objbase.GetDomBaseInfo(19, " ID,TITLE"), "ID", "TITLE", False, "")
         cboStatus.Initialize(Objbase.GetDomBaseInfo(41, " ID,TITLE"), "ID", "TITLE", False, "")
+        cboInsuranceType.Initialize(Objbase.GetDomBaseInfo(33, " ID,TITLE"), "ID", "TITLE", False, "")
+        cboJobInsurance.Initialize(Objbase.GetDomBaseInfo(35, " ID,TITLE"), "ID", "TITLE", False, "")
     End Sub
 
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -59,6 +61,12 @@ Public Class frmAddPersonely
             cboStatus.SelectedValue = MDL_Null_Load(.Item("PersActive"))
             zStart.z_Text = .Item("StartWork").ToString
             zWorkshop.z_ID = .Item("WorkShopCODE").ToString
+            txtBime.Text = .Item("Insurance_CODE").ToString
+            cboInsuranceType.SelectedValue = MDL_Null_Load(.Item("InsuranceType"))
+            cboJobInsurance.SelectedValue = MDL_Null_Load(.Item("TitleJobInsurance"))
+            txtChild.Text = .Item("ChildNum").ToString
+            txtCertificate.Text = .Item("CERTIFICATE_NO").ToString
+            txtBirthLoc.Text = .Item("BIRTH_LOCATION").ToString
         End With
         Dt = _clsPost.Row.Select(" PEO_ID=" & PEO_ID, " * ", "")
         If Dt.Rows.Count > 0 Then
@@ -107,12 +115,17 @@ L0:
                     .Persactive = Val(cboStatus.SelectedValue)
                     .Startwork = zStart.z_Text
                     .WorkShopCODE = zWorkshop.z_ID
+                    .InsuranceCode = txtBime.Text.Trim
+                    .Insurancetype = Val(cboInsuranceType.SelectedValue)
+                    .Titlejobinsurance = Val(cboJobInsurance.SelectedValue)
+                    .Childnum = Val(txtChild.Text)
+                    .CertificateNo = txtCertificate.Text.Trim
+                    .BirthLocation = txtBirthLoc.Text.Trim
                     If vMode = TypeMode.Edit Then
                         .Edit(PEO_ID)
                     Else
                         .StatusType = RALVELIN.BaseClass.Common.StatusPEOType._PeopleCurrent
                         .Code_User = z_User.Code_User
-                        .Childnum = 0
                         PEO_ID = .Insert()
                     End If
                 End With

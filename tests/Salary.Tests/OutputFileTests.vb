@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' J: the insurance personnel file (DSKWOR), its fields defined in frmListCreateOutFile, of a computed month
 ''' made by frmCreateFileRun as DBF (from the template beside the program, through RALVELIN.Data.FoxPro) and as TXT, shown in frmViewOutFile, and the
-''' DBF opened again in frmViewOutFile with its Persian text read back.
+''' DBF opened again in frmViewOutFile with its Persian text and the insurance number from frmAddPersonely read back.
 ''' </summary>
 <Collection("Database")>
 Public Class OutputFileTests
@@ -26,6 +26,7 @@ Public Class OutputFileTests
             l.cboOutFile.SelectedValue = CInt(cfId)
             AddField(l, "DSW_FNAME", "نام", "نام پرسنل")
             AddField(l, "DSW_LNAME", "نام خانوادگی", "نام خانوادگی")
+            AddField(l, "DSW_ID1", "شماره بیمه", "شماره بیمه")
         End Using
         Assert.Equal("ISNULL(NAME,0)", Scalar("SELECT Formula FROM CreateOutFile WHERE CF_ID = " & cfId & " AND Priority = 1").ToString().ToUpper())
         Dim file = "DSKWOR" & Right(ComputedMonth.YearMonth, 2) & ".dbf"
@@ -38,7 +39,7 @@ Public Class OutputFileTests
         shown = Transfer(".txt", cfId)
         Assert.Contains(ComputedMonth.Family, shown.Lines)
         Dim written = IO.File.ReadAllText(IO.Path.Combine(_folder, "DSKWOR.txt"), Text.Encoding.Unicode)
-        Assert.Contains("‘آزمون’,‘" & ComputedMonth.Family & "’", written)
+        Assert.Contains("‘آزمون’,‘" & ComputedMonth.Family & "’,‘109001’", written)
 
         Using v As New frmViewOutFile(True)
             v.Show()
@@ -46,6 +47,7 @@ Public Class OutputFileTests
             GetType(frmViewOutFile).GetMethod("Show_info", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {_folder, file})
             Dim row = v.grdTempOut.Rows.Select(Function(r) CType(r.DataRow, DataRowView)).Single(Function(r) r("DSW_LNAME").ToString().Trim() = ComputedMonth.Family)
             Assert.Equal("آزمون", row("DSW_FNAME").ToString().Trim())
+            Assert.Equal("109001", row("DSW_ID1").ToString().Trim())
         End Using
     End Sub
 

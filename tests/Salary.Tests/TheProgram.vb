@@ -84,7 +84,7 @@ Public Module TheProgram
 
     ''' <summary>What a user fills in frmAddPersonely for a new employee of employment type 1, and Save.</summary>
     Public Sub DefineEmployee(d As frmAddPersonely, emp As Long, family As String, Optional started As String = "")
-        d.txtEMP.Text = emp : d.txtName.Text = "آزمون" : d.txtFamily.Text = family
+        d.txtEMP.Text = emp : d.txtName.Text = "آزمون" : d.txtFamily.Text = family : d.txtBime.Text = "10" & emp
         d.cboNezam.SelectedIndex = 0
         If started <> "" Then d.zStart.z_Text = started : d.zBirth.z_Text = "1370/05/05"
         d.zWorkshop.z_ID = Scalar("SELECT MIN(Code_Workshop) FROM S_Workshop").ToString()

@@ -392,6 +392,7 @@ Public Class clsPeople
         strSQL = "  Delete PS From People PEO inner join POST PS ON PEO.ID =PS.PEO_ID where PEO.Status_TYPE=" & BaseClass.Common.StatusPEOType.Issue & "  AND  PEO.EMP in(" & vEMP & ") " & vbCrLf &
                  "delete PP FROM PEOPLE PEO inner join PEOPLE_PROP PP ON PEO.ID = PP.PEO_ID where PEO.Status_TYPE=" & BaseClass.Common.StatusPEOType.Issue & "   AND  PEO.EMP in(" & vEMP & ") " & vbCrLf &
                   "delete PEO FROM PEOPLE PEO  where PEO.Status_TYPE=" & BaseClass.Common.StatusPEOType.Issue & "   AND  PEO.EMP in(" & vEMP & ") " & vbCrLf &
+                  "DELETE PS from PEOPLE PEO inner join POST PS ON PEO.ID = PS.PEO_ID where PEO.EMP =" & vEMP & vbCrLf &
                   "DELETE PP " & vbCrLf &
                   "from PEOPLE PEO inner join PEOPLE_PROP PP ON PEO.ID= PP.PEO_ID  " & vbCrLf &
                   "where PEO.EMP =" & vEMP & vbCrLf &
@@ -433,7 +434,10 @@ Public Class clsPeople
         strSQL = " update PEO SET EMP=" & vEMP_NEW & " FROM PEOPLE PEO WHERE EMP =" & vEMP_OLD & vbCrLf &
                  " update SD SET EMP=" & vEMP_NEW & " FROM Salary_Details SD WHERE EMP =" & vEMP_OLD & vbCrLf &
                  " update Salary_TimeCard SET EMP=" & vEMP_NEW & "  WHERE EMP =" & vEMP_OLD & vbCrLf &
-                 " update Salary_Constant SET EMP=" & vEMP_NEW & "  WHERE EMP =" & vEMP_OLD & vbCrLf
+                 " update Salary_Constant SET EMP=" & vEMP_NEW & "  WHERE EMP =" & vEMP_OLD & vbCrLf &
+                 " update Salary_Mission SET EMP=" & vEMP_NEW & "  WHERE EMP =" & vEMP_OLD & vbCrLf &
+                 " update Salary_Reward SET EMP=" & vEMP_NEW & "  WHERE EMP =" & vEMP_OLD & vbCrLf &
+                 " update Salary_Arrival SET EMP=" & vEMP_NEW & "  WHERE EMP =" & vEMP_OLD & vbCrLf
         Try
             E_Data.ExecuteNonquery(Nothing, strSQL)
             Set_MAX_ID(vEMP_NEW)

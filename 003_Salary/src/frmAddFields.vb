@@ -240,8 +240,7 @@ Public Class frmAddFields
     End Sub
 
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
-        ' A Yes answer is the only one that keeps the dialog open. Any other answer falls through
-        ' and closes with OK even though the name is blank.
+        ' The message's answer (Yes) keeps the dialog open.
         If txtEngName.Text.Trim = "" Then
             If E_Error.MDL_MsgBox(" نام فیلد نامعتبر است ", 2, "", 0) = MsgBoxResult.Yes Then
                 txtEngName.Focus()

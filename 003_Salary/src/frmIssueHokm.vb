@@ -301,7 +301,7 @@ Public Class frmIssueHokm
 
     Private Sub PrintHokm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintHokm.Click, TM_PrintHokm.Click
         ' EMP is taken from the selected decree row, not from the person grid.
-        Dim EMP As String = grdHokms.CurrentDataRow("EMP")
+        Dim EMP As String = If(grdHokms.CurrentDataRow Is Nothing, "", grdHokms.CurrentDataRow("EMP"))
         Dim ds As DataSet
         If EMP.Trim = "" Then
             E_Error.MDL_MsgBox("پرسنلی برای چاپ حکم انتخاب نشده است", RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.Msg_TypeExclamation)

@@ -115,6 +115,11 @@ Public Class frmReports_People
         End Try
     End Sub
 
+    Private Sub frmReports_People_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' The birth-place list has no empty entry: it starts with no place chosen, so no birth-place filter applies.
+        Me.cboTavalod.SelectedIndex = -1
+    End Sub
+
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub

@@ -16,6 +16,9 @@ Public Class PersonnelAndDecreeTests
             f.Show()
             Assert.Single(Click(f.CmdNew, Answer(Of frmAddPersonely)(Sub(d) DefineEmployee(d, 7701, "کارمند هفت یک"))))
             Assert.True(Pick(f.grdLstPeople, "EMP", 7701) >= 0)
+            Scalar("INSERT INTO Salary_Mission (EMP, YearMonth, Date_Start, Time_Start, Date_End, Time_End, Per_Roz, Per_Beytote, Masafat, Matn_Mission) VALUES (7701, '1403/01', '1403/01/02', '08:00', '1403/01/02', '16:00', 1, 0, 10, '') " &
+                   "INSERT INTO Salary_Reward (EMP, YearMonth, Price_Reward) VALUES (7701, '1403/01', 1000) " &
+                   "INSERT INTO Salary_Arrival (EMP, Date_Arrival, Time_Start, Time_End, IS_Ezafe, IS_Gheybat, T_Ezafe, T_Kasr) VALUES (7701, '1403/01/02', '08:00', '16:00', 0, 0, 0, 0)")
             Assert.Single(Click(f.cmdEdit_EMP, Answer(Of frmEdit_EMP)(
                 Sub(d)
                     d.txtEMP_NEW.Text = "7702"
@@ -24,6 +27,8 @@ Public Class PersonnelAndDecreeTests
             Assert.Equal(-1, Pick(f.grdLstPeople, "EMP", 7701))
             Assert.True(Pick(f.grdLstPeople, "EMP", 7702) >= 0)
             Assert.Equal("کارمند هفت یک", f.grdLstPeople.CurrentDataRow("FAMILY"))
+            ' His missions, rewards and attendance follow the new number.
+            Assert.Equal(3, CInt(Scalar("SELECT (SELECT COUNT(*) FROM Salary_Mission WHERE EMP = 7702) + (SELECT COUNT(*) FROM Salary_Reward WHERE EMP = 7702) + (SELECT COUNT(*) FROM Salary_Arrival WHERE EMP = 7702)")))
         End Using
     End Sub
 
@@ -49,7 +54,9 @@ Public Class PersonnelAndDecreeTests
     <Fact>
     Public Sub DeleteEmployee_RefusedWhileHeHasDecrees_OtherwiseDoneOnYes()
         IssueDecree(NewEmployee(7721, "کارمند هفت دارای حکم"), 7721, MeDate)
-        NewEmployee(7722, "کارمند هفت بی حکم")
+        Dim unissued = NewEmployee(7722, "کارمند هفت بی حکم")
+        Dim posts = "SELECT COUNT(*) FROM POST WHERE PEO_ID = " & unissued
+        Assert.Equal(1, CInt(Scalar(posts)))
         Using f As New frmlstPersonely(False)
             f.Show()
             Pick(f.grdLstPeople, "EMP", 7721)
@@ -60,6 +67,19 @@ Public Class PersonnelAndDecreeTests
             Assert.Equal(2, seen.Count)
             Assert.Contains("با موفقیت", seen(1))
             Assert.Equal(-1, Pick(f.grdLstPeople, "EMP", 7722))
+        End Using
+        ' His post goes with him, so the next decree, which takes his freed ID, gets no post of his.
+        Assert.Equal(0, CInt(Scalar(posts)))
+    End Sub
+
+    <Fact>
+    Public Sub DecreePrint_WithNoDecreeListed_SaysNoneIsChosen()
+        NewEmployee(7741, "کارمند هفت بی چاپ")
+        Using f As New frmIssueHokm
+            f.Show()
+            Pick(f.grdPerson, "EMP", 7741)
+            f.chBoxQatee.Checked = False : f.chBoxPishNevis.Checked = False
+            Assert.Contains("پرسنلی برای چاپ حکم انتخاب نشده است", Run(AddressOf f.TM_PrintHokm.PerformClick, Reply(DialogResult.OK)).Single())
         End Using
     End Sub
 

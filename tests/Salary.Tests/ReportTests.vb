@@ -48,6 +48,20 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub PersonnelReport_OpenedWithoutABirthPlace_ListsEveryone()
+        IssueDecree(NewEmployee(9002, "کارمند نه تهران", ComputedMonth.YearMonth & "/01"), 9002, ComputedMonth.YearMonth & "/01")
+        Call New clsPeople().HokmDefinite("9002", True)
+        ' Everyone has a birth place, and the employee of the reports is the only one born in the place listed first.
+        Scalar("UPDATE PEOPLE SET BIRTH_LOCATION = 'تهران' UPDATE PEOPLE SET BIRTH_LOCATION = 'اصفهان' WHERE EMP = " & Emp)
+        Using f As New frmReports_People
+            f.Show()
+            Dim v = Viewer(AddressOf f.CmdRportSelect.PerformClick, Answer(Of frm_Prv)(Sub(p) p.cmdPrint.PerformClick()))
+            Assert.True(HasEmp(v.Data.Tables("پرسنل")))
+            Assert.Contains(v.Data.Tables("پرسنل").Rows.Cast(Of DataRow), Function(r) r("EMP").ToString() = "9002")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MissionReport()
         Scalar("INSERT INTO Salary_Mission (EMP, YearMonth, Date_Start, Time_Start, Date_End, Time_End, Per_Roz, Per_Beytote, Masafat, Matn_Mission) " &
                "VALUES (9001, '" & ComputedMonth.YearMonth & "', '" & ComputedMonth.YearMonth & "/02', '08:00', '" & ComputedMonth.YearMonth & "/03', '16:00', 2, 0, 120, 'ماموریت آزمون نه')")

@@ -168,6 +168,23 @@ GO
 INSERT INTO BaseValue (BSI_ID, Value, From_Date, To_Date)
 SELECT ID, CASE WHEN DOMI_ID = 48 THEN '0000000000' ELSE CAST(CODE AS varchar(20)) END, '', '' FROM BaseInfo
 GO
+-- The decree constants that frm_S_Mamoriat prices a mission from, set per employment type in frmConstantHokm: 115 the daily
+-- rate, 109 the rate per kilometre. Each is what frmAddFields makes of a decree-constant item for every employment type:
+-- the field, its PEOPLE_PROP column, and a constant of 0 for each type.
+INSERT INTO All_Fields_Info (ID, Code, Field_Eng_Name, Field_Frs_Name, Field_Type, Calculate_Sort, Show_Sort, Employee_Nezam, Has_Formula,
+ SystemType, DoConstant, FormulaText) VALUES
+ (109, 109, 'Rate_Km_Mission', 'نرخ هر کیلومتر ماموریت', 6, 0, 0, 7, 0, 2, 1, ''),
+ (115, 115, 'Rate_Day_Mission', 'نرخ روزانه ماموریت', 6, 0, 0, 7, 0, 2, 1, '')
+GO
+ALTER TABLE PEOPLE_PROP ADD Rate_Km_Mission float
+GO
+ALTER TABLE PEOPLE_PROP ADD Rate_Day_Mission float
+GO
+INSERT INTO BaseInfo (DOM_ID, DOMI_ID, BI_ID, CODE, TITLE)
+SELECT 5, 42, T.ID, F.ID, F.Field_Frs_Name FROM BaseInfo T CROSS JOIN All_Fields_Info F WHERE T.DOMI_ID = 14 AND F.ID IN (109, 115)
+GO
+INSERT INTO BaseValue (BSI_ID, Value, From_Date, To_Date) SELECT ID, '0', '', '' FROM BaseInfo WHERE DOMI_ID = 42
+GO
 INSERT INTO Proc_Formula (ID, Proc_Name, Formula) VALUES
  (1, 'Salary', 'شناسایی:EMP:80; نام:name:80; نام خانوادگی:family:120; جمع مزایا:SumEarning:120; جمع کسور:SumReduce:120; خالص پرداختی:EarningPay:120'),
  (2, 'Constant', 'شناسایی:EMP:80; نام:name:80; نام خانوادگی:family:120; مقدار:ReturnPrice:100; باقی مانده:Remainder:100'),

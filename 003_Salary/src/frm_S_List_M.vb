@@ -193,7 +193,7 @@ Public Class frm_S_List_M
     End Sub
     Public Sub CmdNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdNew.Click
         If Not MDL_User_New() Then Exit Sub
-        If Not MDL_User_FormS(Z_SH.Ze_Noe_Main.H_Mamoriat.ToString(), True) Then Exit Sub
+        If Not MDL_User_FormS(If(Noe_Form = EN_Noe_Form.Vorod, Z_SH.Ze_Noe_Main.H_Vorod, Z_SH.Ze_Noe_Main.H_Mamoriat).ToString(), True) Then Exit Sub
         Dim Form_Emp As Object = Nothing
         Select Case Noe_Form
             Case EN_Noe_Form.Mamoriat : Form_Emp = New frm_S_Mamoriat(0, Me.cboFinanceYear.Text, Me.cboPayMonth.SelectedIndex + 1)
@@ -211,14 +211,14 @@ Public Class frm_S_List_M
         Dim id As Double = Me.MSH.CurrentValue(0)
         If id > 0 Then
             If Not MDL_User_Edit() Then Exit Sub
-            If Not MDL_User_FormS(Z_SH.Ze_Noe_Main.H_Mamoriat.ToString(), True) Then Exit Sub
+            If Not MDL_User_FormS(If(Noe_Form = EN_Noe_Form.Vorod, Z_SH.Ze_Noe_Main.H_Vorod, Z_SH.Ze_Noe_Main.H_Mamoriat).ToString(), True) Then Exit Sub
             Dim Form_Emp As Object = Nothing
             Select Case Noe_Form
                 Case EN_Noe_Form.Mamoriat : Form_Emp = New frm_S_Mamoriat(Val(Me.MSH.CurrentDataRow(0)), Me.cboFinanceYear.Text, Me.cboPayMonth.SelectedIndex + 1)
                 Case EN_Noe_Form.Vorod : Form_Emp = New frm_T_Vorod(Val(Me.MSH.CurrentDataRow(0)))
             End Select
             ' The child form is disposed and the list reloaded whatever the answer.
-            Dim Answer As MsgBoxResult = MDL_Form_Load(Me, Form_Emp, Val(Me.MSH.CurrentDataRow(0)))
+            Dim Answer As MsgBoxResult = MDL_Form_Load(Me, Form_Emp, Val(Me.MSH.CurrentDataRow(0)), Nothing, False)
             If Answer = MsgBoxResult.Yes Then
                 Form_Emp.Dispose()
                 SMA()

@@ -1,0 +1,74 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' J22, J23: missions and attendance of the month in frm_S_List_M (editors frm_S_Mamoriat and frm_T_Vorod), a mission
+''' priced from the decree constants 115 (daily rate) and 109 (rate per kilometre) set in frmConstantHokm.
+''' </summary>
+<Collection("Database")>
+Public Class MissionAndAttendanceTests
+    Public Sub New(server As SqlServerFixture)
+        Open()
+    End Sub
+
+    <Fact>
+    Public Sub ListedMissionAndAttendanceEntry_AreEdited()
+        Dim month = Employee(1401, "کارمند چهارده ویرایش")
+        Dim mission = CLng(Scalar("INSERT INTO Salary_Mission (EMP, YearMonth, Date_Start, Time_Start, Date_End, Time_End, Per_Roz, Per_Beytote, Masafat, Matn_Mission) " &
+                                  "VALUES (1401, '" & month & "', '" & month & "/02', '08:00', '" & month & "/02', '16:00', 100, 0, 0, 'پیش از ویرایش') SELECT MAX(ID_Mission) FROM Salary_Mission"))
+        Dim arrival = CLng(Scalar("INSERT INTO Salary_Arrival (EMP, Date_Arrival, Time_Start, Time_End, IS_Ezafe, IS_Gheybat, T_Ezafe, T_Kasr) " &
+                                  "VALUES (1401, '" & month & "/02', '08:00', '16:00', 0, 0, 0, 0) SELECT MAX(ID_Arrival) FROM Salary_Arrival"))
+        Using f As New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Mamoriat)
+            f.Show()
+            Assert.True(Pick(f.MSH, "کد", mission) >= 0)
+            Assert.Single(Click(f.CmdEdit, Answer(Of frm_S_Mamoriat)(
+                Sub(d)
+                    d.txtMatn.Text = "پس از ویرایش"
+                    d.CmdSave.PerformClick()
+                End Sub)))
+        End Using
+        Assert.Equal("پس از ویرایش", Scalar("SELECT Matn_Mission FROM Salary_Mission WHERE ID_Mission = " & mission))
+        Using f As New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Vorod)
+            f.Show()
+            Assert.True(Pick(f.MSH, "کد", arrival) >= 0)
+            Assert.Single(Click(f.CmdEdit, Answer(Of frm_T_Vorod)(
+                Sub(d)
+                    d.Z_Time_END.Text = "17:30"
+                    d.CmdSave.PerformClick()
+                End Sub)))
+        End Using
+        Assert.Equal("17:30", Scalar("SELECT Time_End FROM Salary_Arrival WHERE ID_Arrival = " & arrival))
+    End Sub
+
+    <Fact>
+    Public Sub Mission_IsPricedFromTheDailyAndPerKilometreRatesOfTheEmploymentType()
+        Using f As New frmConstantHokm
+            f.Show()
+            For Each constant In {(115, "500000"), (109, "2000")}
+                Assert.True(Pick(f.grdConstantHokm, "AF_ID", constant.Item1) >= 0)
+                f.grdConstantHokm.CurrentDataRow("Value") = constant.Item2
+                f.txtNumWorkday.Text = "30" : f.cboWorkdayType.SelectedIndex = 1
+                Assert.Contains("با موفقیت", Click(f.btnSave, Reply(DialogResult.OK)).Single())
+            Next
+        End Using
+        Employee(1411, "کارمند چهارده ماموریت")
+        Using f As New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Mamoriat)
+            f.Show()
+            Assert.Single(Click(f.CmdNew, Answer(Of frm_S_Mamoriat)(
+                Sub(d)
+                    d.Z_SH1.z_ID = "1411"
+                    d.txtRoz.Text = "200" : d.txtBey.Text = "50" : d.txtMasafat.Text = "120"
+                    d.CmdSave.PerformClick()
+                End Sub)))
+        End Using
+        ' 200% and 50% of the daily 500,000; 120 km at 2,000.
+        Assert.Equal("1000000,250000,240000", Scalar("SELECT CAST(Price_D AS varchar) + ',' + CAST(Price_N AS varchar) + ',' + CAST(Price_C AS varchar) FROM Salary_Mission WHERE EMP = 1411"))
+    End Sub
+
+    ''' <summary>An employee of type 1 with a final decree; returns the salary month the lists show.</summary>
+    Private Shared Function Employee(emp As Long, family As String) As String
+        Dim month As String = New clsSalaryHeader().SalaryCurrentMonth()
+        IssueDecree(NewEmployee(emp, family, month & "/01"), emp, month & "/01")
+        Call New clsPeople().HokmDefinite(emp, True)
+        Return month
+    End Function
+End Class

@@ -62,7 +62,6 @@ Partial Class frmNewOutFile
         Me.cmdDelete.TabIndex = 6
         Me.cmdDelete.Text = "حذف"
         Me.cmdDelete.UseVisualStyleBackColor = False
-        Me.cmdDelete.Visible = False
         '
         'CmdExit
         '

@@ -1,6 +1,7 @@
 Imports RALVELIN.Error
 Public Class frmNewOutFile
     Private _clsCreateoutfile As New clsCreateoutfile
+    Private _clsItemFormula As New clsItemFormula
 
     Public Sub New()
         ' متد فراخوانی طراح فرم ویندوز. موردنیاز است
@@ -28,11 +29,13 @@ Public Class frmNewOutFile
             _clsCreateoutfile.Row.Name = _Row("name")
             _clsCreateoutfile.Row.Nameoutfile = _Row("Nameoutfile")
             _clsCreateoutfile.Row.Outfiletype = _Row("Outfiletype")
-            _clsCreateoutfile.Row.IS_Total = _Row("IS_Total")
-            _clsCreateoutfile.Row.IS_Reward = _Row("IS_Reward")
+            _clsCreateoutfile.Row.IS_Total = NVL(_Row("IS_Total"), 0)
+            _clsCreateoutfile.Row.IS_Reward = NVL(_Row("IS_Reward"), 0)
             _clsCreateoutfile.Row.Insert()
 
             E_Data.Commit_Transaction("BT")
+            ' The list is reloaded once the grid has finished the add, so the new row has its ID to be edited at once.
+            BeginInvoke(New MethodInvoker(AddressOf setData))
         Catch ex As Exception
             E_Data.RollBack_Transaction()
             Throw ex
@@ -47,8 +50,8 @@ Public Class frmNewOutFile
             _clsCreateoutfile.Row.Name = _Row("name")
             _clsCreateoutfile.Row.Nameoutfile = _Row("Nameoutfile")
             _clsCreateoutfile.Row.Outfiletype = _Row("Outfiletype")
-            _clsCreateoutfile.Row.IS_Total = _Row("IS_Total")
-            _clsCreateoutfile.Row.IS_Reward = _Row("IS_Reward")
+            _clsCreateoutfile.Row.IS_Total = NVL(_Row("IS_Total"), 0)
+            _clsCreateoutfile.Row.IS_Reward = NVL(_Row("IS_Reward"), 0)
 
             ' The update is keyed on the row's ID. ID is not shown in the grid, so it must still
             ' come from SelFile's data.
@@ -60,4 +63,22 @@ Public Class frmNewOutFile
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Deletes the chosen file with its fields (the rows that carry its ID in CF_ID) and their formula items.
+    ''' </summary>
+    Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
+        If grdlistFile.CurrentDataRow Is Nothing Then Exit Sub
+        If E_Error.MDL_MsgBox(CStr("آیا مطمئن به حذف فایل<<" & grdlistFile.CurrentDataRow("Name") & ">>" & "  هستید؟ "), RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.YesNo, Me.Text, RALVELIN.Error.RALVELIN_Error.Noe_Button.Button1) <> MsgBoxResult.Yes Then Exit Sub
+        Dim ID As Long = grdlistFile.CurrentDataRow("ID")
+        E_Data.Begin_Transaction("BT")
+        Try
+            _clsItemFormula.Row.Delete(" CF_ID IN (SELECT ID FROM CreateOutFile WHERE CF_ID=" & ID & ")")
+            _clsCreateoutfile.Row.Delete(" CF_ID=" & ID & " OR ID=" & ID)
+            E_Data.Commit_Transaction("BT")
+        Catch ex As Exception
+            E_Data.RollBack_Transaction()
+            E_Error.MDL_MsgBox("عملیات حذف با خطا واجه شد" & vbCrLf & ex.Message, RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.Ok, "", RALVELIN.Error.RALVELIN_Error.Noe_Button.Button1)
+        End Try
+        setData()
+    End Sub
 End Class

@@ -51,6 +51,42 @@ Public Class OutputFileTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FileList_AddsFilesWithBoxesUnticked_RenamesOneAtOnce_DeletesTheOtherWithItsFields()
+        Using f As New frmNewOutFile
+            f.Show()
+            Dim files = CType(f.grdlistFile.DataSource, DataTable)
+            For Each file In {"فایل آزمون پانزده الف:TXT15:.txt", "فایل آزمون پانزده ب:DBF15:.dbf"}
+                Dim values = file.Split(":"c), added = files.NewRow()
+                added("Name") = values(0) : added("NameOutFile") = values(1) : added("OutFileType") = values(2)
+                files.Rows.Add(added)
+                Pick(f.grdlistFile, "NameOutFile", values(1))
+                GridEvent(f.grdlistFile, "OnRecordAdded")
+            Next
+            Application.DoEvents()
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM CreateOutFile WHERE NameOutFile IN ('TXT15', 'DBF15') AND IS_Total = 0 AND IS_Reward = 0")))
+            ' The file just added is renamed in the same window.
+            Pick(f.grdlistFile, "NameOutFile", "TXT15")
+            f.grdlistFile.CurrentDataRow("Name") = "فایل آزمون پانزده تغییر"
+            GridEvent(f.grdlistFile, "OnRecordUpdated")
+            Assert.Equal("فایل آزمون پانزده تغییر", Scalar("SELECT Name FROM CreateOutFile WHERE NameOutFile = 'TXT15'"))
+            ' The other goes with its fields and their formula items.
+            Dim id = CLng(Scalar("SELECT ID FROM CreateOutFile WHERE NameOutFile = 'DBF15'"))
+            Scalar("INSERT INTO CreateOutFile (CF_ID, Field_Eng_Name, Formula) VALUES (" & id & ", 'F15', 'NAME') " &
+                   "INSERT INTO ItemFormula (Cf_Id, Name) SELECT ID, 'NAME15' FROM CreateOutFile WHERE CF_ID = " & id)
+            Pick(f.grdlistFile, "ID", id)
+            Assert.Single(Click(f.cmdDelete, Reply(DialogResult.Yes)))
+            Assert.Equal(-1, Pick(f.grdlistFile, "ID", id))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM CreateOutFile WHERE ID = " & id & " OR CF_ID = " & id)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ItemFormula WHERE Name = 'NAME15'")))
+        End Using
+    End Sub
+
+    ''' <summary>Raises the list's event that the grid raises when the user leaves a row he added or changed.</summary>
+    Private Shared Sub GridEvent(grid As RALVELINDataGridView, handler As String)
+        GetType(RALVELINDataGridView).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {grid.Grid, EventArgs.Empty})
+    End Sub
+
     ''' <summary>frmAddCreateOutFile from frmListCreateOutFile's New: names, text type, the formula by double-clicking a listed field, Save.</summary>
     Private Sub AddField(l As frmListCreateOutFile, eng As String, frs As String, field As String)
         Dim picked = -1

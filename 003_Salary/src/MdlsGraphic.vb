@@ -351,7 +351,7 @@ Module MdlsGraphic
         Return a_Picture
     End Function
 
-    Public Function MDL_SaveImage(ByVal Meform As Form, ByVal keyfield As Integer, ByVal imagefield As System.Drawing.Image, ByVal TableName As String, ByVal TableCode As Long, ByVal TablePic As String) As Boolean
+    Public Function MDL_SaveImage(ByVal Meform As Form, ByVal keyfield As Integer, ByVal imagefield As System.Drawing.Image, ByVal TableName As String, ByVal TableCode As String, ByVal TablePic As String) As Boolean
         '******************************** Code sql
         Dim SqlUpdateStr As String = "UPDATE [" & _
             Replace(TableName, "]", "]]") & "] SET [" & Replace(TablePic, "]", "]]") & _

@@ -85,7 +85,7 @@ L0:
         Sql = "Update User_Setting Set Code_User = " & Val(TextBox1.Text) & ",Name_User ='" & TextBox2.Text.Trim.Replace("'", "''") & "',Pass='" & MdlsLock.Mdl_EncryptStr(MeDate, Now) & "',ID_S ='" & Pass_Str & "' Where Code_User = " & Code_User
         If Mdl_DB_Sql_Command(Me, Sql, True, "") Then
             If PicBox.Image IsNot Nothing Then
-                Call MDL_SaveImage(Me, CInt(Val(TextBox1.Text)), PicBox.Image, "User_Setting", Code_User, "PIC_User")
+                Call MDL_SaveImage(Me, CInt(Val(TextBox1.Text)), PicBox.Image, "User_Setting", "Code_User", "PIC_User")
             End If
             Return True
         End If

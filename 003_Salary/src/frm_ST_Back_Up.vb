@@ -22,7 +22,7 @@ Public Class frm_ST_Back_Up
         E_Public.Mdl_Wait(Me, "در حال پشتيبانگيري...")
         ' L_Data disables save when backup is not allowed here. This stops a direct call too.
         If CmdSave.Enabled = False Then Exit Sub
-        E_Back.Back_Data(Me, Back_Db_Name, txtDir.Text, True)
+        If E_Back.Back_UP_Enc Then MDL_Back_Data(Back_Db_Name, txtDir.Text) Else E_Back.Back_Data(Me, Back_Db_Name, txtDir.Text, True)
         '====================================
         E_Public.Mdl_Wait_Remove(Me)
     End Sub

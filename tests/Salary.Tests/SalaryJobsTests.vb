@@ -4,7 +4,7 @@ Imports RALVELIN.BaseClass
 ''' <summary>
 ''' Issue 8: the salary jobs of the main window. A month is worked as a new user works it: the tax table,
 ''' the time card, a fixed item, the computation with its voucher, the payslip and the definitive month;
-''' then the rewards and the restore of a backup.
+''' then the rewards, the restore of a backup and (issue 16) the backup window's encrypted backup.
 ''' </summary>
 <Collection("Database")>
 Public Class SalaryJobsTests
@@ -135,6 +135,31 @@ Public Class SalaryJobsTests
         End Using
         ' The program's own connection works on the restored database.
         Assert.Equal("پیش از پشتیبان", New clsBaseinfo.clsRow().GetTitle(kept))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BaseInfo WHERE ID = " & lost)))
+    End Sub
+
+    <Fact>
+    Public Sub BackupWindow_WithEncryptionOn_WritesTheEncryptedBackup_ThatRestoreReads()
+        Dim file = IO.Path.Combine(_server.DataFolder, "Salary16")
+        Using d As New frm_ST_Back_UP_Setting
+            d.Show()
+            d.txt_Dir.Text = _server.DataFolder : d.Che_Enc.Checked = True : d.txtPass1.Text = "16" : d.txtPass2.Text = "16"
+            Assert.Empty(Click(d.CmdSave))
+        End Using
+        Dim kept As Long = New clsBaseinfo.clsRow().Insert(5, 41, 0, 8816, "پیش از پشتیبان رمزدار")
+        Using f As New frm_ST_Back_Up
+            f.Show()
+            f.txtDir.Text = file
+            Assert.Contains("با موفقيت", Click(f.CmdSave, Reply(DialogResult.OK)).Single())
+        End Using
+        Assert.True(IO.File.Exists(file & ".EBF"))
+        Dim lost As Long = New clsBaseinfo.clsRow().Insert(5, 41, 0, 8817, "پس از پشتیبان رمزدار")
+        Using f As New frm_MD_Restore_Data
+            f.Show()
+            f.txtDir.Text = file & ".EBF"
+            Assert.Contains("با موفقیت", Click(f.CmdSave, Reply(DialogResult.Yes), Reply(DialogResult.OK))(1))
+        End Using
+        Assert.Equal("پیش از پشتیبان رمزدار", New clsBaseinfo.clsRow().GetTitle(kept))
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BaseInfo WHERE ID = " & lost)))
     End Sub
 

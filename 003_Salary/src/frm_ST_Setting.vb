@@ -58,9 +58,10 @@ L0:
         If Mdl_DB_Sql_Command(Me, Sql, True, "") = False Then Exit Function
 
 
-        ' Restyles the main window only when the saved choice differs from Graphic_Enabled; saving
-        ' an unchanged choice skips the reload.
+        ' Switches graphic mode at once, restyling the main window, only when the saved choice
+        ' differs from Graphic_Enabled; saving an unchanged choice skips the reload.
         If Che_Graphic.CheckState <> Graphic_Enabled Then
+            Graphic_Enabled = Che_Graphic.Checked
             Mdl_Graphic_Setting_Load()
             Mdl_GraphicLoad(MdiMainForm, MdiMainForm.Name, 0)
         End If

@@ -35,3 +35,33 @@ Public Class UserTests
         Assert.IsType(Of DBNull)(Scalar(picture & 100))
     End Sub
 End Class
+
+''' <summary>Issue 16: the program settings (frm_ST_Setting) switch graphic mode at once, with the shipped skin.</summary>
+<Collection("Database")>
+Public Class ProgramSettingTests
+    Public Sub New(server As SqlServerFixture)
+        Open()
+        ' The program's Setting folder (the tests run a shadow copy of Salary.exe).
+        MdlsXML.Dir_Setting = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Setting") & "\"
+    End Sub
+
+    <Fact>
+    Public Sub GraphicMode_SwitchesAtOnce_WithTheSkinsTitleBarInPlaceOfTheFrame()
+        Dim main = Global.Salary.My.MyProject.Forms.MdiMainForm
+        For Each graphic In {True, False}
+            Using f As New frm_ST_Setting
+                f.Show()
+                f.Che_Graphic.Checked = graphic
+                Assert.Empty(Click(f.CmdSave))
+            End Using
+            ' The main window at once, and a window opened after it.
+            Using f As New frm_ST_Setting
+                f.Show()
+                For Each w As Form In {main, f}
+                    Assert.Equal(graphic, w.Controls.ContainsKey("xMind"))
+                    Assert.Equal(graphic, w.FormBorderStyle = FormBorderStyle.None)
+                Next
+            End Using
+        Next
+    End Sub
+End Class

@@ -85,14 +85,14 @@ Public Class frm_K_G_Taghvim
 
 
     Private Sub cmdPer_Click(sender As Object, e As EventArgs) Handles cmdPer.Click
-        MahDate = DateAdd(DateInterval.Month, -1, MahDate)
+        MahDate = Pdate.AddMonths(MahDate, -1)
 
         Dim xDate As String = Mdl_Date_Load(MahDate)
         l_Data(xDate)
     End Sub
 
     Private Sub cmdNext_Click(sender As Object, e As EventArgs) Handles cmdNext.Click
-        MahDate = DateAdd(DateInterval.Month, 1, MahDate)
+        MahDate = Pdate.AddMonths(MahDate, 1)
 
         Dim xDate As String = Mdl_Date_Load(MahDate)
         l_Data(xDate)

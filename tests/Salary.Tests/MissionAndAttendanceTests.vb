@@ -40,6 +40,21 @@ Public Class MissionAndAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub AttendanceList_AsksTheAttendanceRight_NotTheMissionsOne()
+        Dim rights = SC_ZObU, opened = False
+        SC_ZObU = rights.Where(Function(c) Val(c) <> Z_SH.Ze_Noe_Main.H_Mamoriat).ToArray()
+        Try
+            Using f As New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Vorod)
+                f.Show()
+                Assert.Single(Click(f.CmdNew, Sub(w) opened = TypeOf w Is frm_T_Vorod))
+            End Using
+        Finally
+            SC_ZObU = rights
+        End Try
+        Assert.True(opened)
+    End Sub
+
+    <Fact>
     Public Sub Mission_IsPricedFromTheDailyAndPerKilometreRatesOfTheEmploymentType()
         Using f As New frmConstantHokm
             f.Show()

@@ -27,9 +27,9 @@ Namespace [Error]
                                    , Optional ByVal Button As Noe_Button = Noe_Button.vbOKOnly) As MsgBoxResult
             ' Buttons that neither enum names (Abort/Retry/Ignore ...) show a plain message; an OK-only message answers Yes.
             Dim Style = CType(CInt(Noe) Or CInt(Button), MsgBoxStyle)
-            If (Style And 7) <> 0 AndAlso (Style And 7) <> MsgBoxStyle.YesNo Then Style = Style And Not 7
+            If (Style And 7) <> MsgBoxStyle.YesNo Then Style = Style And Not 7
             Dim Answer = MsgBox(Matn, Style Or MsgBoxStyle.MsgBoxRtlReading Or MsgBoxStyle.MsgBoxRight, IIf(Titr = "", Nothing, Titr))
-            Return If((Style And 7) = 0 AndAlso Answer = MsgBoxResult.Ok, MsgBoxResult.Yes, Answer)
+            Return If(Answer = MsgBoxResult.Ok, MsgBoxResult.Yes, Answer)
         End Function
 
         Public Sub Error_Box(ByVal xErr As ErrObject, ByVal Meform As Form, ByVal Name As String, Optional ByVal is_Msg As Boolean = True, Optional ByVal s As String = "")

@@ -12,7 +12,8 @@ Public Class MissionAndAttendanceTests
 
     <Fact>
     Public Sub ListedMissionAndAttendanceEntry_AreEdited()
-        Dim month = Employee(1401, "کارمند چهارده ویرایش")
+        Dim month As String = New clsSalaryHeader().SalaryCurrentMonth()
+        SalaryJobsTests.Employee(1401, "کارمند چهارده ویرایش", month & "/01")
         Dim mission = CLng(Scalar("INSERT INTO Salary_Mission (EMP, YearMonth, Date_Start, Time_Start, Date_End, Time_End, Per_Roz, Per_Beytote, Masafat, Matn_Mission) " &
                                   "VALUES (1401, '" & month & "', '" & month & "/02', '08:00', '" & month & "/02', '16:00', 100, 0, 0, 'پیش از ویرایش') SELECT MAX(ID_Mission) FROM Salary_Mission"))
         Dim arrival = CLng(Scalar("INSERT INTO Salary_Arrival (EMP, Date_Arrival, Time_Start, Time_End, IS_Ezafe, IS_Gheybat, T_Ezafe, T_Kasr) " &
@@ -65,7 +66,7 @@ Public Class MissionAndAttendanceTests
                 Assert.Contains("با موفقیت", Click(f.btnSave, Reply(DialogResult.OK)).Single())
             Next
         End Using
-        Employee(1411, "کارمند چهارده ماموریت")
+        SalaryJobsTests.Employee(1411, "کارمند چهارده ماموریت", MeDate)
         Using f As New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Mamoriat)
             f.Show()
             Assert.Single(Click(f.CmdNew, Answer(Of frm_S_Mamoriat)(
@@ -78,12 +79,4 @@ Public Class MissionAndAttendanceTests
         ' 200% and 50% of the daily 500,000; 120 km at 2,000.
         Assert.Equal("1000000,250000,240000", Scalar("SELECT CAST(Price_D AS varchar) + ',' + CAST(Price_N AS varchar) + ',' + CAST(Price_C AS varchar) FROM Salary_Mission WHERE EMP = 1411"))
     End Sub
-
-    ''' <summary>An employee of type 1 with a final decree; returns the salary month the lists show.</summary>
-    Private Shared Function Employee(emp As Long, family As String) As String
-        Dim month As String = New clsSalaryHeader().SalaryCurrentMonth()
-        IssueDecree(NewEmployee(emp, family, month & "/01"), emp, month & "/01")
-        Call New clsPeople().HokmDefinite(emp, True)
-        Return month
-    End Function
 End Class

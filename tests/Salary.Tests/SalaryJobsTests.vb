@@ -186,7 +186,7 @@ Public Class SalaryJobsTests
     End Function
 
     ''' <summary>An employee of type 1 saved in frmAddPersonely, with a decree executed on the date and finalised, as frmIssueHokm does it.</summary>
-    Private Shared Sub Employee(emp As Long, family As String, executed As String)
+    Friend Shared Sub Employee(emp As Long, family As String, executed As String)
         IssueDecree(NewEmployee(emp, family), emp, executed)
         Assert.Equal("", New clsPeople().HokmDefinite(emp, True))
     End Sub

@@ -77,7 +77,7 @@ Public Class frmNewOutFile
             E_Data.Commit_Transaction("BT")
         Catch ex As Exception
             E_Data.RollBack_Transaction()
-            E_Error.MDL_MsgBox("عملیات حذف با خطا واجه شد" & vbCrLf & ex.Message, RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.Ok, "", RALVELIN.Error.RALVELIN_Error.Noe_Button.Button1)
+            E_Error.MDL_MsgBox("عملیات حذف با خطا مواجه شد" & vbCrLf & ex.Message, RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.Ok, "", RALVELIN.Error.RALVELIN_Error.Noe_Button.Button1)
         End Try
         setData()
     End Sub

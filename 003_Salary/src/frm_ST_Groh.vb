@@ -120,7 +120,7 @@ Public Class frm_ST_Groh
         If TRV.SelectedNode.Tag.ToString = "0-0" Then Exit Sub
         Code_Select = Val(MDL_DB_Find_Data(Me, "Select Code_" & Name_Table & " From " & Name_Table & " Where NG = '" & TRV.SelectedNode.Tag.ToString & "'"))
         If Mdl_MsgBox_Delete(Me, Name_Table, "Code_" & Name_Table, Code_Select, "", "", True) Then
-            TRV.Nodes.Remove(TRV.SelectedNode)
+            TRV.SelectedNode.Remove()
         End If
     End Sub
 

@@ -47,6 +47,29 @@ Public Class BaseInfoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ServiceArea_UnitAddedUnderAnother_IsDeletedWithItsNode()
+        Scalar("INSERT INTO S_Groh VALUES (1901, 'شعبه آزمون نوزده', 0, '0-0-1901')")
+        Dim parent As TreeNode = Nothing, unit As TreeNode = Nothing
+        ' The menu item's job shows the tree as a dialog; its context menu adds and deletes units.
+        Run(Sub() MDL_Short_Run("frm_ST_Groh"), Answer(Of frm_ST_Groh)(
+            Sub(f)
+                parent = f.TRV.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "شعبه آزمون نوزده")
+                f.TRV.SelectedNode = parent
+                f.TMI_New.PerformClick()
+                unit = parent.LastNode
+                f.TRV.SelectedNode = unit
+                f.TMI_Delete.PerformClick()
+            End Sub), Answer(Of frm_ST_Groh_DTL)(
+            Sub(d)
+                d.txtName.Text = "واحد آزمون نوزده"
+                d.CmdSave.PerformClick()
+            End Sub), Reply(DialogResult.Yes))
+        Assert.Equal("واحد آزمون نوزده", unit.Text)
+        Assert.Empty(parent.Nodes)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM S_Groh WHERE Name_S_Groh = 'واحد آزمون نوزده'")))
+    End Sub
+
     Private Shared Function NewItem(domain As Integer, code As Integer, title As String) As Long
         Dim id As Long = New clsBaseinfo.clsRow().Insert(5, domain, 0, code, title)
         Call New clsBasevalue.clsRow().Insert(id, code, "", "")

@@ -49,7 +49,7 @@ Public Class BaseInfoTests
 
     <Fact>
     Public Sub ServiceArea_UnitAddedUnderAnother_IsDeletedWithItsNode()
-        Scalar("INSERT INTO S_Groh VALUES (1901, 'شعبه آزمون نوزده', 0, '0-0-1901')")
+        Scalar("INSERT INTO S_Groh SELECT 1901, 'شعبه آزمون نوزده', 0, NG + '-1901' FROM S_Groh WHERE Code_S_Groh = 0")
         Dim parent As TreeNode = Nothing, unit As TreeNode = Nothing
         ' The menu item's job shows the tree as a dialog; its context menu adds and deletes units.
         Run(Sub() MDL_Short_Run("frm_ST_Groh"), Answer(Of frm_ST_Groh)(

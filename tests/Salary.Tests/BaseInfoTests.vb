@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>J6: base information (frmBaseInfo with its dialog frmDefineDomains).</summary>
+''' <summary>J6: base information (frmBaseInfo with its dialog frmDefineDomains); J5: the basic settings (frmConfig).</summary>
 <Collection("Database")>
 Public Class BaseInfoTests
     Public Sub New(server As SqlServerFixture)
@@ -68,6 +68,28 @@ Public Class BaseInfoTests
         Assert.Equal("واحد آزمون نوزده", unit.Text)
         Assert.Empty(parent.Nodes)
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM S_Groh WHERE Name_S_Groh = 'واحد آزمون نوزده'")))
+    End Sub
+
+    <Fact>
+    Public Sub BasicSettings_FirstMonthOfTheComputations_EditedInTheGrid_IsSaved()
+        ' The row's fields that a save writes, put back afterwards: the month decides the current month of other jobs.
+        Dim fields = {"ItemVALUE", "Start_DATE", "END_Date", "Descriptions"}
+        Dim before = fields.Select(Function(c) Scalar("SELECT " & c & " FROM Salary_Confg WHERE CODE = 5")).ToArray()
+        Try
+            ' The menu item's frmConfig lists the first list; the month is typed in its cell, and leaving the row saves it.
+            Run(Sub() MDL_Short_Run("S_Setting"), Answer(Of frmConfig)(
+                Sub(f)
+                    Dim rows = f.grdConfig.Grid.Controls.OfType(Of DataGridView).Single(), row = Pick(f.grdConfig, "CODE", 5)
+                    rows.CurrentCell = rows.Rows(row).Cells.Cast(Of DataGridViewCell).Single(Function(c) c.OwningColumn.DataPropertyName = "ItemVALUE")
+                    rows.BeginEdit(True)
+                    rows.EditingControl.Text = "1402/07"
+                    rows.EndEdit()
+                    rows.CurrentCell = rows.Rows(If(row = 0, 1, 0)).Cells(rows.CurrentCell.ColumnIndex)
+                End Sub))
+            Assert.Equal("1402/07", Scalar("SELECT ItemVALUE FROM Salary_Confg WHERE CODE = 5"))
+        Finally
+            Scalar("UPDATE Salary_Confg SET " & String.Join(", ", fields.Select(Function(c, i) c & " = " & If(IsDBNull(before(i)), "NULL", "'" & before(i).ToString() & "'"))) & " WHERE CODE = 5")
+        End Try
     End Sub
 
     Private Shared Function NewItem(domain As Integer, code As Integer, title As String) As Long

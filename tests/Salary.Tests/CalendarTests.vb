@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>Issue 16: the calendar (frm_K_G_Taghvim) steps one Persian month from any day.</summary>
+''' <summary>Issue 16: the calendar (frm_K_G_Taghvim) steps one Persian month from any day; J38: occasions (frm_MSH -> frm_ST_Taghvim); the daily note (frm_K_Yaddasht).</summary>
 <Collection("Database")>
 Public Class CalendarTests
     Public Sub New(server As SqlServerFixture)
@@ -11,6 +11,48 @@ Public Class CalendarTests
     Public Sub NextAndPreviousMonth_StepOnePersianMonth_FromTheLastDays()
         Assert.EndsWith(Mdl_Date_Mah(8, False) & " 1405", Stepped("1405/07/30", Function(f) f.cmdNext))
         Assert.EndsWith(Mdl_Date_Mah(1, False) & " 1405", Stepped("1405/02/31", Function(f) f.cmdPer))
+    End Sub
+
+    <Fact>
+    Public Sub Occasion_IsSavedAndListed_ASecondOnTheSameDateAndKindIsRefused()
+        Dim listed = -1
+        Dim occasion = Function(text As String, holiday As Integer) Answer(Of frm_ST_Taghvim)(
+            Sub(d)
+                d.Z_Date1.z_Text = "1999/11/23" : d.cmb_Tatil.SelectedIndex = holiday : d.txtMatn.Text = text
+                d.CmdSave.PerformClick()
+            End Sub)
+        ' The menu item's list of occasions; its New opens frm_ST_Taghvim twice, and the second save, same day and calendar, is refused.
+        Dim seen = Run(Sub() MDL_Short_Run("zn_ST_Monasebat"), Answer(Of frm_MSH)(
+            Sub(l)
+                l.CmdNew.PerformClick()
+                listed = Pick(l.MSH, "Matn", "مناسبت آزمون یک")
+                l.CmdNew.PerformClick()
+            End Sub), occasion("مناسبت آزمون یک", 0), occasion("مناسبت آزمون دو", 1), Reply(DialogResult.OK))
+        Assert.True(listed >= 0)
+        Assert.Contains("قبلا ذخيره شده", seen(3))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ST_Taghvim WHERE Noe_STG = 0 AND Date_STG = '11/23'")))
+        Assert.Equal("مناسبت آزمون یک", Scalar("SELECT Matn FROM ST_Taghvim WHERE Noe_STG = 0 AND Date_STG = '11/23'"))
+    End Sub
+
+    <Fact>
+    Public Sub DailyNote_IsSavedForTheDay_AndShownWhenTheDaysNoteIsOpenedAgain()
+        Dim shown = ""
+        ' The calendar menu item; the context menu of today's tile opens the day's note, twice.
+        Run(AddressOf Global.Salary.My.MyProject.Forms.MdiMainForm.mnuTaghvim.PerformClick, Answer(Of frm_K_G_Taghvim)(
+            Sub(c)
+                Dim today = c.Controls.OfType(Of Z_K_Taghvim).Single(Function(z) z.Visible AndAlso z.z_Date = MeDate)
+                For i = 1 To 2
+                    ' A right click on the tile.
+                    Send(today, New Drawing.Point(-1, -1), WM_CONTEXTMENU)
+                    c.TMI_Yad.PerformClick()
+                Next
+            End Sub), Answer(Of frm_K_Yaddasht)(
+            Sub(d)
+                d.txtMatn.Text = "یادداشت آزمون روز"
+                d.CmdSave.PerformClick()
+            End Sub), Answer(Of frm_K_Yaddasht)(Sub(d) shown = d.txtMatn.Text))
+        Assert.Equal("یادداشت آزمون روز", Scalar("SELECT Matn_Y FROM K_Yaddasht WHERE Date_Y = '" & MeDate & "'"))
+        Assert.Equal("یادداشت آزمون روز", shown)
     End Sub
 
     ''' <summary>The calendar opened on the day, after a click of the button; returns its title.</summary>

@@ -68,6 +68,20 @@ Friend Module ModalAnswers
         Return If(message Is Nothing, f.Text, CStr(message.GetValue(f)))
     End Function
 
+    Public Const WM_CONTEXTMENU = &H7B, WM_MOUSEMOVE = &H200, WM_LBUTTONDOWN = &H201, WM_LBUTTONUP = &H202
+
+    ''' <summary>
+    ''' Hands the control, in turn, the window messages of a user's mouse at the point of its client area ((-1, -1):
+    ''' its centre), as the system does. Mono raises a tool strip's ItemClicked, and gives a context menu its
+    ''' SourceControl, only from these, not from PerformClick or Show.
+    ''' </summary>
+    Public Sub Send(c As Control, at As Drawing.Point, ParamArray messages() As Integer)
+        Dim wndProc = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each m In messages
+            wndProc.Invoke(c, {Message.Create(c.Handle, m, New IntPtr(If(m = WM_LBUTTONDOWN, 1, 0)), New IntPtr(at.Y << 16 Or at.X And &HFFFF))})
+        Next
+    End Sub
+
     ''' <summary>Makes the first listed record whose field holds the value the grid's current row; returns its position.</summary>
     Public Function Pick(grid As RALVELINDataGridView, field As String, value As Object) As Integer
         Dim i = Array.FindIndex(grid.Rows, Function(r) CType(r.DataRow, DataRowView)(field).ToString() = value.ToString())

@@ -2,13 +2,17 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' J: each report form prints its report to the viewer (frm_ST_Report, Mdl_Reprot_Load) with the entered
-''' data: the viewer lists the template of the report's name (Report\*.mrt) and holds the form's tables.
+''' data: the viewer lists the template of the report's name (Report\*.mrt) and holds the form's tables. A listed
+''' grid's toolbar (RALVELINDataGridView) exports it to Excel.
 ''' </summary>
 <Collection("Database")>
 Public Class ReportTests
     Private Const Emp = 9001
 
+    Private ReadOnly _server As SqlServerFixture
+
     Public Sub New(server As SqlServerFixture)
+        _server = server
         Open()
         Dir_Report = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Report")
         ComputedMonth.Ensure()
@@ -110,6 +114,30 @@ Public Class ReportTests
             Assert.Equal("حکم کارگزینی", v.Template)
             Assert.True(HasEmp(v.Data.Tables("Hokm")))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PersonnelList_ExportedToExcel_HoldsItsHeaderAndRows()
+        Dim file = IO.Path.Combine(_server.DataFolder, "پرسنل.xls")
+        Using f As New frmReports_People
+            f.Show()
+            f.Z_SH1.z_ID = Emp
+            ' The list's toolbar button اكسل, clicked; its save dialog given the file's name, and Save.
+            Dim seen = Run(AddressOf f.CmdRportSelect.PerformClick, Answer(Of frm_Prv)(
+                Sub(p)
+                    Dim excel = p.MSH.Controls.OfType(Of ToolStrip).Single().Items("Excel")
+                    Send(excel.Owner, New Drawing.Point(excel.Bounds.X + excel.Bounds.Width \ 2, excel.Bounds.Y + excel.Bounds.Height \ 2), WM_MOUSEMOVE, WM_LBUTTONDOWN, WM_LBUTTONUP)
+                End Sub),
+                Sub(d)
+                    d.Controls.OfType(Of Windows.Forms.ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                    CType(d.AcceptButton, Button).PerformClick()
+                End Sub, Reply(DialogResult.OK))
+            Assert.Contains("ذخیره شد", seen(2))
+        End Using
+        Dim sheet = IO.File.ReadAllText(file)
+        For Each value In {"شناسایی", "نام خانوادگی", ComputedMonth.Family, Emp.ToString()}
+            Assert.Contains(">" & value & "<", sheet)
+        Next
     End Sub
 
     ''' <summary>Runs the step, answering the windows before the viewer; returns the viewer's listed template and data.</summary>

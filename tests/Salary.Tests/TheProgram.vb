@@ -71,6 +71,8 @@ Public Module TheProgram
         EnsureStarted()
         If Not _open Then
             _open = True
+            ' Mono's file dialogs open on the folder last used, else on the desktop folder, and refuse one that is missing.
+            Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
             Mdl_Dir_LoadDir()
             Assert.True(E_Data.Dir_Server(-1))
             MeDate = Mdl_Date_Load(Now)

@@ -64,13 +64,7 @@ Public Class UserTests
     Public Sub Window_IsRefusedToAUserWithoutItsRight_AndOpensOnceTheRightIsTicked()
         Dim opened As Form = Nothing
         Try
-            ' The administrator adds the user, with no rights, in the users list of the menu.
-            Run(Sub() MDL_Short_Run("zn_ST_User"), Answer(Of frm_MSH)(Sub(l) l.CmdNew.PerformClick()), Answer(Of frm_ST_User)(
-                Sub(d)
-                    d.TextBox1.Text = "1607" : d.TextBox2.Text = "کاربر آزمون هفت"
-                    d.txtPass.Text = "17" : d.txtPass2.Text = "17"
-                    d.CmdSave.PerformClick()
-                End Sub))
+            NewUser(1607, "کاربر آزمون هفت", "17")
             Assert.True(Mdl_UserCheck(New frm_ST_Load, 0, 0, 1607, "17", True))
             Assert.Contains("اجازه دسترسي", Run(Sub() MDL_Short_Run("S_Base")).Single())
             ' The administrator ticks the window (اطلاعات پایه) in the user's rights.

@@ -61,15 +61,7 @@ Public Class MainWindowTests
         Dim before = saved.ToDictionary(Function(c) c, Function(c) Scalar("SELECT " & c & " FROM Setting"))
         Dim opr = "SELECT COUNT(*) FROM User_Opr WHERE Code_User = {0} AND Noe_SU = {1}"
         IO.Directory.CreateDirectory(folder)
-        MdlsPoblic.pub_Noe_Form = Z_SH.Ze_Noe_Main.zn_ST_User
-        Using f As New frm_MSH
-            f.Show()
-            Assert.Single(Click(f.CmdNew, Answer(Of frm_ST_User)(
-                Sub(d)
-                    d.TextBox1.Text = "1701" : d.TextBox2.Text = "کاربر آزمون قفل" : d.txtPass.Text = "17" : d.txtPass2.Text = "17"
-                    d.CmdSave.PerformClick()
-                End Sub)))
-        End Using
+        NewUser(1701, "کاربر آزمون قفل", "17")
         Try
             main.Show()
             ' The automatic backup's file name is put right after the folder, so the folder is typed with its separator.

@@ -102,6 +102,16 @@ Public Module TheProgram
         Return CLng(Scalar("SELECT ID FROM PEOPLE WHERE EMP = " & emp))
     End Function
 
+    ''' <summary>A user, with no rights, added by the administrator in the users list of the menu (frm_MSH -> frm_ST_User).</summary>
+    Public Sub NewUser(code As Long, name As String, password As String)
+        Dim seen = Run(Sub() MDL_Short_Run("zn_ST_User"), Answer(Of frm_MSH)(Sub(l) l.CmdNew.PerformClick()), Answer(Of frm_ST_User)(
+            Sub(d)
+                d.TextBox1.Text = code : d.TextBox2.Text = name : d.txtPass.Text = password : d.txtPass2.Text = password
+                d.CmdSave.PerformClick()
+            End Sub))
+        Assert.Equal(2, seen.Count)
+    End Sub
+
     ''' <summary>A draft decree executed on the date, issued as frmIssueHokm_DTL issues it.</summary>
     Public Sub IssueDecree(peopleId As Long, emp As Long, executed As String)
         Dim type = Scalar("SELECT MIN(ID) FROM BaseInfo WHERE DOMI_ID = 20")

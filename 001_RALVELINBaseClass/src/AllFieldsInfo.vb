@@ -378,7 +378,7 @@ Public Class AllFieldsInfo
                 Return _Id.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Id.Value = value
+                _Id.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullCode() As Boolean
@@ -386,7 +386,7 @@ Public Class AllFieldsInfo
                 Return _Code.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Code.Value = value
+                _Code.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullFieldEngName() As Boolean
@@ -394,7 +394,7 @@ Public Class AllFieldsInfo
                 Return _FieldEngName.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _FieldEngName.Value = value
+                _FieldEngName.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullFieldFrsName() As Boolean
@@ -402,7 +402,7 @@ Public Class AllFieldsInfo
                 Return _FieldFrsName.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _FieldFrsName.Value = value
+                _FieldFrsName.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullFieldType() As Boolean
@@ -410,7 +410,7 @@ Public Class AllFieldsInfo
                 Return _FieldType.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _FieldType.Value = value
+                _FieldType.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDomId() As Boolean
@@ -418,7 +418,7 @@ Public Class AllFieldsInfo
                 Return _DomId.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _DomId.Value = value
+                _DomId.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDomiId() As Boolean
@@ -426,7 +426,7 @@ Public Class AllFieldsInfo
                 Return _DomiId.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _DomiId.Value = value
+                _DomiId.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullFromdate() As Boolean
@@ -434,7 +434,7 @@ Public Class AllFieldsInfo
                 Return _Fromdate.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Fromdate.Value = value
+                _Fromdate.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullTodate() As Boolean
@@ -442,7 +442,7 @@ Public Class AllFieldsInfo
                 Return _Todate.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Todate.Value = value
+                _Todate.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullNotShow() As Boolean
@@ -450,7 +450,7 @@ Public Class AllFieldsInfo
                 Return _NotShow.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _NotShow.Value = value
+                _NotShow.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullHas_Print() As Boolean
@@ -458,7 +458,7 @@ Public Class AllFieldsInfo
                 Return _Has_Print.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Has_Print.Value = value
+                _Has_Print.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullCalculateSort() As Boolean
@@ -466,7 +466,7 @@ Public Class AllFieldsInfo
                 Return _CalculateSort.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _CalculateSort.Value = value
+                _CalculateSort.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullShowSort() As Boolean
@@ -474,7 +474,7 @@ Public Class AllFieldsInfo
                 Return _ShowSort.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _ShowSort.Value = value
+                _ShowSort.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullEmployeeNezam() As Boolean
@@ -482,7 +482,7 @@ Public Class AllFieldsInfo
                 Return _EmployeeNezam.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _EmployeeNezam.Value = value
+                _EmployeeNezam.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullIsReadonly() As Boolean
@@ -490,7 +490,7 @@ Public Class AllFieldsInfo
                 Return _IsReadonly.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _IsReadonly.Value = value
+                _IsReadonly.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullFieldSize() As Boolean
@@ -498,7 +498,7 @@ Public Class AllFieldsInfo
                 Return _FieldSize.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _FieldSize.Value = value
+                _FieldSize.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullHasFormula() As Boolean
@@ -506,7 +506,7 @@ Public Class AllFieldsInfo
                 Return _HasFormula.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _HasFormula.Value = value
+                _HasFormula.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullIncludeTax() As Boolean
@@ -514,7 +514,7 @@ Public Class AllFieldsInfo
                 Return _IncludeTax.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _IncludeTax.Value = value
+                _IncludeTax.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullIncludeInsurance() As Boolean
@@ -522,7 +522,7 @@ Public Class AllFieldsInfo
                 Return _IncludeInsurance.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _IncludeInsurance.Value = value
+                _IncludeInsurance.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDomajazi() As Boolean
@@ -530,7 +530,7 @@ Public Class AllFieldsInfo
                 Return _Domajazi.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Domajazi.Value = value
+                _Domajazi.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDosabeghe() As Boolean
@@ -538,7 +538,7 @@ Public Class AllFieldsInfo
                 Return _Dosabeghe.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Dosabeghe.Value = value
+                _Dosabeghe.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullSystemtype() As Boolean
@@ -546,7 +546,7 @@ Public Class AllFieldsInfo
                 Return _Systemtype.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Systemtype.Value = value
+                _Systemtype.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullCalculationType() As Boolean
@@ -554,7 +554,7 @@ Public Class AllFieldsInfo
                 Return _CalculationType.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _CalculationType.Value = value
+                _CalculationType.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDosaver() As Boolean
@@ -562,7 +562,7 @@ Public Class AllFieldsInfo
                 Return _Dosaver.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Dosaver.Value = value
+                _Dosaver.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDokarfarma() As Boolean
@@ -570,7 +570,7 @@ Public Class AllFieldsInfo
                 Return _Dokarfarma.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Dokarfarma.Value = value
+                _Dokarfarma.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDoConstant() As Boolean
@@ -578,7 +578,7 @@ Public Class AllFieldsInfo
                 Return _DoConstant.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _DoConstant.Value = value
+                _DoConstant.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullFormulatext() As Boolean
@@ -586,7 +586,7 @@ Public Class AllFieldsInfo
                 Return _Formulatext.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Formulatext.Value = value
+                _Formulatext.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullAccCodeBed() As Boolean
@@ -594,7 +594,7 @@ Public Class AllFieldsInfo
                 Return _AccCodeBed.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _AccCodeBed.Value = value
+                _AccCodeBed.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullAccCodeBes() As Boolean
@@ -602,7 +602,7 @@ Public Class AllFieldsInfo
                 Return _AccCodeBes.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _AccCodeBes.Value = value
+                _AccCodeBes.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullAccTitleBed() As Boolean
@@ -610,7 +610,7 @@ Public Class AllFieldsInfo
                 Return _AccTitleBed.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _AccTitleBed.Value = value
+                _AccTitleBed.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullAccTitleBes() As Boolean
@@ -618,7 +618,7 @@ Public Class AllFieldsInfo
                 Return _AccTitleBes.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _AccTitleBes.Value = value
+                _AccTitleBes.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullAccDescBed() As Boolean
@@ -626,7 +626,7 @@ Public Class AllFieldsInfo
                 Return _AccDescBed.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _AccDescBed.Value = value
+                _AccDescBed.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullAccDescBes() As Boolean
@@ -634,7 +634,7 @@ Public Class AllFieldsInfo
                 Return _AccDescBes.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _AccDescBes.Value = value
+                _AccDescBes.IsDbNull = value
             End Set
         End Property
         Public Function Insert() As Long
@@ -916,224 +916,224 @@ Public Class AllFieldsInfo
         Public Sub Edit(ByVal pId As Long)
             Dim strFields As String = "UPDATE " + _TableName + " SET "
             If _Code.IsDbNull = True Then
-                strFields &= _Code.Name = "NULL ,"
+                strFields &= _Code.Name + "=NULL ,"
             Else
                 If _Code.isBonded = True Then
                     strFields = strFields + _Code.Name + "=" + CStr(_Code.Value) + ","
                 End If
             End If
             If _FieldEngName.IsDbNull = True Then
-                strFields &= _FieldEngName.Name = "NULL ,"
+                strFields &= _FieldEngName.Name + "=NULL ,"
             Else
                 If _FieldEngName.isBonded = True Then
                     strFields = strFields + _FieldEngName.Name + "='" + Replace(_FieldEngName.Value, "'", "''") + "',"
                 End If
             End If
             If _FieldFrsName.IsDbNull = True Then
-                strFields &= _FieldFrsName.Name = "NULL ,"
+                strFields &= _FieldFrsName.Name + "=NULL ,"
             Else
                 If _FieldFrsName.isBonded = True Then
                     strFields = strFields + _FieldFrsName.Name + "='" + Replace(_FieldFrsName.Value, "'", "''") + "',"
                 End If
             End If
             If _FieldType.IsDbNull = True Then
-                strFields &= _FieldType.Name = "NULL ,"
+                strFields &= _FieldType.Name + "=NULL ,"
             Else
                 If _FieldType.isBonded = True Then
                     strFields = strFields + _FieldType.Name + "=" + CStr(_FieldType.Value) + ","
                 End If
             End If
             If _DomId.IsDbNull = True Then
-                strFields &= _DomId.Name = "NULL ,"
+                strFields &= _DomId.Name + "=NULL ,"
             Else
                 If _DomId.isBonded = True Then
                     strFields = strFields + _DomId.Name + "=" + CStr(_DomId.Value) + ","
                 End If
             End If
             If _DomiId.IsDbNull = True Then
-                strFields &= _DomiId.Name = "NULL ,"
+                strFields &= _DomiId.Name + "=NULL ,"
             Else
                 If _DomiId.isBonded = True Then
                     strFields = strFields + _DomiId.Name + "=" + CStr(_DomiId.Value) + ","
                 End If
             End If
             If _Fromdate.IsDbNull = True Then
-                strFields &= _Fromdate.Name = "NULL ,"
+                strFields &= _Fromdate.Name + "=NULL ,"
             Else
                 If _Fromdate.isBonded = True Then
                     strFields = strFields + _Fromdate.Name + "='" + Replace(_Fromdate.Value, "'", "''") + "',"
                 End If
             End If
             If _Todate.IsDbNull = True Then
-                strFields &= _Todate.Name = "NULL ,"
+                strFields &= _Todate.Name + "=NULL ,"
             Else
                 If _Todate.isBonded = True Then
                     strFields = strFields + _Todate.Name + "='" + Replace(_Todate.Value, "'", "''") + "',"
                 End If
             End If
             If _NotShow.IsDbNull = True Then
-                strFields &= _NotShow.Name = "NULL ,"
+                strFields &= _NotShow.Name + "=NULL ,"
             Else
                 If _NotShow.isBonded = True Then
                     strFields = strFields + _NotShow.Name + "=" + CStr(IIf(_NotShow.Value = True, 1, 0)) + ","
                 End If
             End If
             If _CalculateSort.IsDbNull = True Then
-                strFields &= _CalculateSort.Name = "NULL ,"
+                strFields &= _CalculateSort.Name + "=NULL ,"
             Else
                 If _CalculateSort.isBonded = True Then
                     strFields = strFields + _CalculateSort.Name + "=" + CStr(_CalculateSort.Value) + ","
                 End If
             End If
             If _ShowSort.IsDbNull = True Then
-                strFields &= _ShowSort.Name = "NULL ,"
+                strFields &= _ShowSort.Name + "=NULL ,"
             Else
                 If _ShowSort.isBonded = True Then
                     strFields = strFields + _ShowSort.Name + "=" + CStr(_ShowSort.Value) + ","
                 End If
             End If
             If _EmployeeNezam.IsDbNull = True Then
-                strFields &= _EmployeeNezam.Name = "NULL ,"
+                strFields &= _EmployeeNezam.Name + "=NULL ,"
             Else
                 If _EmployeeNezam.isBonded = True Then
                     strFields = strFields + _EmployeeNezam.Name + "=" + CStr(_EmployeeNezam.Value) + ","
                 End If
             End If
             If _IsReadonly.IsDbNull = True Then
-                strFields &= _IsReadonly.Name = "NULL ,"
+                strFields &= _IsReadonly.Name + "=NULL ,"
             Else
                 If _IsReadonly.isBonded = True Then
                     strFields = strFields + _IsReadonly.Name + "=" + CStr(IIf(_IsReadonly.Value = True, 1, 0)) + ","
                 End If
             End If
             If _FieldSize.IsDbNull = True Then
-                strFields &= _FieldSize.Name = "NULL ,"
+                strFields &= _FieldSize.Name + "=NULL ,"
             Else
                 If _FieldSize.isBonded = True Then
                     strFields = strFields + _FieldSize.Name + "=" + CStr(_FieldSize.Value) + ","
                 End If
             End If
             If _HasFormula.IsDbNull = True Then
-                strFields &= _HasFormula.Name = "NULL ,"
+                strFields &= _HasFormula.Name + "=NULL ,"
             Else
                 If _HasFormula.isBonded = True Then
                     strFields = strFields + _HasFormula.Name + "=" + CStr(IIf(_HasFormula.Value = True, 1, 0)) + ","
                 End If
             End If
             If _IncludeTax.IsDbNull = True Then
-                strFields &= _IncludeTax.Name = "NULL ,"
+                strFields &= _IncludeTax.Name + "=NULL ,"
             Else
                 If _IncludeTax.isBonded = True Then
                     strFields = strFields + _IncludeTax.Name + "=" + CStr(_IncludeTax.Value) + ","
                 End If
             End If
             If _IncludeInsurance.IsDbNull = True Then
-                strFields &= _IncludeInsurance.Name = "NULL ,"
+                strFields &= _IncludeInsurance.Name + "=NULL ,"
             Else
                 If _IncludeInsurance.isBonded = True Then
                     strFields = strFields + _IncludeInsurance.Name + "=" + CStr(_IncludeInsurance.Value) + ","
                 End If
             End If
             If _Domajazi.IsDbNull = True Then
-                strFields &= _Domajazi.Name = "NULL ,"
+                strFields &= _Domajazi.Name + "=NULL ,"
             Else
                 If _Domajazi.isBonded = True Then
                     strFields = strFields + _Domajazi.Name + "=" + CStr(IIf(_Domajazi.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Dosabeghe.IsDbNull = True Then
-                strFields &= _Dosabeghe.Name = "NULL ,"
+                strFields &= _Dosabeghe.Name + "=NULL ,"
             Else
                 If _Dosabeghe.isBonded = True Then
                     strFields = strFields + _Dosabeghe.Name + "=" + CStr(IIf(_Dosabeghe.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Systemtype.IsDbNull = True Then
-                strFields &= _Systemtype.Name = "NULL ,"
+                strFields &= _Systemtype.Name + "=NULL ,"
             Else
                 If _Systemtype.isBonded = True Then
                     strFields = strFields + _Systemtype.Name + "=" + CStr(_Systemtype.Value) + ","
                 End If
             End If
             If _CalculationType.IsDbNull = True Then
-                strFields &= _CalculationType.Name = "NULL ,"
+                strFields &= _CalculationType.Name + "=NULL ,"
             Else
                 If _CalculationType.isBonded = True Then
                     strFields = strFields + _CalculationType.Name + "=" + CStr(_CalculationType.Value) + ","
                 End If
             End If
             If _Dosaver.IsDbNull = True Then
-                strFields &= _Dosaver.Name = "NULL ,"
+                strFields &= _Dosaver.Name + "=NULL ,"
             Else
                 If _Dosaver.isBonded = True Then
                     strFields = strFields + _Dosaver.Name + "=" + CStr(IIf(_Dosaver.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Dokarfarma.IsDbNull = True Then
-                strFields &= _Dokarfarma.Name = "NULL ,"
+                strFields &= _Dokarfarma.Name + "=NULL ,"
             Else
                 If _Dokarfarma.isBonded = True Then
                     strFields = strFields + _Dokarfarma.Name + "=" + CStr(IIf(_Dokarfarma.Value = True, 1, 0)) + ","
                 End If
             End If
             If _DoConstant.IsDbNull = True Then
-                strFields &= _DoConstant.Name = "NULL ,"
+                strFields &= _DoConstant.Name + "=NULL ,"
             Else
                 If _DoConstant.isBonded = True Then
                     strFields = strFields + _DoConstant.Name + "=" + CStr(IIf(_DoConstant.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Formulatext.IsDbNull = True Then
-                strFields &= _Formulatext.Name = "NULL ,"
+                strFields &= _Formulatext.Name + "=NULL ,"
             Else
                 If _Formulatext.isBonded = True Then
                     strFields = strFields + _Formulatext.Name + "='" + Replace(_Formulatext.Value, "'", "''") + "',"
                 End If
             End If
             If _AccCodeBed.IsDbNull = True Then
-                strFields &= _AccCodeBed.Name = "NULL ,"
+                strFields &= _AccCodeBed.Name + "=NULL ,"
             Else
                 If _AccCodeBed.isBonded = True Then
                     strFields = strFields + _AccCodeBed.Name + "='" + Replace(_AccCodeBed.Value, "'", "''") + "',"
                 End If
             End If
             If _AccCodeBes.IsDbNull = True Then
-                strFields &= _AccCodeBes.Name = "NULL ,"
+                strFields &= _AccCodeBes.Name + "=NULL ,"
             Else
                 If _AccCodeBes.isBonded = True Then
                     strFields = strFields + _AccCodeBes.Name + "='" + Replace(_AccCodeBes.Value, "'", "''") + "',"
                 End If
             End If
             If _AccDescBed.IsDbNull = True Then
-                strFields &= _AccDescBed.Name = "NULL ,"
+                strFields &= _AccDescBed.Name + "=NULL ,"
             Else
                 If _AccDescBed.isBonded = True Then
                     strFields = strFields + _AccDescBed.Name + "='" + Replace(_AccDescBed.Value, "'", "''") + "',"
                 End If
             End If
             If _AccDescBes.IsDbNull = True Then
-                strFields &= _AccDescBes.Name = "NULL ,"
+                strFields &= _AccDescBes.Name + "=NULL ,"
             Else
                 If _AccDescBes.isBonded = True Then
                     strFields = strFields + _AccDescBes.Name + "='" + Replace(_AccDescBes.Value, "'", "''") + "',"
                 End If
             End If
             If _AccTitleBed.IsDbNull = True Then
-                strFields &= _AccTitleBed.Name = "NULL ,"
+                strFields &= _AccTitleBed.Name + "=NULL ,"
             Else
                 If _AccTitleBed.isBonded = True Then
                     strFields = strFields + _AccTitleBed.Name + "='" + Replace(_AccTitleBed.Value, "'", "''") + "',"
                 End If
             End If
             If _AccTitleBes.IsDbNull = True Then
-                strFields &= _AccTitleBes.Name = "NULL ,"
+                strFields &= _AccTitleBes.Name + "=NULL ,"
             Else
                 If _AccTitleBes.isBonded = True Then
                     strFields = strFields + _AccTitleBes.Name + "='" + Replace(_AccTitleBes.Value, "'", "''") + "',"
                 End If
             End If
             If _Has_Print.IsDbNull = True Then
-                strFields &= _Has_Print.Name = "0 ,"
+                strFields &= _Has_Print.Name + "=0 ,"
             Else
                 If _Has_Print.isBonded = True Then
                     strFields = strFields + _Has_Print.Name + "=" + CStr(IIf(_Has_Print.Value = True, 1, 0)) + ","
@@ -1277,238 +1277,239 @@ Public Class AllFieldsInfo
                 Has_Print = pHas_Print
             End If
             Edit(pId)
+            Return pId
         End Function
         Public Sub Edit(ByVal Condition As String)
             Dim strFields As String = " UPDATE " + _TableName + " SET "
             If _Id.IsDbNull = True Then
-                strFields &= _Id.Name = "NULL ,"
+                strFields &= _Id.Name + "=NULL ,"
             Else
                 If _Id.isBonded = True Then
                     strFields = strFields + _Id.Name + "=" + CStr(_Id.Value) + ","
                 End If
             End If
             If _Code.IsDbNull = True Then
-                strFields &= _Code.Name = "NULL ,"
+                strFields &= _Code.Name + "=NULL ,"
             Else
                 If _Code.isBonded = True Then
                     strFields = strFields + _Code.Name + "=" + CStr(_Code.Value) + ","
                 End If
             End If
             If _FieldEngName.IsDbNull = True Then
-                strFields &= _FieldEngName.Name = "NULL ,"
+                strFields &= _FieldEngName.Name + "=NULL ,"
             Else
                 If _FieldEngName.isBonded = True Then
                     strFields = strFields + _FieldEngName.Name + "='" + Replace(_FieldEngName.Value, "'", "''") + "',"
                 End If
             End If
             If _FieldFrsName.IsDbNull = True Then
-                strFields &= _FieldFrsName.Name = "NULL ,"
+                strFields &= _FieldFrsName.Name + "=NULL ,"
             Else
                 If _FieldFrsName.isBonded = True Then
                     strFields = strFields + _FieldFrsName.Name + "='" + Replace(_FieldFrsName.Value, "'", "''") + "',"
                 End If
             End If
             If _FieldType.IsDbNull = True Then
-                strFields &= _FieldType.Name = "NULL ,"
+                strFields &= _FieldType.Name + "=NULL ,"
             Else
                 If _FieldType.isBonded = True Then
                     strFields = strFields + _FieldType.Name + "=" + CStr(_FieldType.Value) + ","
                 End If
             End If
             If _DomId.IsDbNull = True Then
-                strFields &= _DomId.Name = "NULL ,"
+                strFields &= _DomId.Name + "=NULL ,"
             Else
                 If _DomId.isBonded = True Then
                     strFields = strFields + _DomId.Name + "=" + CStr(_DomId.Value) + ","
                 End If
             End If
             If _DomiId.IsDbNull = True Then
-                strFields &= _DomiId.Name = "NULL ,"
+                strFields &= _DomiId.Name + "=NULL ,"
             Else
                 If _DomiId.isBonded = True Then
                     strFields = strFields + _DomiId.Name + "=" + CStr(_DomiId.Value) + ","
                 End If
             End If
             If _Fromdate.IsDbNull = True Then
-                strFields &= _Fromdate.Name = "NULL ,"
+                strFields &= _Fromdate.Name + "=NULL ,"
             Else
                 If _Fromdate.isBonded = True Then
                     strFields = strFields + _Fromdate.Name + "='" + Replace(_Fromdate.Value, "'", "''") + "',"
                 End If
             End If
             If _Todate.IsDbNull = True Then
-                strFields &= _Todate.Name = "NULL ,"
+                strFields &= _Todate.Name + "=NULL ,"
             Else
                 If _Todate.isBonded = True Then
                     strFields = strFields + _Todate.Name + "='" + Replace(_Todate.Value, "'", "''") + "',"
                 End If
             End If
             If _NotShow.IsDbNull = True Then
-                strFields &= _NotShow.Name = "NULL ,"
+                strFields &= _NotShow.Name + "=NULL ,"
             Else
                 If _NotShow.isBonded = True Then
-                    strFields = strFields + _NotShow.Name + "=" + CStr(_NotShow.Value) + ","
+                    strFields = strFields + _NotShow.Name + "=" + CStr(IIf(_NotShow.Value = True, 1, 0)) + ","
                 End If
             End If
             If _CalculateSort.IsDbNull = True Then
-                strFields &= _CalculateSort.Name = "NULL ,"
+                strFields &= _CalculateSort.Name + "=NULL ,"
             Else
                 If _CalculateSort.isBonded = True Then
                     strFields = strFields + _CalculateSort.Name + "=" + CStr(_CalculateSort.Value) + ","
                 End If
             End If
             If _ShowSort.IsDbNull = True Then
-                strFields &= _ShowSort.Name = "NULL ,"
+                strFields &= _ShowSort.Name + "=NULL ,"
             Else
                 If _ShowSort.isBonded = True Then
                     strFields = strFields + _ShowSort.Name + "=" + CStr(_ShowSort.Value) + ","
                 End If
             End If
             If _EmployeeNezam.IsDbNull = True Then
-                strFields &= _EmployeeNezam.Name = "NULL ,"
+                strFields &= _EmployeeNezam.Name + "=NULL ,"
             Else
                 If _EmployeeNezam.isBonded = True Then
                     strFields = strFields + _EmployeeNezam.Name + "=" + CStr(_EmployeeNezam.Value) + ","
                 End If
             End If
             If _IsReadonly.IsDbNull = True Then
-                strFields &= _IsReadonly.Name = "NULL ,"
+                strFields &= _IsReadonly.Name + "=NULL ,"
             Else
                 If _IsReadonly.isBonded = True Then
-                    strFields = strFields + _IsReadonly.Name + "=" + CStr(_IsReadonly.Value) + ","
+                    strFields = strFields + _IsReadonly.Name + "=" + CStr(IIf(_IsReadonly.Value = True, 1, 0)) + ","
                 End If
             End If
             If _FieldSize.IsDbNull = True Then
-                strFields &= _FieldSize.Name = "NULL ,"
+                strFields &= _FieldSize.Name + "=NULL ,"
             Else
                 If _FieldSize.isBonded = True Then
                     strFields = strFields + _FieldSize.Name + "=" + CStr(_FieldSize.Value) + ","
                 End If
             End If
             If _HasFormula.IsDbNull = True Then
-                strFields &= _HasFormula.Name = "NULL ,"
+                strFields &= _HasFormula.Name + "=NULL ,"
             Else
                 If _HasFormula.isBonded = True Then
                     strFields = strFields + _HasFormula.Name + "=" + CStr(IIf(_HasFormula.Value = True, 1, 0)) + ","
                 End If
             End If
             If _IncludeTax.IsDbNull = True Then
-                strFields &= _IncludeTax.Name = "NULL ,"
+                strFields &= _IncludeTax.Name + "=NULL ,"
             Else
                 If _IncludeTax.isBonded = True Then
                     strFields = strFields + _IncludeTax.Name + "=" + CStr(_IncludeTax.Value) + ","
                 End If
             End If
             If _IncludeInsurance.IsDbNull = True Then
-                strFields &= _IncludeInsurance.Name = "NULL ,"
+                strFields &= _IncludeInsurance.Name + "=NULL ,"
             Else
                 If _IncludeInsurance.isBonded = True Then
                     strFields = strFields + _IncludeInsurance.Name + "=" + CStr(_IncludeInsurance.Value) + ","
                 End If
             End If
             If _Domajazi.IsDbNull = True Then
-                strFields &= _Domajazi.Name = "NULL ,"
+                strFields &= _Domajazi.Name + "=NULL ,"
             Else
                 If _Domajazi.isBonded = True Then
-                    strFields = strFields + _Domajazi.Name + "=" + CStr(_Domajazi.Value) + ","
+                    strFields = strFields + _Domajazi.Name + "=" + CStr(IIf(_Domajazi.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Dosabeghe.IsDbNull = True Then
-                strFields &= _Dosabeghe.Name = "NULL ,"
+                strFields &= _Dosabeghe.Name + "=NULL ,"
             Else
                 If _Dosabeghe.isBonded = True Then
-                    strFields = strFields + _Dosabeghe.Name + "=" + CStr(_Dosabeghe.Value) + ","
+                    strFields = strFields + _Dosabeghe.Name + "=" + CStr(IIf(_Dosabeghe.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Systemtype.IsDbNull = True Then
-                strFields &= _Systemtype.Name = "NULL ,"
+                strFields &= _Systemtype.Name + "=NULL ,"
             Else
                 If _Systemtype.isBonded = True Then
                     strFields = strFields + _Systemtype.Name + "=" + CStr(_Systemtype.Value) + ","
                 End If
             End If
             If _CalculationType.IsDbNull = True Then
-                strFields &= _CalculationType.Name = "NULL ,"
+                strFields &= _CalculationType.Name + "=NULL ,"
             Else
                 If _CalculationType.isBonded = True Then
                     strFields = strFields + _CalculationType.Name + "=" + CStr(_CalculationType.Value) + ","
                 End If
             End If
             If _Dosaver.IsDbNull = True Then
-                strFields &= _Dosaver.Name = "NULL ,"
+                strFields &= _Dosaver.Name + "=NULL ,"
             Else
                 If _Dosaver.isBonded = True Then
-                    strFields = strFields + _Dosaver.Name + "=" + CStr(_Dosaver.Value) + ","
+                    strFields = strFields + _Dosaver.Name + "=" + CStr(IIf(_Dosaver.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Dokarfarma.IsDbNull = True Then
-                strFields &= _Dokarfarma.Name = "NULL ,"
+                strFields &= _Dokarfarma.Name + "=NULL ,"
             Else
                 If _Dokarfarma.isBonded = True Then
-                    strFields = strFields + _Dokarfarma.Name + "=" + CStr(_Dokarfarma.Value) + ","
+                    strFields = strFields + _Dokarfarma.Name + "=" + CStr(IIf(_Dokarfarma.Value = True, 1, 0)) + ","
                 End If
             End If
             If _DoConstant.IsDbNull = True Then
-                strFields &= _DoConstant.Name = "NULL ,"
+                strFields &= _DoConstant.Name + "=NULL ,"
             Else
                 If _DoConstant.isBonded = True Then
-                    strFields = strFields + _DoConstant.Name + "=" + CStr(_DoConstant.Value) + ","
+                    strFields = strFields + _DoConstant.Name + "=" + CStr(IIf(_DoConstant.Value = True, 1, 0)) + ","
                 End If
             End If
             If _Formulatext.IsDbNull = True Then
-                strFields &= _Formulatext.Name = "NULL ,"
+                strFields &= _Formulatext.Name + "=NULL ,"
             Else
                 If _Formulatext.isBonded = True Then
                     strFields = strFields + _Formulatext.Name + "='" + Replace(_Formulatext.Value, "'", "''") + "',"
                 End If
             End If
             If _AccCodeBed.IsDbNull = True Then
-                strFields &= _AccCodeBed.Name = "NULL ,"
+                strFields &= _AccCodeBed.Name + "=NULL ,"
             Else
                 If _AccCodeBed.isBonded = True Then
                     strFields = strFields + _AccCodeBed.Name + "='" + Replace(_AccCodeBed.Value, "'", "''") + "',"
                 End If
             End If
             If _AccCodeBes.IsDbNull = True Then
-                strFields &= _AccCodeBes.Name = "NULL ,"
+                strFields &= _AccCodeBes.Name + "=NULL ,"
             Else
                 If _AccCodeBes.isBonded = True Then
                     strFields = strFields + _AccCodeBes.Name + "='" + Replace(_AccCodeBes.Value, "'", "''") + "',"
                 End If
             End If
             If _AccDescBed.IsDbNull = True Then
-                strFields &= _AccDescBed.Name = "NULL ,"
+                strFields &= _AccDescBed.Name + "=NULL ,"
             Else
                 If _AccDescBed.isBonded = True Then
                     strFields = strFields + _AccDescBed.Name + "='" + Replace(_AccDescBed.Value, "'", "''") + "',"
                 End If
             End If
             If _AccDescBes.IsDbNull = True Then
-                strFields &= _AccDescBes.Name = "NULL ,"
+                strFields &= _AccDescBes.Name + "=NULL ,"
             Else
                 If _AccDescBes.isBonded = True Then
                     strFields = strFields + _AccDescBes.Name + "='" + Replace(_AccDescBes.Value, "'", "''") + "',"
                 End If
             End If
             If _AccTitleBed.IsDbNull = True Then
-                strFields &= _AccTitleBed.Name = "NULL ,"
+                strFields &= _AccTitleBed.Name + "=NULL ,"
             Else
                 If _AccTitleBed.isBonded = True Then
                     strFields = strFields + _AccTitleBed.Name + "='" + Replace(_AccTitleBed.Value, "'", "''") + "',"
                 End If
             End If
             If _AccTitleBes.IsDbNull = True Then
-                strFields &= _AccTitleBes.Name = "NULL ,"
+                strFields &= _AccTitleBes.Name + "=NULL ,"
             Else
                 If _AccTitleBes.isBonded = True Then
                     strFields = strFields + _AccTitleBes.Name + "='" + Replace(_AccTitleBes.Value, "'", "''") + "',"
                 End If
             End If
             If _Has_Print.IsDbNull = True Then
-                strFields &= _Has_Print.Name = "NULL ,"
+                strFields &= _Has_Print.Name + "=NULL ,"
             Else
                 If _Has_Print.isBonded = True Then
-                    strFields = strFields + _Has_Print.Name + "=" + CStr(_Has_Print.Value) + ","
+                    strFields = strFields + _Has_Print.Name + "=" + CStr(IIf(_Has_Print.Value = True, 1, 0)) + ","
                 End If
             End If
             If strFields.EndsWith(",") = True Then

@@ -90,7 +90,7 @@ Public Class Baseinfo
 #Region " ========== IsDbNull ========== "
         Public Property IsDbNullId As Boolean
             Set(ByVal value As Boolean)
-                _Id.Value = value
+                _Id.IsDbNull = value
             End Set
             Get
                 Return _Id.IsDbNull
@@ -99,7 +99,7 @@ Public Class Baseinfo
 
         Public Property IsDbNullDomId As Boolean
             Set(ByVal value As Boolean)
-                _DomId.Value = value
+                _DomId.IsDbNull = value
             End Set
             Get
                 Return _DomId.IsDbNull
@@ -108,7 +108,7 @@ Public Class Baseinfo
 
         Public Property IsDbNullDomiId As Boolean
             Set(ByVal value As Boolean)
-                _DomiId.Value = value
+                _DomiId.IsDbNull = value
             End Set
             Get
                 Return _DomiId.IsDbNull
@@ -117,7 +117,7 @@ Public Class Baseinfo
 
         Public Property IsDbNullBiId As Boolean
             Set(ByVal value As Boolean)
-                _BiID.Value = value
+                _BiID.IsDbNull = value
             End Set
             Get
                 Return _BiID.IsDbNull
@@ -126,7 +126,7 @@ Public Class Baseinfo
 
         Public Property IsDbNullCode As Boolean
             Set(ByVal value As Boolean)
-                _Code.Value = value
+                _Code.IsDbNull = value
             End Set
             Get
                 Return _Code.IsDbNull
@@ -135,7 +135,7 @@ Public Class Baseinfo
 
         Public Property IsDbNullTitle As Boolean
             Set(ByVal value As Boolean)
-                _Title.Value = value
+                _Title.IsDbNull = value
             End Set
             Get
                 Return _Title.IsDbNull

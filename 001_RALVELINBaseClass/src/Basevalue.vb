@@ -79,7 +79,7 @@ Public Class Basevalue
 #Region " ========== IsDbNull ========== "
         Public Property IsDbNullId As Boolean
             Set(ByVal value As Boolean)
-                _Id.Value = value
+                _Id.IsDbNull = value
             End Set
             Get
                 Return _Id.IsDbNull
@@ -88,7 +88,7 @@ Public Class Basevalue
 
         Public Property IsDbNullBsiId As Boolean
             Set(ByVal value As Boolean)
-                _BsiId.Value = value
+                _BsiId.IsDbNull = value
             End Set
             Get
                 Return _BsiId.IsDbNull
@@ -97,7 +97,7 @@ Public Class Basevalue
 
         Public Property IsDbNullValue As Boolean
             Set(ByVal value As Boolean)
-                _Value.Value = value
+                _Value.IsDbNull = value
             End Set
             Get
                 Return _Value.IsDbNull
@@ -106,7 +106,7 @@ Public Class Basevalue
 
         Public Property IsDbNullFromDate As Boolean
             Set(ByVal value As Boolean)
-                _FromDate.Value = value
+                _FromDate.IsDbNull = value
             End Set
             Get
                 Return _FromDate.IsDbNull
@@ -115,7 +115,7 @@ Public Class Basevalue
 
         Public Property IsDbNullToDate As Boolean
             Set(ByVal value As Boolean)
-                _ToDate.Value = value
+                _ToDate.IsDbNull = value
             End Set
             Get
                 Return _ToDate.IsDbNull

@@ -154,6 +154,11 @@ Public Class Common
         nTemp = nTemp + nMonth \ 12
         nMonth = nMonth Mod 12
 
+        If nMonth < 0 Then
+            nMonth = nMonth + 12
+            nTemp = nTemp - 1
+        End If
+
         If nMonth = 0 Then
             nMonth = 12
             nTemp = nTemp - 1

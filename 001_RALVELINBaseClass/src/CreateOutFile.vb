@@ -350,13 +350,6 @@ Public Class Createoutfile
             Dim strField As String = " UPDATE " & _TableName & " SET "
 
 
-            If _Id.IsDbNull = True Then
-                strField += _Id.Name & "=NULL ,"
-            Else
-                If _Id.isBonded = True Then
-                    strField += _Id.Name & "=" & _Id.Value & ","
-                End If
-            End If
             If _CfId.IsDbNull = True Then
                 strField += _CfId.Name & "=NULL ,"
             Else

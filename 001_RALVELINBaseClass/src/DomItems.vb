@@ -78,7 +78,7 @@ Public Class DomItems
                 Return _DomId.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _DomId.Value = value
+                _DomId.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDomCode() As Boolean
@@ -86,7 +86,7 @@ Public Class DomItems
                 Return _DomCode.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _DomCode.Value = value
+                _DomCode.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDomTitle() As Boolean
@@ -94,7 +94,7 @@ Public Class DomItems
                 Return _DomTitle.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _DomTitle.Value = value
+                _DomTitle.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullId() As Boolean
@@ -102,7 +102,7 @@ Public Class DomItems
                 Return _Id.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Id.Value = value
+                _Id.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullCode() As Boolean
@@ -110,7 +110,7 @@ Public Class DomItems
                 Return _Code.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Code.Value = value
+                _Code.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullTitle() As Boolean
@@ -118,7 +118,7 @@ Public Class DomItems
                 Return _Title.IsDbNull
             End Get
             Set(ByVal value As Boolean)
-                _Title.Value = value
+                _Title.IsDbNull = value
             End Set
         End Property
         Public Function Insert() As Int64
@@ -193,7 +193,7 @@ Public Class DomItems
             Dim Str1 As String = "UPDATE " & _TableName & " SET "
 
             If (_DomId.IsDbNull = True) Then
-                Str1 &= _DomId.Name = "NULL ,"
+                Str1 &= _DomId.Name & " = NULL ,"
             Else
                 If (_DomId.isBonded) Then
                     Str1 += _DomId.Name & "=" & _DomId.Value & ","
@@ -201,7 +201,7 @@ Public Class DomItems
             End If
 
             If (_DomCode.IsDbNull = True) Then
-                Str1 &= _DomCode.Name = "NULL ,"
+                Str1 &= _DomCode.Name & " = NULL ,"
             Else
                 If (_DomCode.isBonded) Then
                     Str1 += _DomCode.Name & "=" & _DomCode.Value & ","
@@ -209,7 +209,7 @@ Public Class DomItems
             End If
 
             If (_DomTitle.IsDbNull = True) Then
-                Str1 &= _DomTitle.Name = "NULL ,"
+                Str1 &= _DomTitle.Name & " = NULL ,"
             Else
                 If (_DomTitle.isBonded) Then
                     Str1 += _DomTitle.Name & "='" & Replace(_DomTitle.Value, "'", "''") & "',"
@@ -217,7 +217,7 @@ Public Class DomItems
             End If
 
             If (_Code.IsDbNull = True) Then
-                Str1 &= _Code.Name = "NULL ,"
+                Str1 &= _Code.Name & " = NULL ,"
             Else
                 If (_Code.isBonded) Then
                     Str1 += _Code.Name & "=" & _Code.Value & ","
@@ -225,7 +225,7 @@ Public Class DomItems
             End If
 
             If (_Title.IsDbNull = True) Then
-                Str1 &= _Title.Name = "NULL ,"
+                Str1 &= _Title.Name & " = NULL ,"
             Else
                 If (_Title.isBonded) Then
                     Str1 += _Title.Name & "='" & Replace(_Title.Value, "'", "''") & "',"
@@ -264,6 +264,7 @@ Public Class DomItems
             End If
 
             Edit(pId)
+            Return pId
 
         End Function
 
@@ -272,7 +273,7 @@ Public Class DomItems
             Dim Str1 As String = " UPDATE " & _TableName & " SET "
 
             If (_DomId.IsDbNull = True) Then
-                Str1 &= _DomId.Name = "NULL ,"
+                Str1 &= _DomId.Name & " = NULL ,"
             Else
                 If (_DomId.isBonded) Then
                     Str1 += _DomId.Name & "=" & _DomId.Value & ","
@@ -280,7 +281,7 @@ Public Class DomItems
             End If
 
             If (_DomCode.IsDbNull = True) Then
-                Str1 &= _DomCode.Name = "NULL ,"
+                Str1 &= _DomCode.Name & " = NULL ,"
             Else
                 If (_DomCode.isBonded) Then
                     Str1 += _DomCode.Name & "=" & _DomCode.Value & ","
@@ -288,7 +289,7 @@ Public Class DomItems
             End If
 
             If (_DomTitle.IsDbNull = True) Then
-                Str1 &= _DomTitle.Name = "NULL ,"
+                Str1 &= _DomTitle.Name & " = NULL ,"
             Else
                 If (_DomTitle.isBonded) Then
                     Str1 += _DomTitle.Name & "='" & Replace(_DomTitle.Value, "'", "''") & "',"
@@ -296,7 +297,7 @@ Public Class DomItems
             End If
 
             If (_Id.IsDbNull = True) Then
-                Str1 &= _Id.Name = "NULL ,"
+                Str1 &= _Id.Name & " = NULL ,"
             Else
                 If (_Id.isBonded) Then
                     Str1 += _Id.Name & "=" & _Id.Value & ","
@@ -304,7 +305,7 @@ Public Class DomItems
             End If
 
             If (_Code.IsDbNull = True) Then
-                Str1 &= _Code.Name = "NULL ,"
+                Str1 &= _Code.Name & " = NULL ,"
             Else
                 If (_Code.isBonded) Then
                     Str1 += _Code.Name & "=" & _Code.Value & ","
@@ -312,7 +313,7 @@ Public Class DomItems
             End If
 
             If (_Title.IsDbNull = True) Then
-                Str1 &= _Title.Name = "NULL ,"
+                Str1 &= _Title.Name & " = NULL ,"
             Else
                 If (_Title.isBonded) Then
                     Str1 += _Title.Name & "='" & Replace(_Title.Value, "'", "''") & "',"

@@ -82,7 +82,7 @@ Public Class DomainItems
                 Return _Id.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _Id.Value = Value
+                _Id.IsDbNull = Value
             End Set
         End Property
 
@@ -91,7 +91,7 @@ Public Class DomainItems
                 Return _DomId.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _DomId.Value = Value
+                _DomId.IsDbNull = Value
             End Set
         End Property
 
@@ -100,7 +100,7 @@ Public Class DomainItems
                 Return _Code.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _Code.Value = Value
+                _Code.IsDbNull = Value
             End Set
         End Property
 
@@ -109,7 +109,7 @@ Public Class DomainItems
                 Return _Title.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _Title.Value = Value
+                _Title.IsDbNull = Value
             End Set
         End Property
 
@@ -118,7 +118,7 @@ Public Class DomainItems
                 Return _Comment.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _Comment.Value = Value
+                _Comment.IsDbNull = Value
             End Set
         End Property
         Public Function Insert() As Long
@@ -258,6 +258,7 @@ Public Class DomainItems
             End If
 
             Edit(pId)
+            Return pId
 
         End Function
 

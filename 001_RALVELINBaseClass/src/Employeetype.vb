@@ -139,7 +139,7 @@ Public Class Employeetype
             Dim Str1 As String = " UPDATE " & _TableName & " SET "
 
             If (_Id.IsDbNull = True) Then
-                Str1 &= _Id.Name = "NULL ,"
+                Str1 &= _Id.Name & "=NULL,"
             Else
                 If (_Id.isBonded) Then
                     Str1 += _Id.Name & "=" & _Id.Value & ","
@@ -147,7 +147,7 @@ Public Class Employeetype
             End If
 
             If (_BinfoId.IsDbNull = True) Then
-                Str1 &= _BinfoId.Name = "NULL ,"
+                Str1 &= _BinfoId.Name & "=NULL,"
             Else
                 If (_BinfoId.isBonded) Then
                     Str1 += _BinfoId.Name & "=" & _BinfoId.Value & ","
@@ -155,7 +155,7 @@ Public Class Employeetype
             End If
 
             If (_Code.IsDbNull = True) Then
-                Str1 &= _Code.Name = "NULL ,"
+                Str1 &= _Code.Name & "=NULL,"
             Else
                 If (_Code.isBonded) Then
                     Str1 += _Code.Name & "=" & _Code.Value & ","
@@ -163,7 +163,7 @@ Public Class Employeetype
             End If
 
             If (_Typeworkday.IsDbNull = True) Then
-                Str1 &= _Typeworkday.Name = "NULL ,"
+                Str1 &= _Typeworkday.Name & "=NULL,"
             Else
                 If (_Typeworkday.isBonded) Then
                     Str1 += _Typeworkday.Name & "=" & _Typeworkday.Value & ","
@@ -171,7 +171,7 @@ Public Class Employeetype
             End If
 
             If (_NumWorkday.IsDbNull = True) Then
-                Str1 &= _NumWorkday.Name = "NULL ,"
+                Str1 &= _NumWorkday.Name & "=NULL,"
             Else
                 If (_NumWorkday.isBonded) Then
                     Str1 += _NumWorkday.Name & "=" & _NumWorkday.Value & ","
@@ -179,7 +179,7 @@ Public Class Employeetype
             End If
 
             If (_Insurancestatus.IsDbNull = True) Then
-                Str1 &= _Insurancestatus.Name = "NULL ,"
+                Str1 &= _Insurancestatus.Name & "=NULL,"
             Else
                 If (_Insurancestatus.isBonded) Then
                     Str1 += _Insurancestatus.Name & "=" & _Insurancestatus.Value & ","
@@ -187,7 +187,7 @@ Public Class Employeetype
             End If
 
             If (_Taxstatus.IsDbNull = True) Then
-                Str1 &= _Taxstatus.Name = "NULL ,"
+                Str1 &= _Taxstatus.Name & "=NULL,"
             Else
                 If (_Taxstatus.isBonded) Then
                     Str1 += _Taxstatus.Name & "=" & _Taxstatus.Value & ","

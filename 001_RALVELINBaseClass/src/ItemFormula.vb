@@ -114,7 +114,7 @@ Public Class ItemFormula
 				Return _Id.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_Id.Value = value 
+				_Id.IsDbNull = value 
 			End Set
 		End Property
 		Public Property IsDbNullCfId() As Boolean
@@ -122,7 +122,7 @@ Public Class ItemFormula
 				Return _CfId.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_CfId.Value = value 
+				_CfId.IsDbNull = value 
 			End Set
 		End Property
 		Public Property IsDbNullName() As Boolean
@@ -130,7 +130,7 @@ Public Class ItemFormula
 				Return _Name.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_Name.Value = value
+				_Name.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullFieldFrsName() As Boolean
@@ -138,7 +138,7 @@ Public Class ItemFormula
 				Return _FieldFrsName.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_FieldFrsName.Value = value
+				_FieldFrsName.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullFieldEngName() As Boolean
@@ -146,7 +146,7 @@ Public Class ItemFormula
 				Return _FieldEngName.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_FieldEngName.Value = value
+				_FieldEngName.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullNameoutfile() As Boolean
@@ -154,7 +154,7 @@ Public Class ItemFormula
 				Return _Nameoutfile.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_Nameoutfile.Value = value
+				_Nameoutfile.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullFormulaType() As Boolean
@@ -162,7 +162,7 @@ Public Class ItemFormula
 				Return _FormulaType.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_FormulaType.Value = value
+				_FormulaType.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullFormula() As Boolean
@@ -170,7 +170,7 @@ Public Class ItemFormula
 				Return _Formula.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_Formula.Value = value
+				_Formula.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullFormula_Translate() As Boolean
@@ -178,7 +178,7 @@ Public Class ItemFormula
 				Return _Formula_Translate.IsDbNull
 			End Get
 			Set(ByVal value As Boolean)
-				_Formula_Translate.Value = value
+				_Formula_Translate.IsDbNull = value
 			End Set
 		End Property
 		Public Function Insert() As Long
@@ -239,14 +239,14 @@ Public Class ItemFormula
 		End Function
 		Public Sub Edit(ByVal pId As Long) 
 			Dim strSql As String = "UPDATE " & _TableName & " SET "
-            If _CfId.IsDbNull Then strSql &= (_CfId.Name = "NULL ,") Else If _CfId.isBonded Then strSql &= _CfId.Name & "=" & _CfId.Value & ","
-            If _Name.IsDbNull Then strSql &= (_Name.Name = "NULL ,") Else If _Name.isBonded Then strSql &= _Name.Name & "='" & Replace(_Name.Value, "'", "''") & "',"
-            If _FieldFrsName.IsDbNull Then strSql &= (_FieldFrsName.Name = "NULL ,") Else If _FieldFrsName.isBonded Then strSql &= _FieldFrsName.Name & "='" & Replace(_FieldFrsName.Value, "'", "''") & "',"
-            If _FieldEngName.IsDbNull Then strSql &= (_FieldEngName.Name = "NULL ,") Else If _FieldEngName.isBonded Then strSql &= _FieldEngName.Name & "='" & Replace(_FieldEngName.Value, "'", "''") & "',"
-            If _Nameoutfile.IsDbNull Then strSql &= (_Nameoutfile.Name = "NULL ,") Else If _Nameoutfile.isBonded Then strSql &= _Nameoutfile.Name & "='" & Replace(_Nameoutfile.Value, "'", "''") & "',"
-            If _FormulaType.IsDbNull Then strSql &= (_FormulaType.Name = "NULL ,") Else If _FormulaType.isBonded Then strSql &= _FormulaType.Name & "='" & _FormulaType.Value & "',"
-            If _Formula.IsDbNull Then strSql &= (_Formula.Name = "NULL ,") Else If _Formula.isBonded Then strSql &= _Formula.Name & "='" & Replace(_Formula.Value, "'", "''") & "',"
-            If _Formula_Translate.IsDbNull Then strSql &= (_Formula_Translate.Name = "NULL ,") Else If _Formula_Translate.isBonded Then strSql &= _Formula_Translate.Name & "='" & Replace(_Formula_Translate.Value, "'", "''") & "',"
+            If _CfId.IsDbNull Then strSql &= _CfId.Name & "=NULL," Else If _CfId.isBonded Then strSql &= _CfId.Name & "=" & _CfId.Value & ","
+            If _Name.IsDbNull Then strSql &= _Name.Name & "=NULL," Else If _Name.isBonded Then strSql &= _Name.Name & "='" & Replace(_Name.Value, "'", "''") & "',"
+            If _FieldFrsName.IsDbNull Then strSql &= _FieldFrsName.Name & "=NULL," Else If _FieldFrsName.isBonded Then strSql &= _FieldFrsName.Name & "='" & Replace(_FieldFrsName.Value, "'", "''") & "',"
+            If _FieldEngName.IsDbNull Then strSql &= _FieldEngName.Name & "=NULL," Else If _FieldEngName.isBonded Then strSql &= _FieldEngName.Name & "='" & Replace(_FieldEngName.Value, "'", "''") & "',"
+            If _Nameoutfile.IsDbNull Then strSql &= _Nameoutfile.Name & "=NULL," Else If _Nameoutfile.isBonded Then strSql &= _Nameoutfile.Name & "='" & Replace(_Nameoutfile.Value, "'", "''") & "',"
+            If _FormulaType.IsDbNull Then strSql &= _FormulaType.Name & "=NULL," Else If _FormulaType.isBonded Then strSql &= _FormulaType.Name & "='" & _FormulaType.Value & "',"
+            If _Formula.IsDbNull Then strSql &= _Formula.Name & "=NULL," Else If _Formula.isBonded Then strSql &= _Formula.Name & "='" & Replace(_Formula.Value, "'", "''") & "',"
+            If _Formula_Translate.IsDbNull Then strSql &= _Formula_Translate.Name & "=NULL," Else If _Formula_Translate.isBonded Then strSql &= _Formula_Translate.Name & "='" & Replace(_Formula_Translate.Value, "'", "''") & "',"
             If strSql.EndsWith(",") Then strSql = Mid(strSql, 1, Len(strSql) - 1)
 
 			E_Data.ExecuteNonquery(Nothing, strSql & " WHERE ID =" & pId )
@@ -262,18 +262,19 @@ Public Class ItemFormula
 			If pFormula <> "" Then Formula = pFormula
 			If pFormula_Translate <> "" Then Formula_TransLate = pFormula_Translate
 			Edit(pId) 
+			Return pId
 		End Function
 		Public Sub Edit(ByVal Condition As String) 
 			Dim strSql As String = " UPDATE " & _TableName & " SET "
-            If _Id.IsDbNull Then strSql &= (_Id.Name = "NULL ,") Else If _Id.isBonded Then strSql &= _Id.Name & "=" & _Id.Value & ","
-            If _CfId.IsDbNull Then strSql &= (_CfId.Name = "NULL ,") Else If _CfId.isBonded Then strSql &= _CfId.Name & "=" & _CfId.Value & ","
-            If _Name.IsDbNull Then strSql &= (_Name.Name = "NULL ,") Else If _Name.isBonded Then strSql &= _Name.Name & "='" & Replace(_Name.Value, "'", "''") & "',"
-            If _FieldFrsName.IsDbNull Then strSql &= (_FieldFrsName.Name = "NULL ,") Else If _FieldFrsName.isBonded Then strSql &= _FieldFrsName.Name & "='" & Replace(_FieldFrsName.Value, "'", "''") & "',"
-            If _FieldEngName.IsDbNull Then strSql &= (_FieldEngName.Name = "NULL ,") Else If _FieldEngName.isBonded Then strSql &= _FieldEngName.Name & "='" & Replace(_FieldEngName.Value, "'", "''") & "',"
-            If _Nameoutfile.IsDbNull Then strSql &= (_Nameoutfile.Name = "NULL ,") Else If _Nameoutfile.isBonded Then strSql &= _Nameoutfile.Name & "='" & Replace(_Nameoutfile.Value, "'", "''") & "',"
-            If _FormulaType.IsDbNull Then strSql &= (_FormulaType.Name = "NULL ,") Else If _FormulaType.isBonded Then strSql &= _FormulaType.Name & "='" & _FormulaType.Value & "',"
-            If _Formula.IsDbNull Then strSql &= (_Formula.Name = "NULL ,") Else If _Formula.isBonded Then strSql &= _Formula.Name & "='" & Replace(_Formula.Value, "'", "''") & "',"
-            If _Formula_Translate.IsDbNull Then strSql &= (_Formula_Translate.Name = "NULL ,") Else If _Formula_Translate.isBonded Then strSql &= _Formula_Translate.Name & "='" & Replace(_Formula_Translate.Value, "'", "''") & "',"
+            If _Id.IsDbNull Then strSql &= _Id.Name & "=NULL," Else If _Id.isBonded Then strSql &= _Id.Name & "=" & _Id.Value & ","
+            If _CfId.IsDbNull Then strSql &= _CfId.Name & "=NULL," Else If _CfId.isBonded Then strSql &= _CfId.Name & "=" & _CfId.Value & ","
+            If _Name.IsDbNull Then strSql &= _Name.Name & "=NULL," Else If _Name.isBonded Then strSql &= _Name.Name & "='" & Replace(_Name.Value, "'", "''") & "',"
+            If _FieldFrsName.IsDbNull Then strSql &= _FieldFrsName.Name & "=NULL," Else If _FieldFrsName.isBonded Then strSql &= _FieldFrsName.Name & "='" & Replace(_FieldFrsName.Value, "'", "''") & "',"
+            If _FieldEngName.IsDbNull Then strSql &= _FieldEngName.Name & "=NULL," Else If _FieldEngName.isBonded Then strSql &= _FieldEngName.Name & "='" & Replace(_FieldEngName.Value, "'", "''") & "',"
+            If _Nameoutfile.IsDbNull Then strSql &= _Nameoutfile.Name & "=NULL," Else If _Nameoutfile.isBonded Then strSql &= _Nameoutfile.Name & "='" & Replace(_Nameoutfile.Value, "'", "''") & "',"
+            If _FormulaType.IsDbNull Then strSql &= _FormulaType.Name & "=NULL," Else If _FormulaType.isBonded Then strSql &= _FormulaType.Name & "='" & _FormulaType.Value & "',"
+            If _Formula.IsDbNull Then strSql &= _Formula.Name & "=NULL," Else If _Formula.isBonded Then strSql &= _Formula.Name & "='" & Replace(_Formula.Value, "'", "''") & "',"
+            If _Formula_Translate.IsDbNull Then strSql &= _Formula_Translate.Name & "=NULL," Else If _Formula_Translate.isBonded Then strSql &= _Formula_Translate.Name & "='" & Replace(_Formula_Translate.Value, "'", "''") & "',"
             If strSql.EndsWith(",") Then strSql = Mid(strSql, 1, Len(strSql) - 1)
 
 			E_Data.ExecuteNonquery(Nothing, strSql & " WHERE " & Condition )

@@ -1011,7 +1011,7 @@ Public Class People
 
            If _KarkardNumType.isBonded Then
                str = str + _KarkardNumType.Name + ","
-               Values += "'" & _KarkardNumType.Value & "',"
+               Values += "'" & _KarkardNumType.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',"
            End If
 
            If _Code_User.isBonded Then
@@ -1352,7 +1352,7 @@ Public Class People
            If _KarkardNumType.IsDbNull Then
                str += _KarkardNumType.Name + "=NULL ,"
            Else
-               If _KarkardNumType.isBonded Then str += _KarkardNumType.Name + "='" & _KarkardNumType.Value & "',"
+               If _KarkardNumType.isBonded Then str += _KarkardNumType.Name + "='" & _KarkardNumType.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & "',"
            End If
 
 

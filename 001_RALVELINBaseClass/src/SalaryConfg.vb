@@ -109,7 +109,7 @@ Public Class SalaryConfg
 				Return _Id.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_Id.Value = value
+				_Id.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullItemname() As Boolean
@@ -117,7 +117,7 @@ Public Class SalaryConfg
 				Return _Itemname.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_Itemname.Value = value
+				_Itemname.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullItemeng() As Boolean
@@ -125,7 +125,7 @@ Public Class SalaryConfg
 				Return _Itemeng.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_Itemeng.Value = value
+				_Itemeng.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullCode() As Boolean
@@ -133,7 +133,7 @@ Public Class SalaryConfg
 				Return _Code.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_Code.Value = value
+				_Code.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullItemvalue() As Boolean
@@ -141,7 +141,7 @@ Public Class SalaryConfg
 				Return _Itemvalue.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_Itemvalue.Value = value
+				_Itemvalue.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullStartDate() As Boolean
@@ -149,7 +149,7 @@ Public Class SalaryConfg
 				Return _StartDate.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_StartDate.Value = value
+				_StartDate.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullEndDate() As Boolean
@@ -157,7 +157,7 @@ Public Class SalaryConfg
 				Return _EndDate.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_EndDate.Value = value
+				_EndDate.IsDbNull = value
 			End Set
 		End Property
 		Public Property IsDbNullDescriptions() As Boolean
@@ -165,7 +165,7 @@ Public Class SalaryConfg
 				Return _Descriptions.IsDbNull
 			End Get
 			Set(value As Boolean)
-				_Descriptions.Value = value
+				_Descriptions.IsDbNull = value
 			End Set
 		End Property
 

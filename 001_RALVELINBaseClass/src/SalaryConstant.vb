@@ -169,7 +169,7 @@ Public Class SalaryConstant
                 Return _Id.IsDbNull
             End Get
             Set(value As Boolean)
-                _Id.Value = value
+                _Id.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullPeoId() As Boolean
@@ -177,7 +177,7 @@ Public Class SalaryConstant
                 Return _PeoId.IsDbNull
             End Get
             Set(value As Boolean)
-                _PeoId.Value = value
+                _PeoId.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullAI_ID() As Boolean
@@ -185,7 +185,7 @@ Public Class SalaryConstant
                 Return _AI_ID.IsDbNull
             End Get
             Set(value As Boolean)
-                _AI_ID.Value = value
+                _AI_ID.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullEmp() As Boolean
@@ -193,7 +193,7 @@ Public Class SalaryConstant
                 Return _Emp.IsDbNull
             End Get
             Set(value As Boolean)
-                _Emp.Value = value
+                _Emp.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullShId() As Boolean
@@ -201,7 +201,7 @@ Public Class SalaryConstant
                 Return _ShId.IsDbNull
             End Get
             Set(value As Boolean)
-                _ShId.Value = value
+                _ShId.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullFromdate() As Boolean
@@ -209,7 +209,7 @@ Public Class SalaryConstant
                 Return _Fromdate.IsDbNull
             End Get
             Set(value As Boolean)
-                _Fromdate.Value = value
+                _Fromdate.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullTodate() As Boolean
@@ -217,7 +217,7 @@ Public Class SalaryConstant
                 Return _Todate.IsDbNull
             End Get
             Set(value As Boolean)
-                _Todate.Value = value
+                _Todate.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDescInBijack() As Boolean
@@ -225,7 +225,7 @@ Public Class SalaryConstant
                 Return _DescInBijack.IsDbNull
             End Get
             Set(value As Boolean)
-                _DescInBijack.Value = value
+                _DescInBijack.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullDescriptions() As Boolean
@@ -233,7 +233,7 @@ Public Class SalaryConstant
                 Return _Descriptions.IsDbNull
             End Get
             Set(value As Boolean)
-                _Descriptions.Value = value
+                _Descriptions.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullTotalprice() As Boolean
@@ -241,7 +241,7 @@ Public Class SalaryConstant
                 Return _Totalprice.IsDbNull
             End Get
             Set(value As Boolean)
-                _Totalprice.Value = value
+                _Totalprice.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullReturnprice() As Boolean
@@ -249,7 +249,7 @@ Public Class SalaryConstant
                 Return _Returnprice.IsDbNull
             End Get
             Set(value As Boolean)
-                _Returnprice.Value = value
+                _Returnprice.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullRemainder() As Boolean
@@ -257,7 +257,7 @@ Public Class SalaryConstant
                 Return _Remainder.IsDbNull
             End Get
             Set(value As Boolean)
-                _Remainder.Value = value
+                _Remainder.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullPaymentprice() As Boolean
@@ -265,7 +265,7 @@ Public Class SalaryConstant
                 Return _Paymentprice.IsDbNull
             End Get
             Set(value As Boolean)
-                _Paymentprice.Value = value
+                _Paymentprice.IsDbNull = value
             End Set
         End Property
         Public Property IsDbNullStatus() As Boolean
@@ -273,7 +273,7 @@ Public Class SalaryConstant
                 Return _Status.IsDbNull
             End Get
             Set(value As Boolean)
-                _Status.Value = value
+                _Status.IsDbNull = value
             End Set
         End Property
         Public Function Insert() As Long
@@ -319,7 +319,7 @@ Public Class SalaryConstant
             End If
             If _Returnprice.isBonded = True Then
                 SqlInsertScript = SqlInsertScript & _Returnprice.Name & ","
-                SqlValues = SqlValues & _Returnprice.Value & ","
+                SqlValues = SqlValues & _Returnprice.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             End If
             If _Remainder.isBonded = True Then
                 SqlInsertScript = SqlInsertScript & _Remainder.Name & ","
@@ -450,7 +450,7 @@ Public Class SalaryConstant
                 sSqlUpdate &= _Returnprice.Name & "=NULL ,"
             Else
                 If _Returnprice.isBonded = True Then
-                    sSqlUpdate = sSqlUpdate & _Returnprice.Name & "=" & _Returnprice.Value & ","
+                    sSqlUpdate = sSqlUpdate & _Returnprice.Name & "=" & _Returnprice.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 End If
             End If
             If _Remainder.IsDbNull = True Then
@@ -596,7 +596,7 @@ Public Class SalaryConstant
                 sSqlUpdate &= _Returnprice.Name & "=NULL ,"
             Else
                 If _Returnprice.isBonded = True Then
-                    sSqlUpdate = sSqlUpdate & _Returnprice.Name & "=" & _Returnprice.Value & ","
+                    sSqlUpdate = sSqlUpdate & _Returnprice.Name & "=" & _Returnprice.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 End If
             End If
             If _Remainder.IsDbNull = True Then

@@ -126,7 +126,7 @@ Public Class SalaryHeader
                 IsDbNullId = _Id.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _Id.Value = Value
+                _Id.IsDbNull = Value
             End Set
         End Property
 
@@ -135,7 +135,7 @@ Public Class SalaryHeader
                 IsDbNullYearmonth = _Yearmonth.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _Yearmonth.Value = Value
+                _Yearmonth.IsDbNull = Value
             End Set
         End Property
 
@@ -144,7 +144,7 @@ Public Class SalaryHeader
                 IsDbNullComputeType = _ComputeType.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _ComputeType.Value = Value
+                _ComputeType.IsDbNull = Value
             End Set
         End Property
 
@@ -153,7 +153,7 @@ Public Class SalaryHeader
                 IsDbNullVoucherNo = _VoucherNo.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _VoucherNo.Value = Value
+                _VoucherNo.IsDbNull = Value
             End Set
         End Property
 
@@ -162,7 +162,7 @@ Public Class SalaryHeader
                 IsDbNullStatus = _Status.IsDbNull
             End Get
             Set(ByVal Value As Boolean)
-                _Status.Value = Value
+                _Status.IsDbNull = Value
             End Set
         End Property
 
@@ -225,7 +225,7 @@ Public Class SalaryHeader
             SQL = "UPDATE " & _TableName & " SET "
 
             If _Yearmonth.IsDbNull Then
-                SQL = SQL & (_Yearmonth.Name = "NULL ,")
+                SQL = SQL & _Yearmonth.Name & "=NULL,"
             Else
                 If _Yearmonth.isBonded Then
                     SQL = SQL & _Yearmonth.Name & "='" & Replace(_Yearmonth.Value, "'", "''") & "',"
@@ -233,7 +233,7 @@ Public Class SalaryHeader
             End If
 
             If _ComputeType.IsDbNull Then
-                SQL = SQL & (_ComputeType.Name = "NULL ,")
+                SQL = SQL & _ComputeType.Name & "=NULL,"
             Else
                 If _ComputeType.isBonded Then
                     SQL = SQL & _ComputeType.Name & "=" & _ComputeType.Value & ","
@@ -241,7 +241,7 @@ Public Class SalaryHeader
             End If
 
             If _VoucherNo.IsDbNull Then
-                SQL = SQL & (_VoucherNo.Name = "NULL ,")
+                SQL = SQL & _VoucherNo.Name & "=NULL,"
             Else
                 If _VoucherNo.isBonded Then
                     SQL = SQL & _VoucherNo.Name & "=" & _VoucherNo.Value & ","
@@ -249,7 +249,7 @@ Public Class SalaryHeader
             End If
 
             If _Status.IsDbNull Then
-                SQL = SQL & (_Status.Name = "NULL ,")
+                SQL = SQL & _Status.Name & "=NULL,"
             Else
                 If _Status.isBonded Then
                     SQL = SQL & _Status.Name & "=" & _Status.Value & ","
@@ -283,7 +283,7 @@ Public Class SalaryHeader
             SQL = " UPDATE " & _TableName & " SET "
 
             If _Id.IsDbNull Then
-                SQL = SQL & (_Id.Name = "NULL ,")
+                SQL = SQL & _Id.Name & "=NULL,"
             Else
                 If _Id.isBonded Then
                     SQL = SQL & _Id.Name & "=" & _Id.Value & ","
@@ -291,7 +291,7 @@ Public Class SalaryHeader
             End If
 
             If _Yearmonth.IsDbNull Then
-                SQL = SQL & (_Yearmonth.Name = "NULL ,")
+                SQL = SQL & _Yearmonth.Name & "=NULL,"
             Else
                 If _Yearmonth.isBonded Then
                     SQL = SQL & _Yearmonth.Name & "='" & Replace(_Yearmonth.Value, "'", "''") & "',"
@@ -299,7 +299,7 @@ Public Class SalaryHeader
             End If
 
             If _ComputeType.IsDbNull Then
-                SQL = SQL & (_ComputeType.Name = "NULL ,")
+                SQL = SQL & _ComputeType.Name & "=NULL,"
             Else
                 If _ComputeType.isBonded Then
                     SQL = SQL & _ComputeType.Name & "=" & _ComputeType.Value & ","
@@ -307,7 +307,7 @@ Public Class SalaryHeader
             End If
 
             If _VoucherNo.IsDbNull Then
-                SQL = SQL & (_VoucherNo.Name = "NULL ,")
+                SQL = SQL & _VoucherNo.Name & "=NULL,"
             Else
                 If _VoucherNo.isBonded Then
                     SQL = SQL & _VoucherNo.Name & "=" & _VoucherNo.Value & ","
@@ -315,7 +315,7 @@ Public Class SalaryHeader
             End If
 
             If _Status.IsDbNull Then
-                SQL = SQL & (_Status.Name = "NULL ,")
+                SQL = SQL & _Status.Name & "=NULL,"
             Else
                 If _Status.isBonded Then
                     SQL = SQL & _Status.Name & "=" & _Status.Value & ","

@@ -256,7 +256,7 @@ Public Class SalaryTimecard
 
             If _Overhour.isBonded Then
                 sql_STR = sql_STR & _Overhour.Name & ","
-                sql_Value = sql_Value & _Overhour.Value & ","
+                sql_Value = sql_Value & _Overhour.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             End If
 
             If _Missionday.isBonded Then
@@ -383,7 +383,7 @@ Public Class SalaryTimecard
                 sql_STR = sql_STR & _Overhour.Name & "=NULL ,"
             Else
                 If _Overhour.isBonded Then
-                    sql_STR = sql_STR & _Overhour.Name & "=" & _Overhour.Value & ","
+                    sql_STR = sql_STR & _Overhour.Name & "=" & _Overhour.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 End If
             End If
 

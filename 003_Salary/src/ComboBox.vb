@@ -27,7 +27,7 @@ Public Class ComboBox
                 If vDataTable.Columns(DisplayMember).DataType Is GetType(String) Then
                     Drw(DisplayMember) = IIf(TextEmpty <> "", TextEmpty, "(نامشخص)")
                 Else
-                    Drw(DisplayMember) = Nothing
+                    Drw(DisplayMember) = DBNull.Value
                 End If
                 Drw.EndEdit()
 
@@ -54,7 +54,7 @@ Public Class ComboBox
                 If Me.DataSource Is Nothing Then
                     Return Nothing
                 Else
-                    If CType(Me.DataSource, DataTable).Rows.Count = 0 Then
+                    If TypeOf Me.DataSource Is DataTable AndAlso CType(Me.DataSource, DataTable).Rows.Count = 0 Then
                         Return Nothing
                     Else
                         If Me.DataSource.GetType Is GetType(DataTable) Then

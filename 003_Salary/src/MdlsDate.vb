@@ -65,9 +65,9 @@ Module MdlsDate
     Public Function Mdl_Date_To_Miladi(xDate As String, xTime As String) As DateTime
         Dim TObjDate() = Split(xDate, "/")
         Dim TObjTime() = Split(xTime, ":")
-        ' An hour above 24 or a minute above 59 falls back to 0 instead of failing; Val also gives
+        ' An hour above 23 or a minute above 59 falls back to 0 instead of failing; Val also gives
         ' 0 for non-numeric text.
-        If Val(TObjTime(0)) > 24 Then TObjTime(0) = "0"
+        If Val(TObjTime(0)) > 23 Then TObjTime(0) = "0"
         If Val(TObjTime(1)) > 59 Then TObjTime(1) = "0"
 
         Dim xfD As DateTime = Pdate.ToDateTime(CInt(TObjDate(0)), CInt(TObjDate(1)), CInt(TObjDate(2)), Val(TObjTime(0)), Val(TObjTime(1)), 1, 1)

@@ -82,6 +82,7 @@ Module MdlsGraphic
         Dim ObjSt(8) As ObjectSet
         Dim ObjC As New Object
         MeForm.Tag = Nothing
+        RemoveHandler MeForm.KeyDown, AddressOf MouseKeybord.MDL_Hot_key
         AddHandler MeForm.KeyDown, AddressOf MouseKeybord.MDL_Hot_key
         ' With graphics off, or for user code 0, the form keeps a standard frame, any xMind bar is
         ' removed and the form is fully opaque.
@@ -217,7 +218,9 @@ Module MdlsGraphic
             R.Width = sender.Width - 1
             Dim P As New Pen(Xcolor, 5)
             .DrawRectangle(P, R)
+            P.Dispose()
         End With
+        Graph.Dispose()
     End Sub
 
     Public Sub Zmind_ClickS(ByVal sender As Object, ByVal Key As Zmind.Key)
@@ -274,7 +277,7 @@ Module MdlsGraphic
     Public Sub Mdl_LostFocus(ByVal sender As Object, _
                              Optional ByVal SizeFont As Boolean = True)
         Dim MeTb As TextBox = sender
-        If sender.FindForm.tag = True Then
+        If sender.FindForm.tag <> Nothing Then
             MeTb.BackColor = System.Drawing.Color.White
             If SizeFont = True Then
                 Dim FontSizewrite As System.Int64 = MeTb.Font.Size
@@ -290,6 +293,8 @@ Module MdlsGraphic
         Dim xMeform As Graphics = Meform.CreateGraphics
         Dim xPen As New Pen(cColor, LenPen)
         xMeform.DrawLine(xPen, X1, Y1, X2, Y2)
+        xPen.Dispose()
+        xMeform.Dispose()
     End Sub
     ''' <summary>
     ''' Draws an L-shaped connector: a horizontal line from the centre of Obj1 to above or below the
@@ -338,12 +343,15 @@ Module MdlsGraphic
 
             Else : Dim byteArray() As Byte = cData
                 If byteArray.Length > 0 Then
-                    Dim ms As New MemoryStream(byteArray, True)
-                    ms.Write(byteArray, 0, byteArray.Length)
-                    ' A Bitmap built straight from a stream needs that stream kept open, so it is
-                    ' copied into a second Bitmap before the stream is closed.
-                    a_Picture = New System.Drawing.Bitmap(New System.Drawing.Bitmap(ms))
-                    ms.Close()
+                    Using ms As New MemoryStream(byteArray, True)
+                        ms.Write(byteArray, 0, byteArray.Length)
+                        ' A Bitmap built straight from a stream needs that stream kept open, so it is
+                        ' copied into a second Bitmap before the stream is closed.
+                        Using TmpBmp As New System.Drawing.Bitmap(ms)
+                            a_Picture = New System.Drawing.Bitmap(TmpBmp)
+                        End Using
+                        ms.Close()
+                    End Using
             End If
 
         End If

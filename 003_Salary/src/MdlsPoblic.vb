@@ -56,13 +56,13 @@ Module MdlsPoblic
     ''' cMid is cut off. For example {"a","b"} with "," and "'" gives "'a','b'".
     ''' </summary>
     Public Function Mdl_Aray_To_String(ByVal xArray() As Object, ByVal cMid As String, Optional ByVal cAval_Akhar As String = "", Optional ByVal is_Right_Delete As Boolean = True) As String
-        Dim I As Long, cResult As String
+        Dim I As Long, cResult As String = ""
         If xArray Is Nothing Then Exit Function
 
         For I = 0 To xArray.Length - 1
             If xArray(I) IsNot Nothing Then cResult &= cAval_Akhar & xArray(I).ToString & cAval_Akhar & cMid
         Next
-        cResult = Mid(cResult, 1, (cResult.Length - cMid.Length))
+        If cResult <> "" Then cResult = Mid(cResult, 1, (cResult.Length - cMid.Length))
         Return cResult
     End Function
 

@@ -19,6 +19,7 @@ Module Mdls_Report
         FRM_Report.Text = Report_Caption
         MDL_User_Log(ZS_User_Log.User_Report, Nothing, Meform.Text)
         FRM_Report.ShowDialog()
+        FRM_Report.Dispose()
         Mdl_Wait_Remove(Meform)
         Return True
     End Function

@@ -528,14 +528,18 @@ Module Mdls_Zaldelor
         ' earlier call cannot be returned. It is cleared again once read. Any result other than OK
         ' returns the default, 0.
         MSH_Code = VariantType.Empty
-        If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim aXR = MSH_Code
-            MSH_Code = VariantType.Empty
+        Try
+            If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Dim aXR = MSH_Code
+                MSH_Code = VariantType.Empty
 
 
-            Return aXR
+                Return aXR
 
-        End If
+            End If
+        Finally
+            Frm.Dispose()
+        End Try
 
 
     End Function

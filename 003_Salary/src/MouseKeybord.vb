@@ -130,7 +130,9 @@ exit_:
                 ' and name.
                 Gr_Form = Meform
                 Gr_Name = mName
-                Return FGra.ShowDialog(Meform)
+                MDL_Zmind_ClickS = FGra.ShowDialog(Meform)
+                FGra.Dispose()
+                Return MDL_Zmind_ClickS
             Case Zmind.Key.Cmd_End
                 Meform.Close()
             Case Zmind.Key.Cmd_Help

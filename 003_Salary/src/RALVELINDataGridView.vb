@@ -812,8 +812,11 @@ L0:
                 If sv1.ShowDialog = DialogResult.OK Then
                     Dim s As System.IO.Stream
                     s = sv1.OpenFile
-                    ges.Export(s)
-                    s.Close()
+                    Try
+                        ges.Export(s)
+                    Finally
+                        s.Close()
+                    End Try
                     MessageBox.Show(" فایل  " & sv1.FileName & vbCrLf & "  " & "در مسیر انتخابی ذخیره شد" & " ")
                 End If
 

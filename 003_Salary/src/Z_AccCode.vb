@@ -51,8 +51,12 @@ Public Class Z_AccCode
     End Sub
 
     Private Sub L_data()
-        ' An empty code skips the lookup and leaves the previous title showing.
-        If txtAccCode.Text = Nothing Then Exit Sub
+        ' An empty code skips the lookup and clears the title and tooltip.
+        If txtAccCode.Text = Nothing Then
+            txtAccTitle.Text = ""
+            ToltHelp.SetToolTip(txtAccCode, "")
+            Exit Sub
+        End If
         ' Single quotes are doubled so a code containing a quote stays inside the SQL string
         ' literal.
         txtAccTitle.Text = MDL_DB_Find_Data(Me.FindForm, " select dbo.FN_AccTitle('" & Replace(txtAccCode.Text, "'", "''") & "')")
@@ -82,6 +86,7 @@ Public Class Z_AccCode
             txtAccTitle.Width = 0
             txtAccCode.Width = Me.Width - Label1.Width - 15
             txtAccCode.Left = 41
+            Label1.Left = txtAccCode.Width + txtAccCode.Left + 5
         End If
 
     End Sub

@@ -159,10 +159,13 @@ Public Class Z_Date
             x_IS_No_Sale = value
         End Set
     End Property
+    Private m_EnabledBackColor As Color = Color.Empty
     Private Sub Z_SH_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
         If sender.enabled = False Then
+            If m_EnabledBackColor.IsEmpty Then m_EnabledBackColor = TXT1.BackColor
             Me.BackColor = System.Drawing.SystemColors.ButtonFace
         Else
+            If Not m_EnabledBackColor.IsEmpty Then Me.BackColor = m_EnabledBackColor : m_EnabledBackColor = Color.Empty
             Me.BackColor = TXT1.BackColor
         End If
     End Sub

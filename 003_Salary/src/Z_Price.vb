@@ -6,7 +6,7 @@ Public Class Z_Price
         On Error Resume Next
         Mdl_GotFocus(sender, True)
         ' A zero value is cleared so typing starts from an empty box.
-        If Val(txt_Price.Text) = 0 Then txt_Price.Clear()
+        If z_Price = 0 Then txt_Price.Clear()
     End Sub
 
     Private Sub TextBox_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_Price.LostFocus
@@ -69,7 +69,7 @@ Public Class Z_Price
     End Property
     ReadOnly Property z_Horof(Optional Rial As Mld_AdadRoHarf.Exchange = Mld_AdadRoHarf.Exchange.Rial) As String
         Get
-            If Val(txt_Price.Text) = 0 Then Return "" Else Return Mld_AdadRoHarf.ConvertNumber(CLng(z_Price), Mld_AdadRoHarf.Exchange.Rial)
+            If z_Price = 0 Then Return "" Else Return Mld_AdadRoHarf.ConvertNumber(CLng(z_Price), Rial)
         End Get
     End Property
     Private Sub Price_Bes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Price.TextChanged

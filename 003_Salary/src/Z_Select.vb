@@ -24,11 +24,15 @@ Public Class Z_Select
         Dim e_key As New KeyPressEventArgs(ChrW(13))
         ' Only DialogResult.Yes counts as a choice; any other result leaves the code and name as
         ' they were.
-        If Frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
-            TextBox1.Text = Code_Select
-            L_data()
-            RaiseEvent Z_KeyLost(Me, e_key)
-        End If
+        Try
+            If Frm.ShowDialog = Windows.Forms.DialogResult.Yes Then
+                TextBox1.Text = Code_Select
+                L_data()
+                RaiseEvent Z_KeyLost(Me, e_key)
+            End If
+        Finally
+            Frm.Dispose()
+        End Try
     End Sub
     Public Property z_Caption() As String
         Get

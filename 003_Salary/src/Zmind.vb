@@ -248,6 +248,11 @@ ReIn:
         PicLock.Height = MyY
     End Sub
 
+    Private Sub Zmind_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        ' Button visibility reads False while the host form is hidden, so place them again once shown.
+        If Visible Then MeResize()
+    End Sub
+
     Private Sub MeResize()
         ' Num_Pic must restart at zero, because LeftPic adds to it and the caption centring reads
         ' it afterwards.

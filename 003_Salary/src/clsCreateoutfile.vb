@@ -72,6 +72,7 @@ Public Class clsCreateoutfile
                                          ByVal vSeparator As String, ByVal vDest As String, ByVal vconnIndex As Integer, ByVal vInsuranceType As Integer, vWorkShopCODE As String,
                                          ByVal vHozeKhedmat As String) As Boolean
         Dim oDT As DataTable = SelDiskFile(vYearMonth, vCF_ID, vInsuranceType, vWorkShopCODE, vHozeKhedmat)
+        If oDT Is Nothing Then Return False
 
         Dim dtFields As DataTable = Row.Select(" CF_ID=" & vCF_ID, " * ", "Priority")
 
@@ -111,6 +112,7 @@ Public Class clsCreateoutfile
                                          ByVal vconnIndex As Integer, ByVal vInsuranceType As Integer, vWorkShopCODE As String,
                                          ByVal vHozeKhedmat As String) As Boolean
         Dim oDT As DataTable = SelDiskFile(vYearMonth, vCF_ID, vInsuranceType, vWorkShopCODE, vHozeKhedmat)
+        If oDT Is Nothing Then Return False
         Dim dtFields As DataTable = Row.Select(" CF_ID=" & vCF_ID, " * ", "Priority")
         Dim txtInsert As String
         Dim FieldsUpdate As String = ""

@@ -56,7 +56,7 @@ Public Class frmAddCreateOutFile
     End Sub
 
     Private Sub setGRD()
-        cboTable.SelectedValue = 2
+        If Not _IsLoad Then cboTable.SelectedValue = 2
         If cboTable.SelectedValue = Nothing Or cboTable.SelectedValue = 1 Then
             grdlistFields.Initialize2("نام فارسی:Field_Frs_Name:100;مقدارآیتم:Field_Eng_Name:100", False)
             cboTable.SelectedValue = 1
@@ -122,8 +122,8 @@ Public Class frmAddCreateOutFile
         dtFormula.DefaultView.RowFilter = " Type=5 "
         If dtFormula.DefaultView.ToTable.Rows.Count > 0 Then
             blnCount = True
-            vFormula_Translate = "Count("
-            vFormula = "Count("
+            vFormula_Translate &= "Count("
+            vFormula &= "Count("
         End If
 
         dtFormula.DefaultView.RowFilter = " Type not in(4,5) "

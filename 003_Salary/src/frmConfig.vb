@@ -78,7 +78,7 @@ Public Class frmConfig
             If Me._clsSalaryConfg.Row.Select(" ID=" & CLng(NVL(dr("ID"), -1)), " ID ", "").Rows.Count > 0 Then
                 Me._clsSalaryConfg.Row.Edit(" ID=" & CLng(dr("ID")))
             Else
-                Me._clsSalaryConfg.Row.Insert()
+                dr("ID") = Me._clsSalaryConfg.Row.Insert()
             End If
             E_Data.Commit_Transaction("BT")
         Catch ex As Exception

@@ -228,17 +228,22 @@ Public Class frmConstantHokm
     Private Function SaveConstant(ByVal TypeCostant As RALVELIN.BaseClass.Common.DomBaseInfoPersonely) As Boolean
         E_Data.Begin_Transaction("BT")
         Try
-            For Each themRow As DataRow In CType(grdConstantHokm.DataSource, DataTable).Rows
+            ' The grid of the saved tab; the benefit and reduction grids hold no table until New or Edit fills them.
+            Dim grdTab As RALVELINDataGridView = If(TypeCostant = RALVELIN.BaseClass.Common.DomBaseInfoPersonely.ConstantBenefit, grdBenefits, If(TypeCostant = RALVELIN.BaseClass.Common.DomBaseInfoPersonely.ConstantReduce, grdReduces, grdConstantHokm))
+            For Each themRow As DataRow In If(CType(grdTab.DataSource, DataTable), New DataTable).Rows
 
 
                 ' A null ID means the item has no base info row yet, so both rows are inserted.
                 ' Otherwise only the value and dates are written through BV_ID.
                 If IsDBNull(themRow("ID")) Then
 
-                    Me.Save_DomainItems(themRow("AF_ID"), themRow("TITLE") _
+                    If Not Me.Save_DomainItems(themRow("AF_ID"), themRow("TITLE") _
                                         , RALVELIN.BaseClass.Common.NVL(themRow("Value"), 0), _
                                          RALVELIN.BaseClass.Common.NVL(themRow("From_Date"), ""), _
-                                        RALVELIN.BaseClass.Common.NVL(themRow("To_Date"), ""), cboNezamType.SelectedDataRow("ID"), -1, -1, TypeCostant, RALVELIN.BaseClass.Common.TypeMode.Insert)
+                                        RALVELIN.BaseClass.Common.NVL(themRow("To_Date"), ""), cboNezamType.SelectedDataRow("ID"), -1, -1, TypeCostant, RALVELIN.BaseClass.Common.TypeMode.Insert) Then
+                        E_Data.RollBack_Transaction()
+                        Return False
+                    End If
 
 
                 Else

@@ -80,10 +80,12 @@ Public Class frmCreateFileRun
         Dim dtkargah As DataTable = chLBoxKargah.DataSource
         dtkargah.DefaultView.RowFilter = " SELECTED=1 "
         Dim vkargah As String = RALVELIN.BaseClass.Z_Public_Mdl.GetStringFromTableRows(dtkargah.DefaultView.ToTable, "ID")
+        dtkargah.DefaultView.RowFilter = ""
 
         Dim dtHoze As DataTable = chLBoxHoze.DataSource
         dtHoze.DefaultView.RowFilter = " SELECTED=1 "
         Dim vHoze As String = RALVELIN.BaseClass.Z_Public_Mdl.GetStringFromTableRows(dtHoze.DefaultView.ToTable, "ID")
+        dtHoze.DefaultView.RowFilter = ""
 
         ' The index follows the list order: 0 all, 1 only insured, 2 only uninsured.
         Dim vHasInsurance As Integer = CMB_BoxHasInsurance.SelectedIndex
@@ -103,7 +105,7 @@ Public Class frmCreateFileRun
                 Show_info()
             End If
         ElseIf _FileType.ToUpper = ".DBF" Then
-            If Not _FileName.Contains(".dbf") Then
+            If Not _FileName.ToLower.Contains(".dbf") Then
                 _FileName += ".dbf"
             End If
             If Not My.Computer.FileSystem.FileExists(vSource & "\" & _FileName) Then
@@ -112,19 +114,19 @@ Public Class frmCreateFileRun
 
                 ' The output table name is the first six characters of the file name plus the last
                 ' two of the period, so "salary.dbf" with period "1402/07" becomes "salary07.dbf".
-                ' A file name shorter than six characters throws here.
-                If File.Exists(vDestination & IIf(vSource.Substring(vSource.Length - 1) = "\", "", "\") & _FileName.Substring(0, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf") Then
+                ' A file name shorter than six characters is used whole.
+                If File.Exists(vDestination & IIf(vSource.Substring(vSource.Length - 1) = "\", "", "\") & Strings.Left(_FileName, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf") Then
                     Try
                         ' Deleting first turns a locked earlier output into a clear message
                         ' instead of a failed copy.
-                        File.Delete(vDestination & IIf(vSource.Substring(vSource.Length - 1) = "\", "", "\") & _FileName.Substring(0, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf")
+                        File.Delete(vDestination & IIf(vSource.Substring(vSource.Length - 1) = "\", "", "\") & Strings.Left(_FileName, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf")
                     Catch ex As Exception
                         E_Error.MDL_MsgBox("  احتمالا فایل  '" & _FileName & "' در مسیر انتخاب شده باز است" & vbCrLf & " لطفا ابتدا آنرا بسته و سپس ادامه عملیات را انجام دهید ")
                         Exit Sub
                     End Try
                 End If
                 Try
-                    File.Copy(vSource & IIf(vSource.Substring(vSource.Length - 1) = "\", "", "\") & _FileName, vDestination & IIf(vDestination.Substring(vDestination.Length - 1) = "\", "", "\") & _FileName.Substring(0, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf", True)
+                    File.Copy(vSource & IIf(vSource.Substring(vSource.Length - 1) = "\", "", "\") & _FileName, vDestination & IIf(vDestination.Substring(vDestination.Length - 1) = "\", "", "\") & Strings.Left(_FileName, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf", True)
 
                     Dim _clsImportData As New RALVELIN.Data.FoxPro
                     Dim vConnfox As Integer = _clsImportData.GetFoxProConnection(vDestination)
@@ -134,8 +136,8 @@ Public Class frmCreateFileRun
                     vConnfox = _clsCreateoutfile.setConn(vDestination, vConnfox)
 
                     Mdl_Wait(Me, "لطفا چند لحظه صبر كنيد...")
-                    If _clsCreateoutfile.CreateOutFileDiskFOX(cboPayMonth.Tag, _CF_ID, _FileName.Substring(0, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf", vConnfox, vHasInsurance, vkargah, vHoze) Then
-                        E_Error.MDL_MsgBox(" فایل با موفقیت ایجاد شد.   درمسیر  " & vbCrLf & vDestination & IIf(vDestination.Substring(vDestination.Length - 1) = "\", "", "\") & _FileName.Substring(0, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf")
+                    If _clsCreateoutfile.CreateOutFileDiskFOX(cboPayMonth.Tag, _CF_ID, Strings.Left(_FileName, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf", vConnfox, vHasInsurance, vkargah, vHoze) Then
+                        E_Error.MDL_MsgBox(" فایل با موفقیت ایجاد شد.   درمسیر  " & vbCrLf & vDestination & IIf(vDestination.Substring(vDestination.Length - 1) = "\", "", "\") & Strings.Left(_FileName, 6) & Strings.Right(cboPayMonth.Tag, 2) & ".dbf")
                         ' Removed before the modal view opens; the later call runs on every path.
                         Mdl_Wait_Remove(Me)
                         Show_info()

@@ -152,9 +152,9 @@ Public Class frmListCreateOutFile
             ' Formula items are removed before the field whose ID they hold in CF_ID, and both
             ' deletes commit or roll back together.
             E_Data.Begin_Transaction("BT")
-            _clsItemFormula.Row.Delete(CStr(" CF_ID=" & Me.grdlistFields.CurrentDataRow("ID")))
-            _clsCreateoutfile.Row.Delete(CStr(" ID=" & Me.grdlistFields.CurrentDataRow("ID")))
             Try
+                _clsItemFormula.Row.Delete(CStr(" CF_ID=" & Me.grdlistFields.CurrentDataRow("ID")))
+                _clsCreateoutfile.Row.Delete(CStr(" ID=" & Me.grdlistFields.CurrentDataRow("ID")))
                 E_Data.Commit_Transaction("BT")
                 setData()
             Catch ex As Exception

@@ -79,10 +79,15 @@ Public Class frmReports_Hokm
             ' The preview reads from this view by name, so the view must exist before frm_Prv
             ' opens. If creation fails, no preview is shown.
             If Not Mdl_DB_Sql_Command(Me, "Create View " & View_Name & " AS " & Strquery, True) Then Exit Sub
-            Dim MyPrv As New frm_Prv(frm_Prv.Zen_Noe_Prv.zn_Hokm, Me.Text, View_Name)
-            MyPrv.ShowDialog(Me)
-            ' ShowDialog blocks, so the view is removed only after the preview closes.
-            If Not Mdl_DB_Sql_Command(Me, " Del_Filde " & View_Name, True) Then Exit Sub
+            Dim MyPrv As frm_Prv = Nothing
+            Try
+                MyPrv = New frm_Prv(frm_Prv.Zen_Noe_Prv.zn_Hokm, Me.Text, View_Name)
+                MyPrv.ShowDialog(Me)
+            Finally
+                If MyPrv IsNot Nothing Then MyPrv.Dispose()
+                ' ShowDialog blocks, so the view is removed only after the preview closes.
+                Mdl_DB_Sql_Command(Me, " Del_Filde " & View_Name, True)
+            End Try
         Catch ex As Exception
             E_Error.Error_Box(ex, Me, True)
         End Try

@@ -103,11 +103,14 @@ Public Class frmReports_People
             If Not Mdl_DB_Sql_Command(Me, "Create View " & TMP & " AS " & CMD_Add, True, "") Then
                 Exit Sub
             End If
-            Dim frm As New Salary.frm_Prv(Salary.frm_Prv.Zen_Noe_Prv.zn_People, Me.Text, TMP, Nothing)
-            frm.ShowDialog(Me)
-            If Not Mdl_DB_Sql_Command(Me, " Del_Filde " & TMP, True, "") Then
-                Exit Sub
-            End If
+            Dim frm As Salary.frm_Prv = Nothing
+            Try
+                frm = New Salary.frm_Prv(Salary.frm_Prv.Zen_Noe_Prv.zn_People, Me.Text, TMP, Nothing)
+                frm.ShowDialog(Me)
+            Finally
+                If frm IsNot Nothing Then frm.Dispose()
+                Mdl_DB_Sql_Command(Me, " Del_Filde " & TMP, True, "")
+            End Try
 
 
         Catch ex As Exception

@@ -198,7 +198,7 @@ L0:
 
     Public Sub SMA_ST_Monasebat()
         Dim SS As String
-        SS = "Select 0 as 'radif',ID_STG,right(Date_STG,5),Name_Noe_STG,Name_Noe_Tatil,Matn From ST_Taghvim Where ID_STG > 0 "
+        SS = "Select ID_STG,right(Date_STG,5),Name_Noe_STG,Name_Noe_Tatil,Matn From ST_Taghvim Where ID_STG > 0 "
         MainTableName = "ST_Taghvim"
         MainCodeName = "ID_STG"
         MainName = "SMA_ST_Monasebat"

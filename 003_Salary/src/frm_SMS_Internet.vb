@@ -69,7 +69,7 @@ L0:
         If e.KeyChar = Chr(Keys.Enter) Then
             With sender
                 If .name = CH_TIME.Name Then
-                    MouseKeybord.Focus_(CH_TIME)
+                    MouseKeybord.Focus_(txtTime)
                 ElseIf .name = txtTime.Name Then
                     MouseKeybord.Focus_(CH_SEND)
                 ElseIf .name = CH_SEND.Name Then

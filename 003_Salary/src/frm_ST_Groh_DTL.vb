@@ -83,7 +83,7 @@ L0:
         Dim xsave As String = Nothing
         Dim xNG As String = If(NG, "").Replace("'", "''")
         If MDL_DB_Find_Data(Me, "Select * From " & Name_Table & " Where Code_" & Name_Table & " = " & Code_Data) = Nothing Or Code_Data = 0 Then
-            xsave = "Insert into " & Name_Table & " Values(" & Val(txtCode.Text) & " ,'" & txtName.Text.Trim.Replace("'", "''") & "'," & Code_GH & ",'" & xNG & "-" & Val(txtCode.Text) & "')"
+            xsave = "Insert into " & Name_Table & " Values(" & Val(txtCode.Text) & " ,'" & txtName.Text.Trim.Replace("'", "''") & "'," & Z_Groh1.ID & ",'" & xNG & "-" & Val(txtCode.Text) & "')"
         Else
             xsave = "Update " & Name_Table & " Set" & _
             " Code_" & Name_Table & "= " & Val(txtCode.Text) & "," & Z_Groh1.Name_Code_C_GH & "=" & Z_Groh1.ID & ",NG = '" & xNG & "-" & Val(txtCode.Text) & "',Name_" & Name_Table & " ='" & txtName.Text.Trim.Replace("'", "''") & "' Where Code_" & Name_Table & " = " & Code_Data
@@ -108,6 +108,7 @@ L0:
             Deallocate Cr
         ", True, "")
         End If
+        Exit Function
 L0:
         E_Error.Error_Box(Err, Me, "S_Data", True, "")
     End Function

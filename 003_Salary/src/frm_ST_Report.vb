@@ -63,7 +63,7 @@ Public Class frm_ST_Report
         End If
         ' Moving from no selection to item 0 raises SelectedIndexChanged, which loads and renders
         ' the first match; with no match nothing is rendered.
-        If CBM_Rpt.Items.Count > 0 Then CBM_Rpt.SelectedIndex = 0
+        If CBM_Rpt.Items.Count > 0 Then CBM_Rpt.SelectedIndex = 0 Else Mdl_Wait_Remove(Me)
     End Sub
     Sub Load_RPT(ByVal Name_RPT As String)
         On Error GoTo L0
@@ -78,6 +78,7 @@ Public Class frm_ST_Report
         Exit Sub
 L0:
         E_Error.Error_Box(Err, Me, Me.Name, True, "")
+        Mdl_Wait_Remove(Me)
     End Sub
 
     Public Sub cmdPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrint.Click

@@ -32,6 +32,7 @@ Public Class frm_ST_SQL
         Mdl_Chang_Lang(Zen_Noe_Lang.z_Farsi)
     End Sub
     Public Sub CmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdExit.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -103,7 +103,9 @@ L0:
 
         FBrowserD.SelectedPath = txt_Dir.Text
         If FBrowserD.ShowDialog = Windows.Forms.DialogResult.OK Then txt_Dir.Text = FBrowserD.SelectedPath
+        FBrowserD.Dispose()
         Exit Sub
 L0:
+        FBrowserD.Dispose()
     End Sub
 End Class

@@ -57,7 +57,6 @@ Public Class frm_ST_Shotcut
             .Add("K")
             .Add("L")
             .Add("M")
-            .Add("M")
             .Add("N")
             .Add("O")
             .Add("P")
@@ -103,16 +102,18 @@ Public Class frm_ST_Shotcut
         TextBox1.Text = xBTN.Width
         TextBox2.Text = xBTN.Height
         TextBox3.Text = xBTN.Text
+        Dim sText As String = xBTN.Text
         VcmdColor1.BackColor = xBTN.BackColor
         Dim K As Integer
         For K = 0 To 199
             If xBTN.Tag = Short_z_Obj(K).zName Then
-                ' Selecting fires ComboBox1_SelectedIndexChanged, which overwrites the caption
-                ' just copied into TextBox3. Here the last match wins, while S_Data takes the
+                ' Selecting fires ComboBox1_SelectedIndexChanged, which overwrites TextBox3; the
+                ' button's text is put back after the loop. Here the last match wins, while S_Data takes the
                 ' first, so duplicate captions can change the Tag on save.
                 ComboBox1.SelectedItem = Short_z_Obj(K).zCaption
             End If
         Next K
+        TextBox3.Text = sText
     End Sub
     Private Function S_Data() As Boolean
         Dim K As Integer
@@ -215,11 +216,11 @@ Public Class frm_ST_Shotcut
     End Sub
 
     Private Sub VcmdColor1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VcmdColor1.Click
-        ColorDialog1.ShowDialog()
-        ' The dialog result is not checked: on Cancel the dialog's current Color, LightSteelBlue
-        ' at first, is still applied.
-        sender.BackColor = ColorDialog1.Color
-        xBTN.BackColor = ColorDialog1.Color
+        ' The colour is applied only when the dialog returns OK.
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            sender.BackColor = ColorDialog1.Color
+            xBTN.BackColor = ColorDialog1.Color
+        End If
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged

@@ -168,6 +168,7 @@ Public Class frm_S_List_M
 
 
     Public Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
+        If Me.MSH.RowCount < 1 Then Exit Sub
         Dim DS As New DataSet, SQLSTR As String
         Dim SQLSTR1 = "Select * From Salary_Mission Where ID_Mission in("
         SQLSTR = SQLSTR1 & GetCheckedInGrid("کد") & ")"

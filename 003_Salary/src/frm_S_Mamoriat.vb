@@ -135,8 +135,8 @@ L0:
     Private Function S_Data() As Boolean
         On Error GoTo L0
 
-        Dim Sal_Roz As Long = MDL_DB_Find_Data(Me, "Select V.Value From PEOPLE P Inner Join BaseInfo B On P.EMPLOYEE_NEZAM = B.CODE AND B.DOMI_ID = 14 Inner Join BaseInfo BB On B.id = BB.BI_ID AND BB.CODE = 115 Inner Join BaseValue V On BB.id = V.BSI_ID ")
-        Dim Sal_Kar As Long = MDL_DB_Find_Data(Me, "Select V.Value From PEOPLE P Inner Join BaseInfo B On P.EMPLOYEE_NEZAM = B.CODE AND B.DOMI_ID = 14 Inner Join BaseInfo BB On B.id = BB.BI_ID AND BB.CODE = 109 Inner Join BaseValue V On BB.id = V.BSI_ID ")
+        Dim Sal_Roz As Long = MDL_DB_Find_Data(Me, "Select V.Value From PEOPLE P Inner Join BaseInfo B On P.EMPLOYEE_NEZAM = B.CODE AND B.DOMI_ID = 14 Inner Join BaseInfo BB On B.id = BB.BI_ID AND BB.CODE = 115 Inner Join BaseValue V On BB.id = V.BSI_ID Where P.EMP = " & Z_SH1.z_ID)
+        Dim Sal_Kar As Long = MDL_DB_Find_Data(Me, "Select V.Value From PEOPLE P Inner Join BaseInfo B On P.EMPLOYEE_NEZAM = B.CODE AND B.DOMI_ID = 14 Inner Join BaseInfo BB On B.id = BB.BI_ID AND BB.CODE = 109 Inner Join BaseValue V On BB.id = V.BSI_ID Where P.EMP = " & Z_SH1.z_ID)
         ' The entered values are percentages of the daily rate, e.g. a rate of 500000 at 50 gives
         ' 250000. The result is rounded to a whole number when stored in a Long.
         Dim Roz As Long = (Sal_Roz * Val(txtRoz.Text)) / 100
@@ -216,8 +216,12 @@ L0:
     End Sub
 
     Private Sub txtRoz_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRoz.TextChanged, txtBey.TextChanged, txtMasafat.TextChanged
-        ' Each box is rewritten as its numeric value, so empty text becomes "0". The second
-        ' TextChanged this raises sets the same text, so it stops there.
-        sender.Text = Val(sender.Text)
+        ' Each box without a decimal point is rewritten as its numeric value, so empty text
+        ' becomes "0", and the caret is put at the end. The second TextChanged this raises sets
+        ' the same text, so it stops there.
+        If InStr(CStr(sender.Text), ".") = 0 Then
+            sender.Text = Val(sender.Text)
+            sender.SelectionStart = Len(CStr(sender.Text))
+        End If
     End Sub
 End Class

@@ -89,6 +89,7 @@ Public Class frm_Select
         If New_Sel.ShowDialog = Windows.Forms.DialogResult.Yes Then
             Call TextBox_TextChanged(TextBox1, Nothing)
         End If
+        New_Sel.Dispose()
     End Sub
 
     Public Sub CmdEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdEdit.Click
@@ -103,6 +104,7 @@ Public Class frm_Select
         If New_Sel.ShowDialog = Windows.Forms.DialogResult.Yes Then
             Call TextBox_TextChanged(TextBox1, Nothing)
         End If
+        New_Sel.Dispose()
     End Sub
 
     Public Sub cmdDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDelete.Click

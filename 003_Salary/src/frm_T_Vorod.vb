@@ -127,7 +127,7 @@ L0:
         Z_date1.Focus()
     End Sub
     '-----------------------------------------------
-    Private Sub Z_Time2_Change(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Z_Time_Start.Change, Z_Time_END.Change
+    Private Sub Z_Time2_Change(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Z_Time_Start.Change, Z_Time_END.Change, Z_Time_S_In.Change, Z_Time_S_Out.Change
         ' All four times share one date, so only the time of day counts and a span never crosses
         ' midnight.
         Dim D1 As Date = New Date(2000, 1, 1, Z_Time_Start.Z_Hour, Z_Time_Start.Z_Minute, 0)

@@ -127,7 +127,7 @@ Public Class frm_Prv
                 Dim TName As String
                 Dim ReportStr As String
 
-                Dim frm As frm_Prv
+                Dim frm As frm_Prv = Nothing
 
                 TName = Mdls_Zaldelor.Get_TMP_Name("PX_", False)
 
@@ -148,12 +148,15 @@ Public Class frm_Prv
 
                 ' The child form reads the view in its Load event, so the view must exist before
                 ' it opens. If creating it fails, the method exits first and nothing is shown.
-                frm = New frm_Prv(Zen_Noe_Prv.zn_PeopleDtl, Me.Text, TName, Nothing)
-                frm.ShowDialog(Me)
-
-                ' This runs only after the modal child closes, so the view lasts exactly as long
-                ' as the pay-slip list is open.
-                If Not Mdl_DB_Sql_Command(Me, " Del_Filde " & TName, True, "") Then Exit Sub
+                Try
+                    frm = New frm_Prv(Zen_Noe_Prv.zn_PeopleDtl, Me.Text, TName, Nothing)
+                    frm.ShowDialog(Me)
+                Finally
+                    If frm IsNot Nothing Then frm.Dispose()
+                    ' This runs only after the modal child closes, so the view lasts exactly as long
+                    ' as the pay-slip list is open.
+                    Mdl_DB_Sql_Command(Me, " Del_Filde " & TName, True, "")
+                End Try
 
         End Select
     End Sub

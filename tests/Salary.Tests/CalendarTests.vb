@@ -14,24 +14,27 @@ Public Class CalendarTests
     End Sub
 
     <Fact>
-    Public Sub Occasion_IsSavedAndListed_ASecondOnTheSameDateAndKindIsRefused()
+    Public Sub Occasion_IsSavedListedAndEdited_ASecondOnTheSameDateAndKindIsRefused()
         Dim listed = -1
         Dim occasion = Function(text As String, holiday As Integer) Answer(Of frm_ST_Taghvim)(
             Sub(d)
                 d.Z_Date1.z_Text = "1999/11/23" : d.cmb_Tatil.SelectedIndex = holiday : d.txtMatn.Text = text
                 d.CmdSave.PerformClick()
             End Sub)
-        ' The menu item's list of occasions; its New opens frm_ST_Taghvim twice, and the second save, same day and calendar, is refused.
+        ' The menu item's list of occasions; its New opens frm_ST_Taghvim twice, and the second save, same day and calendar, is
+        ' refused; its Edit opens the listed occasion.
         Dim seen = Run(Sub() MDL_Short_Run("zn_ST_Monasebat"), Answer(Of frm_MSH)(
             Sub(l)
                 l.CmdNew.PerformClick()
                 listed = Pick(l.MSH, "Matn", "مناسبت آزمون یک")
                 l.CmdNew.PerformClick()
-            End Sub), occasion("مناسبت آزمون یک", 0), occasion("مناسبت آزمون دو", 1), Reply(DialogResult.OK))
+                Pick(l.MSH, "Matn", "مناسبت آزمون یک")
+                l.CmdEdit.PerformClick()
+            End Sub), occasion("مناسبت آزمون یک", 0), occasion("مناسبت آزمون دو", 1), Reply(DialogResult.OK), occasion("مناسبت آزمون یک ویرایش", 0))
         Assert.True(listed >= 0)
         Assert.Contains("قبلا ذخيره شده", seen(3))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ST_Taghvim WHERE Noe_STG = 0 AND Date_STG = '11/23'")))
-        Assert.Equal("مناسبت آزمون یک", Scalar("SELECT Matn FROM ST_Taghvim WHERE Noe_STG = 0 AND Date_STG = '11/23'"))
+        Assert.Equal("مناسبت آزمون یک ویرایش", Scalar("SELECT Matn FROM ST_Taghvim WHERE Noe_STG = 0 AND Date_STG = '11/23'"))
     End Sub
 
     <Fact>

@@ -38,6 +38,18 @@ Public Class ConstantHokmTests
         Assert.Equal("200", Scalar("SELECT V.Value FROM BaseInfo B INNER JOIN BaseValue V ON V.BSI_ID = B.ID WHERE B.DOMI_ID = 42 AND B.CODE = " & field))
     End Sub
 
+    <Fact>
+    Public Sub SavedOnTheBenefitsTab_NoDecreeFieldIsAddedAsABenefitConstant()
+        Dim field = NewDecreeField("MAZ_T7C", "حق آزمون هفت ج")
+        Using f As New frmConstantHokm
+            f.Show()
+            f.Tab.SelectedTab = f.TabPBenefit
+            f.txtNumWorkday.Text = "30" : f.cboWorkdayType.SelectedIndex = 1
+            Assert.Contains("با موفقیت", Click(f.btnSave, Reply(DialogResult.OK)).Single())
+        End Using
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BaseInfo WHERE DOMI_ID = 43 AND CODE = " & field)))
+    End Sub
+
     ''' <summary>The user types the value of the field's constant, the work days of the type, and saves.</summary>
     Private Shared Sub Save(f As frmConstantHokm, field As Long, value As String)
         Pick(f.grdConstantHokm, "AF_ID", field)

@@ -34,10 +34,12 @@ Public Class MissionAndAttendanceTests
             Assert.Single(Click(f.CmdEdit, Answer(Of frm_T_Vorod)(
                 Sub(d)
                     d.Z_Time_END.Text = "17:30"
+                    ' The official day, typed after the times, is what the overtime is reckoned against.
+                    d.Z_Time_S_In.Text = "08:00" : d.Z_Time_S_Out.Text = "17:00"
                     d.CmdSave.PerformClick()
                 End Sub)))
         End Using
-        Assert.Equal("17:30", Scalar("SELECT Time_End FROM Salary_Arrival WHERE ID_Arrival = " & arrival))
+        Assert.Equal("17:30,30", Scalar("SELECT Time_End + ',' + CAST(T_Ezafe AS varchar) FROM Salary_Arrival WHERE ID_Arrival = " & arrival))
     End Sub
 
     <Fact>
@@ -57,26 +59,33 @@ Public Class MissionAndAttendanceTests
 
     <Fact>
     Public Sub Mission_IsPricedFromTheDailyAndPerKilometreRatesOfTheEmploymentType()
+        ' Employment types 1 and 2 get rates of their own; each employee's mission is priced from his type's.
         Using f As New frmConstantHokm
             f.Show()
-            For Each constant In {(115, "500000"), (109, "2000")}
-                Assert.True(Pick(f.grdConstantHokm, "AF_ID", constant.Item1) >= 0)
-                f.grdConstantHokm.CurrentDataRow("Value") = constant.Item2
+            For Each constant In {(1, 115, "500000"), (1, 109, "2000"), (2, 115, "300000"), (2, 109, "1000")}
+                f.cboNezamType.SelectedValue = constant.Item1
+                Assert.True(Pick(f.grdConstantHokm, "AF_ID", constant.Item2) >= 0)
+                f.grdConstantHokm.CurrentDataRow("Value") = constant.Item3
                 f.txtNumWorkday.Text = "30" : f.cboWorkdayType.SelectedIndex = 1
                 Assert.Contains("با موفقیت", Click(f.btnSave, Reply(DialogResult.OK)).Single())
             Next
         End Using
         SalaryJobsTests.Employee(1411, "کارمند چهارده ماموریت", MeDate)
-        Using f As New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Mamoriat)
-            f.Show()
-            Assert.Single(Click(f.CmdNew, Answer(Of frm_S_Mamoriat)(
-                Sub(d)
-                    d.Z_SH1.z_ID = "1411"
-                    d.txtRoz.Text = "200" : d.txtBey.Text = "50" : d.txtMasafat.Text = "120"
-                    d.CmdSave.PerformClick()
-                End Sub)))
-        End Using
-        ' 200% and 50% of the daily 500,000; 120 km at 2,000.
-        Assert.Equal("1000000,250000,240000", Scalar("SELECT CAST(Price_D AS varchar) + ',' + CAST(Price_N AS varchar) + ',' + CAST(Price_C AS varchar) FROM Salary_Mission WHERE EMP = 1411"))
+        SalaryJobsTests.Employee(1412, "کارمند چهارده ماموریت پیمانی", MeDate, 2)
+        For Each emp In {"1411", "1412"}
+            Using f As New frm_S_List_M(frm_S_List_M.EN_Noe_Form.Mamoriat)
+                f.Show()
+                Assert.Single(Click(f.CmdNew, Answer(Of frm_S_Mamoriat)(
+                    Sub(d)
+                        d.Z_SH1.z_ID = emp
+                        d.txtRoz.Text = "200" : d.txtBey.Text = "50" : d.txtMasafat.Text = "120"
+                        d.CmdSave.PerformClick()
+                    End Sub)))
+            End Using
+        Next
+        ' 200% and 50% of the daily rate; 120 km at the rate per kilometre.
+        Dim priced = "SELECT CAST(Price_D AS varchar) + ',' + CAST(Price_N AS varchar) + ',' + CAST(Price_C AS varchar) FROM Salary_Mission WHERE EMP = "
+        Assert.Equal("1000000,250000,240000", Scalar(priced & 1411))
+        Assert.Equal("600000,150000,120000", Scalar(priced & 1412))
     End Sub
 End Class

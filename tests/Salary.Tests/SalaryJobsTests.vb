@@ -185,9 +185,9 @@ Public Class SalaryJobsTests
         Return id
     End Function
 
-    ''' <summary>An employee of type 1 saved in frmAddPersonely, with a decree executed on the date and finalised, as frmIssueHokm does it.</summary>
-    Friend Shared Sub Employee(emp As Long, family As String, executed As String)
-        IssueDecree(NewEmployee(emp, family), emp, executed)
+    ''' <summary>An employee of the employment type (1 unless given) saved in frmAddPersonely, with a decree executed on the date and finalised, as frmIssueHokm does it.</summary>
+    Friend Shared Sub Employee(emp As Long, family As String, executed As String, Optional type As Long = 1)
+        IssueDecree(NewEmployee(emp, family, type:=type), emp, executed)
         Assert.Equal("", New clsPeople().HokmDefinite(emp, True))
     End Sub
 

@@ -84,20 +84,20 @@ Public Module TheProgram
         Dim base = New RALVELIN.BaseClass.Public_New(E_Data)
     End Sub
 
-    ''' <summary>What a user fills in frmAddPersonely for a new employee of employment type 1, and Save.</summary>
-    Public Sub DefineEmployee(d As frmAddPersonely, emp As Long, family As String, Optional started As String = "")
+    ''' <summary>What a user fills in frmAddPersonely for a new employee of the employment type (1 unless given), and Save.</summary>
+    Public Sub DefineEmployee(d As frmAddPersonely, emp As Long, family As String, Optional started As String = "", Optional type As Long = 1)
         d.txtEMP.Text = emp : d.txtName.Text = "آزمون" : d.txtFamily.Text = family : d.txtBime.Text = "10" & emp
-        d.cboNezam.SelectedIndex = 0
+        d.cboNezam.SelectedValue = type
         If started <> "" Then d.zStart.z_Text = started : d.zBirth.z_Text = "1370/05/05"
         d.zWorkshop.z_ID = Scalar("SELECT MIN(Code_Workshop) FROM S_Workshop").ToString()
         d.CmdSave.PerformClick()
     End Sub
 
     ''' <summary>A new employee saved in frmAddPersonely; returns his PEOPLE.ID.</summary>
-    Public Function NewEmployee(emp As Long, family As String, Optional started As String = "") As Long
+    Public Function NewEmployee(emp As Long, family As String, Optional started As String = "", Optional type As Long = 1) As Long
         Using d As New frmAddPersonely(RALVELIN.BaseClass.Common.TypeMode.Add_New, 0, -1)
             d.Show()
-            Assert.Empty(Run(Sub() DefineEmployee(d, emp, family, started)))
+            Assert.Empty(Run(Sub() DefineEmployee(d, emp, family, started, type)))
         End Using
         Return CLng(Scalar("SELECT ID FROM PEOPLE WHERE EMP = " & emp))
     End Function

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>J6: base information (frmBaseInfo with its dialog frmDefineDomains); J5: the basic settings (frmConfig); J9: the service areas (frm_ST_Groh).</summary>
+''' <summary>Base information (frmBaseInfo with its dialog frmDefineDomains); the basic settings (frmConfig); the service areas (frm_ST_Groh).</summary>
 <Collection("Database")>
 Public Class BaseInfoTests
     Public Sub New(server As SqlServerFixture)

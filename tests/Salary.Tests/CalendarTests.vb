@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>Issue 16: the calendar (frm_K_G_Taghvim) steps one Persian month from any day; J38: occasions (frm_MSH -> frm_ST_Taghvim); the daily note (frm_K_Yaddasht).</summary>
+''' <summary>The calendar (frm_K_G_Taghvim) steps one Persian month from any day; occasions (frm_MSH -> frm_ST_Taghvim); the daily note (frm_K_Yaddasht).</summary>
 <Collection("Database")>
 Public Class CalendarTests
     Public Sub New(server As SqlServerFixture)

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports RALVELIN.BaseClass
 
-''' <summary>J8: decree constants (frmConstantHokm) of the decree fields of an employment type.</summary>
+''' <summary>Decree constants (frmConstantHokm) of the decree fields of an employment type.</summary>
 <Collection("Database")>
 Public Class ConstantHokmTests
     Public Sub New(server As SqlServerFixture)

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J22, J23: missions and attendance of the month in frm_S_List_M (editors frm_S_Mamoriat and frm_T_Vorod), a mission
+''' Missions and attendance of the month in frm_S_List_M (editors frm_S_Mamoriat and frm_T_Vorod), a mission
 ''' priced from the decree constants 115 (daily rate) and 109 (rate per kilometre) set in frmConstantHokm.
 ''' </summary>
 <Collection("Database")>

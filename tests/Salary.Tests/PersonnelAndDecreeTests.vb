@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J14, J15, J17: an employee defined in frmlstPersonely (frmAddPersonely), his personnel number changed
+''' An employee defined in frmlstPersonely (frmAddPersonely), his personnel number changed
 ''' (frmEdit_EMP), and his decrees issued (frmIssueHokm_DTL), finalised and un-finalised in frmIssueHokm.
 ''' </summary>
 <Collection("Database")>

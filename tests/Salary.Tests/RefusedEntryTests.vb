@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 12: an entry that a form refuses with an OK-only message (RALVELIN_Error.MDL_MsgBox answers it as Yes)
+''' An entry that a form refuses with an OK-only message (RALVELIN_Error.MDL_MsgBox answers it as Yes)
 ''' is not saved, and its dialog stays open: a workshop (frm_MSH -> frm_WorkShop) and an item field
 ''' (frmListFields -> frmAddFields).
 ''' </summary>

@@ -2,9 +2,9 @@ Imports System.Windows.Forms
 Imports RALVELIN.BaseClass
 
 ''' <summary>
-''' Issue 8: the salary jobs of the main window. A month is worked as a new user works it: the tax table,
+''' The salary jobs of the main window. A month is worked as a new user works it: the tax table,
 ''' the time card, a fixed item, the computation with its voucher, the payslip and the definitive month;
-''' then the rewards, the restore of a backup and (issue 16) the backup window's encrypted backup.
+''' then the rewards, the restore of a backup and the backup window's encrypted backup.
 ''' </summary>
 <Collection("Database")>
 Public Class SalaryJobsTests

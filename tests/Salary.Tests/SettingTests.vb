@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 16: the users (frm_MSH -> frm_ST_User) and my password (frm_ST_Pass), with their pictures; the user log
+''' The users (frm_MSH -> frm_ST_User) and my password (frm_ST_Pass), with their pictures; the user log
 ''' (frm_ST_G_User) and the rights to the windows (Mdl_User_FormS).
 ''' </summary>
 <Collection("Database")>
@@ -88,7 +88,7 @@ Public Class UserTests
 End Class
 
 ''' <summary>
-''' Issue 16: the program settings (frm_ST_Setting) switch graphic mode at once, with the shipped skin; the skin editor
+''' The program settings (frm_ST_Setting) switch graphic mode at once, with the shipped skin; the skin editor
 ''' (frm_ST_Graphic) keeps a form's look in the user's .EGF.
 ''' </summary>
 <Collection("Database")>
@@ -168,7 +168,7 @@ Public Class ProgramSettingTests
     End Sub
 End Class
 
-''' <summary>J47: the SQL console (frm_ST_SQL): a statement, and commands saved as .EENC files that run until their date.</summary>
+''' <summary>The SQL console (frm_ST_SQL): a statement, and commands saved as .EENC files that run until their date.</summary>
 <Collection("Database")>
 Public Class SqlConsoleTests
     Private ReadOnly _folder As String

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J48-J50: one message (frm_SMS_One, from the SMS menu), the internet panels and settings (frm_MSH(zn_SMS_Panel) with
+''' One message (frm_SMS_One, from the SMS menu), the internet panels and settings (frm_MSH(zn_SMS_Panel) with
 ''' frm_SMS_Panel, frm_SMS_Internet) and the modem settings (frm_SMS_Setting). The modem and panel stand-ins write each
 ''' message sent as a line of SMS\Outbox.txt in the program's folder.
 ''' </summary>

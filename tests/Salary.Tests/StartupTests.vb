@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>J1/J2: the start on a new database (base schema, every upgrade block and script) and the sign-in.</summary>
+''' <summary>The start on a new database (base schema, every upgrade block and script) and the sign-in.</summary>
 <Collection("Database")>
 Public Class StartupTests
     Public Sub New(server As SqlServerFixture)

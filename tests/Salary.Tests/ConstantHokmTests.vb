@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports RALVELIN.BaseClass
 
-''' <summary>J8: decree constants (frmConstantHokm) of the decree fields of an employment type.</summary>
+''' <summary>Decree constants (frmConstantHokm) of the decree fields of an employment type.</summary>
 <Collection("Database")>
 Public Class ConstantHokmTests
     Public Sub New(server As SqlServerFixture)
@@ -36,6 +36,18 @@ Public Class ConstantHokmTests
         End Using
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BaseInfo WHERE DOMI_ID = 42 AND CODE = " & field)))
         Assert.Equal("200", Scalar("SELECT V.Value FROM BaseInfo B INNER JOIN BaseValue V ON V.BSI_ID = B.ID WHERE B.DOMI_ID = 42 AND B.CODE = " & field))
+    End Sub
+
+    <Fact>
+    Public Sub SavedOnTheBenefitsTab_NoDecreeFieldIsAddedAsABenefitConstant()
+        Dim field = NewDecreeField("MAZ_T7C", "حق آزمون هفت ج")
+        Using f As New frmConstantHokm
+            f.Show()
+            f.Tab.SelectedTab = f.TabPBenefit
+            f.txtNumWorkday.Text = "30" : f.cboWorkdayType.SelectedIndex = 1
+            Assert.Contains("با موفقیت", Click(f.btnSave, Reply(DialogResult.OK)).Single())
+        End Using
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BaseInfo WHERE DOMI_ID = 43 AND CODE = " & field)))
     End Sub
 
     ''' <summary>The user types the value of the field's constant, the work days of the type, and saves.</summary>

@@ -2,9 +2,9 @@ Imports System.Windows.Forms
 Imports RALVELIN.BaseClass
 
 ''' <summary>
-''' Issue 8: the salary jobs of the main window. A month is worked as a new user works it: the tax table,
+''' The salary jobs of the main window. A month is worked as a new user works it: the tax table,
 ''' the time card, a fixed item, the computation with its voucher, the payslip and the definitive month;
-''' then the rewards, the restore of a backup and (issue 16) the backup window's encrypted backup.
+''' then the rewards, the restore of a backup and the backup window's encrypted backup.
 ''' </summary>
 <Collection("Database")>
 Public Class SalaryJobsTests
@@ -185,9 +185,9 @@ Public Class SalaryJobsTests
         Return id
     End Function
 
-    ''' <summary>An employee of type 1 saved in frmAddPersonely, with a decree executed on the date and finalised, as frmIssueHokm does it.</summary>
-    Friend Shared Sub Employee(emp As Long, family As String, executed As String)
-        IssueDecree(NewEmployee(emp, family), emp, executed)
+    ''' <summary>An employee of the employment type (1 unless given) saved in frmAddPersonely, with a decree executed on the date and finalised, as frmIssueHokm does it.</summary>
+    Friend Shared Sub Employee(emp As Long, family As String, executed As String, Optional type As Long = 1)
+        IssueDecree(NewEmployee(emp, family, type:=type), emp, executed)
         Assert.Equal("", New clsPeople().HokmDefinite(emp, True))
     End Sub
 

@@ -31,7 +31,6 @@ Public Class frmAddSalFields
     Dim vMode_EdiAll As Integer
 
     Dim vLoad As Boolean
-    Private vDefaultActive As Boolean
     Private vFlag_pnEmploy As Boolean = False
     Private _clsSalaryConstant As New clsSalaryConstant
 
@@ -40,7 +39,6 @@ Public Class frmAddSalFields
     Public Sub New(ByVal _SH_ID As Long, ByVal Salary_Type As RALVELIN.BaseClass.Common.NatureFields, ByVal SalaryTypeIndex As Integer, ByVal dr As DataRow, ByVal EMP As String, ByVal vMode As Integer)
         ' This call is required by the designer.
         InitializeComponent()
-        vDefaultActive = chkActiveCompute.Checked
         vSalary_Type = Salary_Type
         vLoad = False
         vSH_ID = _SH_ID
@@ -143,7 +141,7 @@ Public Class frmAddSalFields
                 txtTotalPrice.Text = ""
                 txtDescInBijack.Text = ""
                 datTodate.Text = ""
-                chkActiveCompute.Checked = vDefaultActive
+                chkActiveCompute.Checked = True
                 vSalaryId = -1
                 Z_SH1.Focus()
 

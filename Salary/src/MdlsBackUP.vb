@@ -50,7 +50,8 @@ Module MdlsBackUP
         If MDL_BackUp_Dir(sDBName, BackName & ".bak") = True Then
 
             If Back_UP_Enc Then
-                Mdl_Zip(PathReport, NamePatch, Back_UP_Pass, False)
+                ' The .bak is the only copy until the archive is written, so it is kept when zipping fails.
+                If Not Mdl_Zip(PathReport, NamePatch, Back_UP_Pass, True) Then Mdl_Mouse_Pointer(0) : Exit Function
                 Kill(BackName & ".bak")
             End If
 
@@ -86,8 +87,9 @@ Module MdlsBackUP
                 zip.AddFile(cPatch & "\" & cName & ".bak", "").Password = cPass
                 Call zip.Save(cPatch & "\" & cName & ".EBF")
             End Using
+            Return True
         Catch ex As Exception
-
+            E_Error.MDL_MsgBox(ex.Message)
         End Try
     End Function
 

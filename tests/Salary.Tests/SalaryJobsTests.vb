@@ -152,7 +152,9 @@ Public Class SalaryJobsTests
             f.txtDir.Text = file
             Assert.Contains("با موفقيت", Click(f.CmdSave, Reply(DialogResult.OK)).Single())
         End Using
-        Assert.True(IO.File.Exists(file & ".EBF"))
+        Using archive = Ionic.Zip.ZipFile.Read(file & ".EBF")
+            Assert.Equal(Ionic.Zip.EncryptionAlgorithm.WinZipAes256, archive.Entries.Single().Encryption)
+        End Using
         Dim lost As Long = New clsBaseinfo.clsRow().Insert(5, 41, 0, 8817, "پس از پشتیبان رمزدار")
         Using f As New frm_MD_Restore_Data
             f.Show()

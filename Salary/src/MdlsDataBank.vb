@@ -8,7 +8,7 @@ Module MdlsDataBank
     ''' This is created when the module is first used, and E_Public and E_Error are read at that
     ''' moment.
     ''' </summary>
-    Public E_Data As New Databank("EHS_SALARY", "SA", "RalronoCo", E_Public, E_Error, 300, False)
+    Public E_Data As New Databank("EHS_SALARY", System.Configuration.ConfigurationManager.AppSettings("SqlUser"), System.Configuration.ConfigurationManager.AppSettings("SqlPassword"), E_Public, E_Error, 300, False)
     Public E_Back As BackUP
 
     ''' <summary>

@@ -96,9 +96,11 @@ Public Class CheckedComboBox
         Me.DropDownDataSource = vDataTable
         Me.DropDownList.EditMode = EditMode.EditOn
         ' Rows are checked only after the data source is bound, since there is nothing to check
-        ' before.
+        ' before. SelectedIds is a comma list of values of the value column.
         If CheckedAll = True Then
             Me.CheckAll()
+        ElseIf SelectedIds <> "" Then
+            Me.CheckedValues = Array.ConvertAll(SelectedIds.Split(","c), Function(Id) Convert.ChangeType(Id.Trim, vDataTable.Columns(ValueMember).DataType))
         End If
     End Sub
     Public Sub New()

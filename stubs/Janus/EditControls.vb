@@ -102,6 +102,13 @@ Namespace Janus.Windows.GridEX.EditControls
             ShowText()
         End Sub
 
+        Public WriteOnly Property CheckedValues As Object()
+            Set(value As Object())
+                _checked = _rows.Select(Function(r) value.Contains(r(DropDownValueMember))).ToList()
+                ShowText()
+            End Set
+        End Property
+
         Private Function Texts() As List(Of String)
             Return _rows.Select(Function(r) Convert.ToString(r(DropDownDisplayMember))).ToList()
         End Function

@@ -103,6 +103,15 @@
                 Else
                     zBackColor = Color.SteelBlue
                 End If
+                ' The day's occasion (frm_ST_Taghvim): a solar one by its month/day, a lunar one by the
+                ' lunar month/day; an official holiday comes before a plain occasion.
+                Using Cmd As New SqlClient.SqlCommand("Select Top 1 Matn, Noe_Tatil From ST_Taghvim Where (Noe_STG = 0 And Date_STG = @Solar) Or (Noe_STG = 1 And Date_STG = @Lunar) Order By Noe_Tatil", E_Data.Con)
+                    Cmd.Parameters.AddWithValue("@Solar", Mid(Value, 6))
+                    Cmd.Parameters.AddWithValue("@Lunar", List(1) & "/" & List(2))
+                    Using R As SqlClient.SqlDataReader = Cmd.ExecuteReader()
+                        If R.Read() Then xxMessage = R("Matn").ToString : xType = R("Noe_Tatil")
+                    End Using
+                End Using
                 zTooltTip = ""
                 ' Tool_Yad_Matn must be set before z_Date for this highlight to match.
                 ' Whitespace-only text counts as no note.

@@ -14,7 +14,7 @@ Public Class CalendarTests
     End Sub
 
     <Fact>
-    Public Sub Occasion_IsSavedListedAndEdited_ASecondOnTheSameDateAndKindIsRefused()
+    Public Sub Occasion_IsSavedListedAndEdited_ASecondOnTheSameDateAndKindIsRefused_AndTheCalendarShowsIt()
         Dim listed = -1
         Dim occasion = Function(text As String, holiday As Integer) Answer(Of frm_ST_Taghvim)(
             Sub(d)
@@ -35,6 +35,14 @@ Public Class CalendarTests
         Assert.Contains("قبلا ذخيره شده", seen(3))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ST_Taghvim WHERE Noe_STG = 0 AND Date_STG = '11/23'")))
         Assert.Equal("مناسبت آزمون یک ویرایش", Scalar("SELECT Matn FROM ST_Taghvim WHERE Noe_STG = 0 AND Date_STG = '11/23'"))
+        ' The calendar shows the holiday on that day of any year: its colour, and its text under the holiday title.
+        Using c As New frm_K_G_Taghvim With {.TableName = "1405/11/23"}
+            c.Show()
+            Dim day = c.Controls.OfType(Of Z_K_Taghvim).Single(Function(z) z.z_Date = "1405/11/23")
+            Assert.Equal("مناسبت آزمون یک ویرایش", day.zTooltTip)
+            Assert.Equal("تعطيل رسمي", day.Tool_Tatil)
+            Assert.Equal(Drawing.Color.Crimson, day.zBackColor)
+        End Using
     End Sub
 
     <Fact>

@@ -392,13 +392,13 @@ Public Class clsPeople
         strSQL = "  Delete PS From People PEO inner join POST PS ON PEO.ID =PS.PEO_ID where PEO.Status_TYPE=" & BaseClass.Common.StatusPEOType.Issue & "  AND  PEO.EMP in(" & vEMP & ") " & vbCrLf &
                  "delete PP FROM PEOPLE PEO inner join PEOPLE_PROP PP ON PEO.ID = PP.PEO_ID where PEO.Status_TYPE=" & BaseClass.Common.StatusPEOType.Issue & "   AND  PEO.EMP in(" & vEMP & ") " & vbCrLf &
                   "delete PEO FROM PEOPLE PEO  where PEO.Status_TYPE=" & BaseClass.Common.StatusPEOType.Issue & "   AND  PEO.EMP in(" & vEMP & ") " & vbCrLf &
-                  "DELETE PS from PEOPLE PEO inner join POST PS ON PEO.ID = PS.PEO_ID where PEO.EMP =" & vEMP & vbCrLf &
+                  "DELETE PS from PEOPLE PEO inner join POST PS ON PEO.ID = PS.PEO_ID where PEO.EMP in(" & vEMP & ")" & vbCrLf &
                   "DELETE PP " & vbCrLf &
                   "from PEOPLE PEO inner join PEOPLE_PROP PP ON PEO.ID= PP.PEO_ID  " & vbCrLf &
-                  "where PEO.EMP =" & vEMP & vbCrLf &
+                  "where PEO.EMP in(" & vEMP & ")" & vbCrLf &
                   "DELETE PEO " & vbCrLf &
                   "from PEOPLE PEO  " & vbCrLf &
-                  "where PEO.EMP =" & vEMP
+                  "where PEO.EMP in(" & vEMP & ")"
 
         Try
             E_Data.ExecuteNonquery(Nothing, strSQL)

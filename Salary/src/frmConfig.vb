@@ -62,6 +62,12 @@ Public Class frmConfig
     Private Sub SaveConfig()
         ' Both added and edited grid records are saved through this one routine.
         Dim dr As DataRow = Me.grdConfig.CurrentDataRow
+        ' The report formula list's rows are Proc_Formula rows; a blank answer means they are saved.
+        If cboConfig.SelectedValue = 2 Then
+            Dim StrError As String = Me._clsSalaryConfg.SaveProc_Formula(dr("ID"), NVL(dr("Proc_Name"), ""), NVL(dr("Formula"), ""))
+            If StrError <> "" Then MessageBox.Show(" عملیات با خطا مواجه شد " & vbCrLf & StrError)
+            Exit Sub
+        End If
         Try
             E_Data.Begin_Transaction("BT")
             Me._clsSalaryConfg.Row.Reset()

@@ -71,24 +71,35 @@ Public Class BaseInfoTests
     End Sub
 
     <Fact>
-    Public Sub BasicSettings_FirstMonthOfTheComputations_EditedInTheGrid_IsSaved()
+    Public Sub BasicSettings_FirstMonthOfTheComputations_AndAReportFormula_EditedInTheGrid_AreSaved()
         ' The row's fields that a save writes, put back afterwards: the month decides the current month of other jobs.
         Dim fields = {"ItemVALUE", "Start_DATE", "END_Date", "Descriptions"}
         Dim before = fields.Select(Function(c) Scalar("SELECT " & c & " FROM Salary_Confg WHERE CODE = 5")).ToArray()
+        Dim formula = CStr(Scalar("SELECT Formula FROM Proc_Formula WHERE ID = 4"))
         Try
             ' The menu item's frmConfig lists the first list; the month is typed in its cell, and leaving the row saves it.
+            ' Then the report formula list, and a formula typed in the same way.
             Run(Sub() MDL_Short_Run("S_Setting"), Answer(Of frmConfig)(
                 Sub(f)
-                    Dim rows = f.grdConfig.Grid.Controls.OfType(Of DataGridView).Single(), row = Pick(f.grdConfig, "CODE", 5)
-                    rows.CurrentCell = rows.Rows(row).Cells.Cast(Of DataGridViewCell).Single(Function(c) c.OwningColumn.DataPropertyName = "ItemVALUE")
-                    rows.BeginEdit(True)
-                    rows.EditingControl.Text = "1402/07"
-                    rows.EndEdit()
-                    rows.CurrentCell = rows.Rows(If(row = 0, 1, 0)).Cells(rows.CurrentCell.ColumnIndex)
+                    Dim type = Sub(key As String, value As Integer, field As String, text As String)
+                                   Dim rows = f.grdConfig.Grid.Controls.OfType(Of DataGridView).Single(), row = Pick(f.grdConfig, key, value)
+                                   rows.CurrentCell = rows.Rows(row).Cells.Cast(Of DataGridViewCell).Single(Function(c) c.OwningColumn.DataPropertyName = field)
+                                   rows.BeginEdit(True)
+                                   rows.EditingControl.Text = text
+                                   rows.EndEdit()
+                                   rows.CurrentCell = rows.Rows(If(row = 0, 1, 0)).Cells(rows.CurrentCell.ColumnIndex)
+                               End Sub
+                    type("CODE", 5, "ItemVALUE", "1402/07")
+                    ' The grid lays out the other list's columns once the window has handled its messages.
+                    f.cboConfig.SelectedValue = 2
+                    Application.DoEvents()
+                    type("ID", 4, "Formula", formula & "; مبلغ:Price:80")
                 End Sub))
             Assert.Equal("1402/07", Scalar("SELECT ItemVALUE FROM Salary_Confg WHERE CODE = 5"))
+            Assert.Equal(formula & "; مبلغ:Price:80", Scalar("SELECT Formula FROM Proc_Formula WHERE ID = 4"))
         Finally
             Scalar("UPDATE Salary_Confg SET " & String.Join(", ", fields.Select(Function(c, i) c & " = " & If(IsDBNull(before(i)), "NULL", "'" & before(i).ToString() & "'"))) & " WHERE CODE = 5")
+            Scalar("UPDATE Proc_Formula SET Formula = '" & formula & "' WHERE ID = 4")
         End Try
     End Sub
 

@@ -58,11 +58,11 @@ Public Class frmIssueHokm
             End If
             grdPerson.DataSource = _clsPeople.SelPeo_PST(Postcode)
             ' Row 0 is the default after binding, so only a later row is restored.
-            If rowIndex > 0 Then
+            If rowIndex > 0 And grdPerson.Rows.Length > rowIndex Then
                 grdPerson.Grid.Row = rowIndex
             End If
             If grdPerson.Columns.Count > 0 And grdPerson.Rows.Length > 0 Then
-                SetDataHokm(grdPerson.Rows(rowIndex).Cells("EMP").Value)
+                SetDataHokm(grdPerson.CurrentDataRow("EMP"))
             End If
             If w_indexHokm > 0 And grdHokms.Rows.Length > w_indexHokm Then
                 grdHokms.Grid.Row = w_indexHokm
@@ -180,6 +180,8 @@ Public Class frmIssueHokm
         setData()
     End Sub
     Private Sub CmdIssueHokm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdIssueHokm.Click, TM_CmdIssueHokm.Click
+        ' The person list is empty until a search when the form opens with 1000 or more people.
+        If grdPerson.CurrentDataRow Is Nothing Then Exit Sub
         Dim Peo_ID As String = grdPerson.CurrentDataRow("ID")
         Dim EMP As String = grdPerson.CurrentDataRow("EMP")
         Dim SW_PEO As Integer = grdPerson.CurrentRowIndex
@@ -188,8 +190,10 @@ Public Class frmIssueHokm
             Exit Sub
         End If
         ' After a decree is issued, reload, select the last decree, open its details, then put
-        ' back the person row saved before the reload.
+        ' back the person row saved before the reload. The new decree is a draft, so drafts are
+        ' listed.
         If Hokm_Sodor(Peo_ID, EMP) Then
+            chBoxPishNevis.Checked = True
             setData()
             MessageBox.Show(" حکم برای پرسنل با شناسایی << " & EMP & " >>   با موفقیت صادر شد  ")
             If Not grdHokms.Rows.Length = 0 Then
@@ -205,6 +209,7 @@ Public Class frmIssueHokm
     End Sub
 
     Private Sub CmdDefinite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdDefinite.Click, TS_CmdDefinite.Click
+        If grdPerson.CurrentDataRow Is Nothing Then Exit Sub
         Dim EMP As String = grdPerson.CurrentDataRow("EMP")
         _clsPeople.HokmDefinite(EMP, True)
         setData()
@@ -213,6 +218,7 @@ Public Class frmIssueHokm
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click, TM_cmdDelete.Click
         ' Deleting asks twice, once generally and once naming the EMP, and only after the draft
         ' check passes.
+        If grdPerson.CurrentDataRow Is Nothing Then Exit Sub
         If E_Error.MDL_MsgBox("حذف شود؟", RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.Msg_Yes_No) <> MsgBoxResult.Yes Then
             Exit Sub
         End If
@@ -245,6 +251,7 @@ Public Class frmIssueHokm
     End Function
 
     Private Sub cmdNotDefinite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNotDefinite.Click, TM_cmdNotDefinite.Click
+        If grdPerson.CurrentDataRow Is Nothing Then Exit Sub
         Dim EMP As String = grdPerson.CurrentDataRow("EMP")
         If Not ControlHokmInComputeSalary(EMP) Then
             Exit Sub
@@ -278,6 +285,7 @@ Public Class frmIssueHokm
     Private Sub cmdDetailsHokm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDetailsHokm.Click, TM_cmdDetailsHokm.Click
         ' Save both positions, because closing the dialog with OK or Yes reloads the grids through
         ' setData.
+        If grdHokms.CurrentDataRow Is Nothing Then Exit Sub
         Dim w1 As Integer = grdPerson.CurrentRowIndex
         Dim w2 As Integer = grdHokms.CurrentRowIndex
         Dim _Frm As New frmDetailHokm(RALVELIN.BaseClass.Common.TypeMode.Edit, grdHokms.CurrentDataRow("ID"), True, True)

@@ -38,6 +38,8 @@ Public Class PersonnelAndDecreeTests
         Using f As New frmIssueHokm
             f.Show()
             Assert.True(Pick(f.grdPerson, "EMP", 7711) >= 0)
+            ' With drafts hidden, the new draft is still listed and opened.
+            f.chBoxPishNevis.Checked = False
             Dim seen = Click(f.CmdIssueHokm, Answer(Of frmIssueHokm_DTL)(
                 Sub(d)
                     d.cboTypeHokm.SelectedIndex = 0
@@ -48,6 +50,22 @@ Public Class PersonnelAndDecreeTests
             Assert.Equal(1, Status(f))
             Assert.Empty(Click(f.CmdDefinite))
             Assert.Equal(2, Status(f))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Search_FindingFewerPeopleThanTheChosenRow_ListsTheFoundOnesDecree_AndFindingNoneLeavesNoOneToIssueFor()
+        IssueDecree(NewEmployee(7751, "کارمند هفت جستجو"), 7751, MeDate)
+        NewEmployee(7752, "کارمند هفت دیگر")
+        Using f As New frmIssueHokm
+            f.Show()
+            f.grdPerson.Grid.Row = f.grdPerson.Rows.Length - 1
+            f.txtfind.Text = "کارمند هفت جستجو"
+            Assert.Empty(Click(f.CMD_find))
+            Assert.Equal(1, Status(f))
+            f.txtfind.Text = "کارمند ناموجود"
+            Assert.Empty(Click(f.CMD_find))
+            Assert.Empty(Click(f.CmdIssueHokm))
         End Using
     End Sub
 

@@ -279,8 +279,9 @@ L0:
     Public Sub cmdSMS_Click(sender As Object, e As EventArgs) Handles cmdSMS.Click
         Select Case Noe_form
             Case Z_SH.Ze_Noe_Main.zn_ST_User
-
-                Mdls_SMS.Mdl_SMS_One_Send(Me, Val(MSH.CurrentDataRow(0)), MSH.CurrentDataRow("شماره همراه"))
+                ' User_Setting holds no mobile number, so the message form opens with the number to be typed.
+                If MSH.CurrentDataRow Is Nothing Then Exit Sub
+                Mdls_SMS.Mdl_SMS_One_Send(Me, Val(MSH.CurrentDataRow(0)), Nothing)
         End Select
     End Sub
 

@@ -25,7 +25,7 @@ Public Class clsSalaryHeader
         End Try
     End Function
     Public Function GetSalaryH_ID(vYearMonth As String, TypeSalaryCompute As RALVELIN.BaseClass.Common.TypeSalaryCompute) As Int64
-        strSQL = " select ISNULL(ID,0) from salary_Header  WHERE YearMOnth='" & vYearMonth & "'"
+        strSQL = " select ISNULL(ID,0) from salary_Header  WHERE YearMOnth='" & vYearMonth & "' AND Compute_Type=" & TypeSalaryCompute
         Return E_Data.ExecuteScalar(Nothing, strSQL)
     End Function
     Public Function SelBijackInfo(vEMP As String, vYearMonth As String, ComputeType As Common.TypeSalaryCompute) As String
